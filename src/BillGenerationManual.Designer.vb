@@ -1,0 +1,144 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class BillGenerationManual
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.cmbPrabhagNo = New System.Windows.Forms.ComboBox()
+        Me.txtPropNo = New System.Windows.Forms.TextBox()
+        Me.btnTaxGen = New System.Windows.Forms.Button()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.cmbSession = New System.Windows.Forms.ComboBox()
+        Me.txtDummyNo = New System.Windows.Forms.TextBox()
+        Me.SuspendLayout()
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(67, 149)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(120, 25)
+        Me.Label2.TabIndex = 1
+        Me.Label2.Text = "Property No."
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.Location = New System.Drawing.Point(67, 37)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(121, 25)
+        Me.Label5.TabIndex = 4
+        Me.Label5.Text = "Prabhag No."
+        '
+        'cmbPrabhagNo
+        '
+        Me.cmbPrabhagNo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbPrabhagNo.FormattingEnabled = True
+        Me.cmbPrabhagNo.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20"})
+        Me.cmbPrabhagNo.Location = New System.Drawing.Point(256, 37)
+        Me.cmbPrabhagNo.Margin = New System.Windows.Forms.Padding(4)
+        Me.cmbPrabhagNo.Name = "cmbPrabhagNo"
+        Me.cmbPrabhagNo.Size = New System.Drawing.Size(194, 24)
+        Me.cmbPrabhagNo.TabIndex = 2
+        '
+        'txtPropNo
+        '
+        Me.txtPropNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPropNo.Location = New System.Drawing.Point(253, 150)
+        Me.txtPropNo.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtPropNo.Name = "txtPropNo"
+        Me.txtPropNo.Size = New System.Drawing.Size(197, 28)
+        Me.txtPropNo.TabIndex = 3
+        '
+        'btnTaxGen
+        '
+        Me.btnTaxGen.Location = New System.Drawing.Point(142, 211)
+        Me.btnTaxGen.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.btnTaxGen.Name = "btnTaxGen"
+        Me.btnTaxGen.Size = New System.Drawing.Size(248, 46)
+        Me.btnTaxGen.TabIndex = 10
+        Me.btnTaxGen.Text = "GenerateTax"
+        Me.btnTaxGen.UseVisualStyleBackColor = True
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(102, 94)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(83, 25)
+        Me.Label1.TabIndex = 11
+        Me.Label1.Text = "Session"
+        '
+        'cmbSession
+        '
+        Me.cmbSession.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbSession.FormattingEnabled = True
+        Me.cmbSession.Items.AddRange(New Object() {"2017-2018", "2018-2019", "2019-2020", "2020-2021", "2021-2022"})
+        Me.cmbSession.Location = New System.Drawing.Point(253, 94)
+        Me.cmbSession.Margin = New System.Windows.Forms.Padding(4)
+        Me.cmbSession.Name = "cmbSession"
+        Me.cmbSession.Size = New System.Drawing.Size(194, 24)
+        Me.cmbSession.TabIndex = 12
+        '
+        'txtDummyNo
+        '
+        Me.txtDummyNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtDummyNo.Location = New System.Drawing.Point(250, 298)
+        Me.txtDummyNo.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtDummyNo.Name = "txtDummyNo"
+        Me.txtDummyNo.Size = New System.Drawing.Size(197, 28)
+        Me.txtDummyNo.TabIndex = 13
+        Me.txtDummyNo.Text = "5550123456"
+        '
+        'BillGenerationManual
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(563, 382)
+        Me.Controls.Add(Me.txtDummyNo)
+        Me.Controls.Add(Me.cmbSession)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.btnTaxGen)
+        Me.Controls.Add(Me.txtPropNo)
+        Me.Controls.Add(Me.cmbPrabhagNo)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.Label2)
+        Me.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.Name = "BillGenerationManual"
+        Me.Text = "BillGenerationManual"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cmbPrabhagNo As System.Windows.Forms.ComboBox
+    Friend WithEvents txtPropNo As System.Windows.Forms.TextBox
+    Friend WithEvents btnTaxGen As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmbSession As System.Windows.Forms.ComboBox
+    Friend WithEvents txtDummyNo As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,535 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmBillCollectionManual
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.txtPropertyNo = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label20 = New System.Windows.Forms.Label()
+        Me.Label22 = New System.Windows.Forms.Label()
+        Me.Label26 = New System.Windows.Forms.Label()
+        Me.Label27 = New System.Windows.Forms.Label()
+        Me.Label28 = New System.Windows.Forms.Label()
+        Me.Label29 = New System.Windows.Forms.Label()
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
+        Me.txtAmountBeingPaid = New System.Windows.Forms.TextBox()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.ComboBox2 = New System.Windows.Forms.ComboBox()
+        Me.Label32 = New System.Windows.Forms.Label()
+        Me.txtChequeNo = New System.Windows.Forms.TextBox()
+        Me.txtBankName = New System.Windows.Forms.TextBox()
+        Me.Label33 = New System.Windows.Forms.Label()
+        Me.Label34 = New System.Windows.Forms.Label()
+        Me.Label35 = New System.Windows.Forms.Label()
+        Me.txtChequeDate = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.txtWardNo = New System.Windows.Forms.TextBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.txtPropertyId = New System.Windows.Forms.TextBox()
+        Me.txtPropertyNumber = New System.Windows.Forms.TextBox()
+        Me.txtNewPropertyNumber = New System.Windows.Forms.TextBox()
+        Me.txtOwnerName = New System.Windows.Forms.TextBox()
+        Me.txtAmountPayable = New System.Windows.Forms.TextBox()
+        Me.txtBalanceAmount = New System.Windows.Forms.TextBox()
+        Me.txtPaidBy = New System.Windows.Forms.TextBox()
+        Me.txtMobileNo = New System.Windows.Forms.TextBox()
+        Me.txtIdProof = New System.Windows.Forms.TextBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.SuspendLayout()
+        '
+        'txtPropertyNo
+        '
+        Me.txtPropertyNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPropertyNo.Location = New System.Drawing.Point(481, 42)
+        Me.txtPropertyNo.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtPropertyNo.Name = "txtPropertyNo"
+        Me.txtPropertyNo.Size = New System.Drawing.Size(136, 26)
+        Me.txtPropertyNo.TabIndex = 2
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(351, 46)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(116, 17)
+        Me.Label1.TabIndex = 1
+        Me.Label1.Text = "Property Number"
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(671, 38)
+        Me.Button1.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(222, 34)
+        Me.Button1.TabIndex = 3
+        Me.Button1.Text = "Search"
+        Me.Button1.UseVisualStyleBackColor = True
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(128, 300)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(90, 17)
+        Me.Label2.TabIndex = 24
+        Me.Label2.Text = "Owner Name"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(104, 205)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(116, 17)
+        Me.Label3.TabIndex = 25
+        Me.Label3.Text = "Property Number"
+        '
+        'Label20
+        '
+        Me.Label20.AutoSize = True
+        Me.Label20.Location = New System.Drawing.Point(73, 254)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Size = New System.Drawing.Size(147, 17)
+        Me.Label20.TabIndex = 26
+        Me.Label20.Text = "New Property Number"
+        '
+        'Label22
+        '
+        Me.Label22.AutoSize = True
+        Me.Label22.Location = New System.Drawing.Point(756, 95)
+        Me.Label22.Name = "Label22"
+        Me.Label22.Size = New System.Drawing.Size(0, 17)
+        Me.Label22.TabIndex = 28
+        '
+        'Label26
+        '
+        Me.Label26.AutoSize = True
+        Me.Label26.Location = New System.Drawing.Point(638, 292)
+        Me.Label26.Name = "Label26"
+        Me.Label26.Size = New System.Drawing.Size(102, 17)
+        Me.Label26.TabIndex = 32
+        Me.Label26.Text = "Payment Mode"
+        '
+        'Label27
+        '
+        Me.Label27.AutoSize = True
+        Me.Label27.Location = New System.Drawing.Point(107, 353)
+        Me.Label27.Name = "Label27"
+        Me.Label27.Size = New System.Drawing.Size(111, 17)
+        Me.Label27.TabIndex = 33
+        Me.Label27.Text = "Amount Payable"
+        '
+        'Label28
+        '
+        Me.Label28.AutoSize = True
+        Me.Label28.Location = New System.Drawing.Point(89, 395)
+        Me.Label28.Name = "Label28"
+        Me.Label28.Size = New System.Drawing.Size(128, 17)
+        Me.Label28.TabIndex = 34
+        Me.Label28.Text = "Amount Being Paid"
+        '
+        'Label29
+        '
+        Me.Label29.AutoSize = True
+        Me.Label29.Location = New System.Drawing.Point(105, 442)
+        Me.Label29.Name = "Label29"
+        Me.Label29.Size = New System.Drawing.Size(111, 17)
+        Me.Label29.TabIndex = 35
+        Me.Label29.Text = "Balance Amount"
+        '
+        'ComboBox1
+        '
+        Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboBox1.FormattingEnabled = True
+        Me.ComboBox1.Items.AddRange(New Object() {"CASH ", "CHEQUE"})
+        Me.ComboBox1.Location = New System.Drawing.Point(749, 286)
+        Me.ComboBox1.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.Size = New System.Drawing.Size(167, 30)
+        Me.ComboBox1.TabIndex = 5
+        '
+        'txtAmountBeingPaid
+        '
+        Me.txtAmountBeingPaid.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAmountBeingPaid.Location = New System.Drawing.Point(227, 389)
+        Me.txtAmountBeingPaid.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtAmountBeingPaid.Name = "txtAmountBeingPaid"
+        Me.txtAmountBeingPaid.ReadOnly = True
+        Me.txtAmountBeingPaid.Size = New System.Drawing.Size(166, 28)
+        Me.txtAmountBeingPaid.TabIndex = 4
+        '
+        'Button2
+        '
+        Me.Button2.Location = New System.Drawing.Point(317, 569)
+        Me.Button2.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(310, 34)
+        Me.Button2.TabIndex = 10
+        Me.Button2.Text = "Pay and Generate Receipt"
+        Me.Button2.UseVisualStyleBackColor = True
+        '
+        'ComboBox2
+        '
+        Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox2.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboBox2.FormattingEnabled = True
+        Me.ComboBox2.Items.AddRange(New Object() {"Full Payment", "Part Payment"})
+        Me.ComboBox2.Location = New System.Drawing.Point(750, 327)
+        Me.ComboBox2.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.ComboBox2.Name = "ComboBox2"
+        Me.ComboBox2.Size = New System.Drawing.Size(167, 30)
+        Me.ComboBox2.TabIndex = 6
+        '
+        'Label32
+        '
+        Me.Label32.AutoSize = True
+        Me.Label32.Location = New System.Drawing.Point(632, 332)
+        Me.Label32.Name = "Label32"
+        Me.Label32.Size = New System.Drawing.Size(109, 17)
+        Me.Label32.TabIndex = 42
+        Me.Label32.Text = "Payment Option"
+        '
+        'txtChequeNo
+        '
+        Me.txtChequeNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtChequeNo.Location = New System.Drawing.Point(751, 374)
+        Me.txtChequeNo.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtChequeNo.Name = "txtChequeNo"
+        Me.txtChequeNo.Size = New System.Drawing.Size(165, 28)
+        Me.txtChequeNo.TabIndex = 7
+        Me.txtChequeNo.Text = "-"
+        Me.txtChequeNo.Visible = False
+        '
+        'txtBankName
+        '
+        Me.txtBankName.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtBankName.Location = New System.Drawing.Point(751, 414)
+        Me.txtBankName.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtBankName.Name = "txtBankName"
+        Me.txtBankName.Size = New System.Drawing.Size(165, 28)
+        Me.txtBankName.TabIndex = 8
+        Me.txtBankName.Text = "-"
+        Me.txtBankName.Visible = False
+        '
+        'Label33
+        '
+        Me.Label33.AutoSize = True
+        Me.Label33.Location = New System.Drawing.Point(658, 382)
+        Me.Label33.Name = "Label33"
+        Me.Label33.Size = New System.Drawing.Size(83, 17)
+        Me.Label33.TabIndex = 46
+        Me.Label33.Text = "Cheque No."
+        Me.Label33.Visible = False
+        '
+        'Label34
+        '
+        Me.Label34.AutoSize = True
+        Me.Label34.Location = New System.Drawing.Point(659, 422)
+        Me.Label34.Name = "Label34"
+        Me.Label34.Size = New System.Drawing.Size(81, 17)
+        Me.Label34.TabIndex = 47
+        Me.Label34.Text = "Bank Name"
+        Me.Label34.Visible = False
+        '
+        'Label35
+        '
+        Me.Label35.AutoSize = True
+        Me.Label35.Location = New System.Drawing.Point(648, 462)
+        Me.Label35.Name = "Label35"
+        Me.Label35.Size = New System.Drawing.Size(91, 17)
+        Me.Label35.TabIndex = 49
+        Me.Label35.Text = "Cheque Date"
+        Me.Label35.Visible = False
+        '
+        'txtChequeDate
+        '
+        Me.txtChequeDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtChequeDate.Location = New System.Drawing.Point(751, 454)
+        Me.txtChequeDate.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtChequeDate.Name = "txtChequeDate"
+        Me.txtChequeDate.Size = New System.Drawing.Size(165, 28)
+        Me.txtChequeDate.TabIndex = 9
+        Me.txtChequeDate.Text = "-"
+        Me.txtChequeDate.Visible = False
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(58, 46)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(96, 17)
+        Me.Label4.TabIndex = 50
+        Me.Label4.Text = "Ward Number"
+        '
+        'txtWardNo
+        '
+        Me.txtWardNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtWardNo.Location = New System.Drawing.Point(172, 42)
+        Me.txtWardNo.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtWardNo.Name = "txtWardNo"
+        Me.txtWardNo.Size = New System.Drawing.Size(136, 26)
+        Me.txtWardNo.TabIndex = 1
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(141, 161)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(77, 17)
+        Me.Label5.TabIndex = 52
+        Me.Label5.Text = "Property Id"
+        '
+        'txtPropertyId
+        '
+        Me.txtPropertyId.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPropertyId.Location = New System.Drawing.Point(227, 155)
+        Me.txtPropertyId.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtPropertyId.Name = "txtPropertyId"
+        Me.txtPropertyId.ReadOnly = True
+        Me.txtPropertyId.Size = New System.Drawing.Size(166, 26)
+        Me.txtPropertyId.TabIndex = 53
+        '
+        'txtPropertyNumber
+        '
+        Me.txtPropertyNumber.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPropertyNumber.Location = New System.Drawing.Point(227, 202)
+        Me.txtPropertyNumber.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtPropertyNumber.Name = "txtPropertyNumber"
+        Me.txtPropertyNumber.ReadOnly = True
+        Me.txtPropertyNumber.Size = New System.Drawing.Size(166, 26)
+        Me.txtPropertyNumber.TabIndex = 54
+        '
+        'txtNewPropertyNumber
+        '
+        Me.txtNewPropertyNumber.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNewPropertyNumber.Location = New System.Drawing.Point(227, 253)
+        Me.txtNewPropertyNumber.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtNewPropertyNumber.Name = "txtNewPropertyNumber"
+        Me.txtNewPropertyNumber.ReadOnly = True
+        Me.txtNewPropertyNumber.Size = New System.Drawing.Size(166, 26)
+        Me.txtNewPropertyNumber.TabIndex = 55
+        '
+        'txtOwnerName
+        '
+        Me.txtOwnerName.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtOwnerName.Location = New System.Drawing.Point(227, 296)
+        Me.txtOwnerName.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtOwnerName.Name = "txtOwnerName"
+        Me.txtOwnerName.ReadOnly = True
+        Me.txtOwnerName.Size = New System.Drawing.Size(334, 30)
+        Me.txtOwnerName.TabIndex = 56
+        '
+        'txtAmountPayable
+        '
+        Me.txtAmountPayable.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAmountPayable.Location = New System.Drawing.Point(227, 345)
+        Me.txtAmountPayable.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtAmountPayable.Name = "txtAmountPayable"
+        Me.txtAmountPayable.ReadOnly = True
+        Me.txtAmountPayable.Size = New System.Drawing.Size(166, 26)
+        Me.txtAmountPayable.TabIndex = 57
+        '
+        'txtBalanceAmount
+        '
+        Me.txtBalanceAmount.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtBalanceAmount.Location = New System.Drawing.Point(227, 437)
+        Me.txtBalanceAmount.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtBalanceAmount.Name = "txtBalanceAmount"
+        Me.txtBalanceAmount.ReadOnly = True
+        Me.txtBalanceAmount.Size = New System.Drawing.Size(166, 26)
+        Me.txtBalanceAmount.TabIndex = 58
+        '
+        'txtPaidBy
+        '
+        Me.txtPaidBy.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPaidBy.Location = New System.Drawing.Point(749, 150)
+        Me.txtPaidBy.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtPaidBy.Name = "txtPaidBy"
+        Me.txtPaidBy.Size = New System.Drawing.Size(165, 28)
+        Me.txtPaidBy.TabIndex = 59
+        Me.txtPaidBy.Text = "-"
+        '
+        'txtMobileNo
+        '
+        Me.txtMobileNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtMobileNo.Location = New System.Drawing.Point(749, 194)
+        Me.txtMobileNo.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtMobileNo.Name = "txtMobileNo"
+        Me.txtMobileNo.Size = New System.Drawing.Size(165, 28)
+        Me.txtMobileNo.TabIndex = 60
+        Me.txtMobileNo.Text = "-"
+        '
+        'txtIdProof
+        '
+        Me.txtIdProof.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtIdProof.Location = New System.Drawing.Point(750, 236)
+        Me.txtIdProof.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtIdProof.Name = "txtIdProof"
+        Me.txtIdProof.Size = New System.Drawing.Size(165, 28)
+        Me.txtIdProof.TabIndex = 61
+        Me.txtIdProof.Text = "-"
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(683, 154)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(56, 17)
+        Me.Label6.TabIndex = 62
+        Me.Label6.Text = "Paid By"
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(665, 199)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(75, 17)
+        Me.Label7.TabIndex = 63
+        Me.Label7.Text = "Mobile No."
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.Location = New System.Drawing.Point(681, 244)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(57, 17)
+        Me.Label8.TabIndex = 64
+        Me.Label8.Text = "Id Proof"
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Location = New System.Drawing.Point(37, 14)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(914, 100)
+        Me.GroupBox1.TabIndex = 65
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Search"
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Location = New System.Drawing.Point(37, 121)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(914, 421)
+        Me.GroupBox2.TabIndex = 66
+        Me.GroupBox2.TabStop = False
+        Me.GroupBox2.Text = "Search Result"
+        '
+        'frmBillCollectionManual
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1005, 630)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.txtIdProof)
+        Me.Controls.Add(Me.txtMobileNo)
+        Me.Controls.Add(Me.txtPaidBy)
+        Me.Controls.Add(Me.txtBalanceAmount)
+        Me.Controls.Add(Me.txtAmountPayable)
+        Me.Controls.Add(Me.txtOwnerName)
+        Me.Controls.Add(Me.txtNewPropertyNumber)
+        Me.Controls.Add(Me.txtPropertyNumber)
+        Me.Controls.Add(Me.txtPropertyId)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.txtWardNo)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Label35)
+        Me.Controls.Add(Me.txtChequeDate)
+        Me.Controls.Add(Me.Label34)
+        Me.Controls.Add(Me.Label33)
+        Me.Controls.Add(Me.txtBankName)
+        Me.Controls.Add(Me.txtChequeNo)
+        Me.Controls.Add(Me.ComboBox2)
+        Me.Controls.Add(Me.Label32)
+        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.txtAmountBeingPaid)
+        Me.Controls.Add(Me.ComboBox1)
+        Me.Controls.Add(Me.Label29)
+        Me.Controls.Add(Me.Label28)
+        Me.Controls.Add(Me.Label27)
+        Me.Controls.Add(Me.Label26)
+        Me.Controls.Add(Me.Label22)
+        Me.Controls.Add(Me.Label20)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.txtPropertyNo)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.GroupBox2)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.SizableToolWindow
+        Me.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.Name = "frmBillCollectionManual"
+        Me.Text = "Bill Collection"
+        Me.TransparencyKey = System.Drawing.Color.White
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents txtPropertyNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtAmountBeingPaid As System.Windows.Forms.TextBox
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtChequeNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtBankName As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents txtChequeDate As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtWardNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtPropertyId As System.Windows.Forms.TextBox
+    Friend WithEvents txtPropertyNumber As System.Windows.Forms.TextBox
+    Friend WithEvents txtNewPropertyNumber As System.Windows.Forms.TextBox
+    Friend WithEvents txtOwnerName As System.Windows.Forms.TextBox
+    Friend WithEvents txtAmountPayable As System.Windows.Forms.TextBox
+    Friend WithEvents txtBalanceAmount As System.Windows.Forms.TextBox
+    Friend WithEvents txtPaidBy As System.Windows.Forms.TextBox
+    Friend WithEvents txtMobileNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtIdProof As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+End Class
