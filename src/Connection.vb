@@ -9,7 +9,7 @@ Public Class Connection
     Public SqlCon As SqlClient.SqlConnection
 
     Public Sub New()
-        Dim SqlDb As String = "Server=203.0.113.10;Database=propertydb ;User Id=propertyuser;Password=YOUR_PASSWORD;"
+        Dim SqlDb As String = "Server=" & mdlGlobal.DATA_SOURCE & ";Database=propertydb ;User Id=propertyuser;Password=YOUR_PASSWORD;"
         SqlCon = New SqlClient.SqlConnection(SqlDb)
     End Sub
 

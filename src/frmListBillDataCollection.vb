@@ -37,7 +37,7 @@ Public Class frmListBillDataCollection
         FillPropertyNo()
 
         'List User in Dropdown
-        Dim con As New SqlConnection("Server= 203.0.113.10 ;Database= valsavia_aldenor; User Id= valsavia_aldenor;Password=YOUR_PASSWORD;")
+        Dim con As New SqlConnection("Server= " & mdlGlobal.DATA_SOURCE & " ;Database= valsavia_aldenor; User Id= valsavia_aldenor;Password=YOUR_PASSWORD;")
         Dim CMD As New SqlDataAdapter("SELECT username AS USERNAME From Login Order By username", con)
         Dim DT As New DataTable
         CMD.Fill(DT)
