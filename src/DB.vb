@@ -260,4 +260,43 @@ Public Class DB
     End Function
 
 
+    ''' <summary>
+    ''' ExecDB and ReturnDataTable with the values handed in as parameters of the statement.
+    ''' </summary>
+    Public Shared Function ExecDB(ByVal strSql As String, ByVal ObjParam() As SqlParameter) As Boolean
+        Dim n As Integer
+        Dim ObjCon As New Connection
+        Dim ObjCmd As New SqlCommand(strSql, ObjCon.SqlCon)
+        ObjCmd.Parameters.AddRange(ObjParam)
+        Try
+            ObjCon.openConnection()
+            n = ObjCmd.ExecuteNonQuery()
+        Catch ex As Exception
+            Throw New Exception(ex.Message)
+        Finally
+            ObjCmd.Dispose()
+            ObjCon.closeConnection()
+        End Try
+        Return n > 0
+    End Function
+
+    Public Shared Function ReturnDataTable(ByVal strSql As String, ByVal ObjParam() As SqlParameter) As DataTable
+        Dim ObjCon As New Connection
+        Dim objCmd As New SqlCommand(strSql, ObjCon.SqlCon)
+        Dim objDa As New SqlDataAdapter(objCmd)
+        Dim objDt As New DataTable()
+        objCmd.Parameters.AddRange(ObjParam)
+        Try
+            ObjCon.openConnection()
+            objDa.Fill(objDt)
+        Catch ex As Exception
+            Throw New Exception(ex.Message)
+        Finally
+            objCmd.Dispose()
+            objDa.Dispose()
+            ObjCon.closeConnection()
+        End Try
+        Return objDt
+    End Function
+
 End Class

@@ -118,7 +118,7 @@ Public Class frmListObjection
         If dgvPropertyList.CurrentRow Is Nothing Then
             PropertyID = 0
         Else
-            PropertyID = System.Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+            PropertyID = System.Convert.ToInt32(dgvPropertyList.CurrentRow.Cells("PropertyId").Value)
         End If
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -14,8 +14,8 @@ Public Class frmListSecondObjection
         Try
             Dim dt As New DataTable
             Dim strQuery As String
-            ' SecondObjection.* comes first so the grid's column 0 is the objection id that Edit,
-            ' Delete and the RV button read. This loads every second objection with no filter.
+            ' SecondObjection.* comes first so the grid's column 0 is the objection id that Edit
+            ' and Delete read. This loads every second objection with no filter.
             strQuery = "Select SecondObjection.*, Property_Master.NewWardNo, Property_Master.NewPropertyNumber, Property_Master.Address From Property_Master Inner Join SecondObjection on Property_Master.PropertyId = SecondObjection.PropertyId"
             dt = DB.ReturnDataTable(strQuery)
             dgvPropertyList.DataSource = dt
@@ -114,7 +114,7 @@ Public Class frmListSecondObjection
     End Sub
 
     Private Sub btnafterobjRV_Click(sender As Object, e As EventArgs) Handles btnafterobjRV.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells("PropertyId").Value)
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
