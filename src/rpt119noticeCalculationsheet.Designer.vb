@@ -1,0 +1,33 @@
+Option Strict Off
+Option Explicit On
+
+Public Class rpt119noticeCalculationsheet
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+    
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "rpt119noticeCalculationsheet.rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+    
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return true
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+    
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "PropertyManager.rpt119noticeCalculationsheet.rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+End Class

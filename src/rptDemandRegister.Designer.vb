@@ -1,0 +1,33 @@
+Option Strict Off
+Option Explicit On
+
+Public Class rptDemandRegister
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+    
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "rptDemandRegister.rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+    
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return true
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+    
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "PropertyManager.rptDemandRegister.rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+End Class
