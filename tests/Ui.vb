@@ -1,0 +1,55 @@
+''' <summary>
+''' Drives the program's forms as a user would: answers the message boxes that open meanwhile and
+''' hands each new modal form to the test.
+''' </summary>
+Public Class Ui
+    Public Shared Messages As New List(Of String)
+
+    ''' <summary>
+    ''' Runs action. Every message box is answered with the button named answer (else its first
+    ''' button) and its text kept in Messages; each other new modal form goes once to onDialog.
+    ''' </summary>
+    Public Shared Sub Run(ByVal action As Action, Optional ByVal answer As String = "Yes", Optional ByVal onDialog As Action(Of Form) = Nothing)
+        Messages.Clear()
+        Dim handled As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       If handled.Contains(f) Then Continue For
+                                       handled.Add(f)
+                                       Messages.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                                       Dim buttons = f.Controls.OfType(Of Button)().ToList()
+                                       Dim b = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer)
+                                       If b Is Nothing Then b = buttons(0)
+                                       b.PerformClick()
+                                       Exit For
+                                   ElseIf f.Modal AndAlso Not handled.Contains(f) Then
+                                       handled.Add(f)
+                                       If onDialog IsNot Nothing Then onDialog(f)
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+            Application.DoEvents()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>The newest open form of type T.</summary>
+    Public Shared Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault()
+    End Function
+
+    ''' <summary>Closes every open form, so that each test starts on a clean screen.</summary>
+    Public Shared Sub CloseAll()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+    End Sub
+End Class
