@@ -1431,7 +1431,7 @@ Module mdlGlobal
             End If
             GroupNumber = GroupNumber + 2
         Loop
-        Return "Rupees " & Rupees & MyCents & m_DollarText & " Only"
+        Return "Rupees " & Rupees & m_DollarText & " Only"
     End Function
 
     Private Function ConvertHundreds(ByVal MyNumber)
