@@ -259,5 +259,5 @@ GO
 
 -- BillPeriod and Session are one of the sessions the bill forms offer in their lists.
 INSERT INTO Settings (CouncilName, DistrictName, Session, BillPeriod, NoticeDate, NoticeDate2, ImagePath)
-VALUES (N'Municipal Council', N'District', N'2021-2022', N'2021-2022', N'01-04-2021', N'01-04-2021', N'data')
+VALUES (N'Municipal Council', N'District', N'2021-2022', N'2021-2022', N'01-04-2021', N'01-04-2021', N'.')
 GO
