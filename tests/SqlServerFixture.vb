@@ -30,7 +30,7 @@ Public Class SqlServerFixture
         probe.Stop()
 
         Dim arguments As String = """" & exe & """ --port " & port & " --db """ & dbFile & """"
-        If File.Exists(schema) Then arguments &= " --schema """ & schema & """"
+        arguments &= " --schema """ & schema & """"
         server = Process.Start(New ProcessStartInfo("mono", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim line As String = server.StandardOutput.ReadLine()
         If line <> "ready" Then Throw New Exception("The SQL Server stand-in did not start (see its output above).")
