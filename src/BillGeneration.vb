@@ -205,7 +205,7 @@ Public Class BillGeneration
                     End If
 
                     startDate = DateTime.Now
-                    billDateString = startDate.ToString("dd-MM-yyyy")
+                    billDateString = startDate.ToString("MM-dd-yyyy")
                     billPenalty = 0
                     dt3 = New DataTable()
                     SSQL = "Select * From Settings"

@@ -289,10 +289,10 @@ Public Class BillGenerationManual
                 End If
 
 
-                ' The bill date is stored as dd-MM-yyyy text and is taken separately for each
-                ' property.
+                ' The bill date is written as MM-dd-yyyy text, as SQL Server reads it, and is taken
+                ' separately for each property.
                 dt = DateTime.Now
-                oDate = dt.ToString("dd-MM-yyyy")
+                oDate = dt.ToString("MM-dd-yyyy")
 
 
                 Dim TotalPropertyTax As Decimal
