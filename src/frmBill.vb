@@ -191,7 +191,8 @@ Public Class frmBill
                 Next
 
                 ' Objection rows replace the Property_Master final figures. With no objection
-                ' rows, the Final* columns of the property row are used instead.
+                ' rows, the Final* columns of the property row are used instead, the two education
+                ' cesses paired as BillGeneration pairs them in BillData.
                 If dtafterobjection.Rows.Count > 0 Then
                     '-------fianl tax after objection begin-------
                     FinalTaxableValueAfterObjection = GrandRateableValueAfterObjection
@@ -211,8 +212,8 @@ Public Class frmBill
                 Else
                     FinalTaxableValueAfterObjection = CDec(table.Rows(i)("FinalTaxableValue"))
                     FinalpropertyTaxAfterObjection = CDec(table.Rows(i)("FinalPropertyTax"))
-                    FinaleducationtaxAfterObjection = CDec(table.Rows(i)("FinalEducationCess"))
-                    FinalveducationtaxAfterObjection = CDec(table.Rows(i)("FinalVEducationCess"))
+                    FinaleducationtaxAfterObjection = CDec(table.Rows(i)("FinalVEducationCess"))
+                    FinalveducationtaxAfterObjection = CDec(table.Rows(i)("FinalEducationCess"))
                     FinalservicetaxAfterObjection = CDec(table.Rows(i)("FinalServiceTax"))
                     FinaltreetaxAfterObjection = CDec(table.Rows(i)("FinalTreeTax"))
                     FinalfiretaxAfterObjection = CDec(table.Rows(i)("FinalFireTax"))
@@ -281,8 +282,9 @@ Public Class frmBill
 
                 '-----------Today's Bill-----
                 Dim todaysbill As String
-                ' The amount in words is the stored bill total, not FinalGrossTax.
-                todaysbill = RupeesToWord(Balancetotaltax)
+                ' The amount in words is the stored bill total in whole rupees, as GrandTotalTax prints it,
+                ' not FinalGrossTax.
+                todaysbill = RupeesToWord(Convert.ToInt32(Balancetotaltax))
                 drProperty("InWords") = todaysbill
 
                 Dim billdatebillperiodsqr As String = "Select * From BillData Where BillYear =" & "'" & SqlEscape(BillPeriod) & "'" & " And PropertyId =" & PropertyID & ""

@@ -67,9 +67,9 @@ Public Class frmReportFilter
         End If
 
         Dim strSql As String
-        ' The selected item text is used as the column name, so cmbReportType's items must match
-        ' Property_Master column names.
-        strSql = "SELECT * FROM Property_Master WHERE " + cmbReportType.SelectedItem + "='" + txtFormNo.Text.Replace("'", "''") + "'"
+        ' The selected item text is used as the column name: ObjectionId is looked up in Objection,
+        ' the other items in Property_Master.
+        strSql = "SELECT * FROM " + If(cmbReportType.SelectedItem = "ObjectionId", "Objection", "Property_Master") + " WHERE " + cmbReportType.SelectedItem + "='" + txtFormNo.Text.Replace("'", "''") + "'"
         Dim dt As DataTable
         dt = DB.ReturnDataTable(strSql)
 

@@ -106,7 +106,7 @@ Public Class frmRule44
                 dr("ApplicationBy") = ApplicationBy
 
                 dr("Remark") = Remark
-                dr("Remark") = Remark
+                dr("HearingDate") = HearingDate
 
                 ' The final taxable value and tax fill both the plain and the Final report
                 ' columns.
