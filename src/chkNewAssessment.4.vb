@@ -3,6 +3,10 @@ Partial Public Class chkNewAssessment
     Inherits System.Windows.Forms.Form
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        If Not CheckForBlankPropertyInfo() Then
+            MessageBox.Show("Fill all the property information", "FIELD REQUIRED", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return
+        End If
         Dim propId As Integer = PropertyID
         Dim dtLogin As DataTable = New DataTable()
         Dim UserName As String
@@ -52,10 +56,10 @@ Partial Public Class chkNewAssessment
                                  "', Wadhiv = '" + Utility.SQLEscape(Wadihv) + "' ,OuterArea='" + Utility.SQLEscape(OuterArea) + "' where FloorID=" & dtFloors.Rows(row)("FloorID").ToString()
 
                     DB.ExecDB(UpdateQuery)
-                    lvFloors.Items.Clear()
-                    ClearPropertyInformation()
                     row = row + 1
                 Next
+                lvFloors.Items.Clear()
+                ClearPropertyInformation()
 
                 Dim editDate As Date
                 Dim editNow As String
@@ -104,9 +108,9 @@ Partial Public Class chkNewAssessment
                 simpleInsertStatement = "INSERT INTO Property_Floor(PropertyID,FloorNumber,ConstructionYear,ConstructionType,UsageType,OccupantTypes,RentAmount,OuterArea,Wadhiv) VALUES("
                 simpleInsertStatement = simpleInsertStatement + "" + newPropertyId + ",'" & Utility.SQLEscape(floorNum) & "','" & Utility.SQLEscape(ConstructionYear) & "','" & Utility.SQLEscape(constType) & "'," & usageType.ToString() & "," & OccupantTypes.ToString() & ",'" & Utility.SQLEscape(RentAmount) & "','" & Utility.SQLEscape(OuterArea) + "','" + Utility.SQLEscape(Wadihv) + "')"
                 DB.ExecDB(simpleInsertStatement)
-                lvFloors.Items.Clear()
-                ClearPropertyInformation()
             Next
+            lvFloors.Items.Clear()
+            ClearPropertyInformation()
 
             Dim Sdt As Date
             Dim Now As String

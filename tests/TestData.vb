@@ -1,0 +1,57 @@
+''' <summary>Enters test data through the program's own forms, as a user would.</summary>
+Public Class TestData
+
+    ''' <summary>
+    ''' Adds a property through frmMain's "Add New Property" (chkNewAssessment): the property details,
+    ''' one floor for each (floor value, usage value, outer area, rent) given, then Save. Returns the new
+    ''' PropertyID. Floor values are those of cmbFloorNo (B=1, G=2, 1=3 ...), usage values those of
+    ''' cmbFloorUsage (Residential=83, Shop=84 ...).
+    ''' </summary>
+    Public Shared Function AddProperty(ByVal main As frmMain, ByVal ward As String, ByVal propertyNo As String,
+                                       Optional ByVal owner As String = "Test Owner",
+                                       Optional ByVal oldPropertyNo As String = Nothing,
+                                       Optional ByVal floors As (Floor As Integer, Usage As Integer, Area As Decimal, Rent As Decimal)() = Nothing) As Integer
+        If floors Is Nothing Then floors = {(2, 83, 500D, 0D)}
+        Ui.Run(Sub() main.PropertyToolStripMenuItem.PerformClick())
+        Dim f As chkNewAssessment = Ui.OpenForm(Of chkNewAssessment)()
+        Try
+            f.txtFormNo.Text = propertyNo
+            f.txtNewWardNo.Text = ward
+            f.txtNewPropertyNo.Text = propertyNo
+            f.txtOldPropertyNo.Text = If(oldPropertyNo, "O-" & propertyNo)
+            f.txtOldTaxableValue.Text = "1000"
+            f.txtOldPropertyTax.Text = "100"
+            f.txtOldCarpetArea.Text = "500"
+            f.txtConstPlot.Text = "600"
+            f.txtOpenLandArea.Text = "100"
+            f.cmbPropertyType.SelectedItem = "Residential"
+            f.txtOwnerName.Text = owner
+            f.txtAddress.Text = "Main Road, ward " & ward
+            f.txtToilets.Text = "1"
+            f.txtConstYear.Text = "2001"
+            For Each fl In floors
+                f.cmbFloorNo.SelectedValue = fl.Floor
+                f.cmbFloorUsage.SelectedValue = fl.Usage
+                f.txtConstructionYear.Text = "2001"
+                f.cmbConstructionType.SelectedIndex = 0
+                f.cmbFloorOccupantType.SelectedIndex = If(fl.Rent > 0, 1, 0)
+                f.txtOuterArea.Text = fl.Area.ToString()
+                f.txtRentAmount.Text = fl.Rent.ToString()
+                f.cmbWadhiv.SelectedIndex = 0
+                Ui.Run(Sub() f.btnAddFloor.PerformClick())
+            Next
+            Ui.Run(Sub() f.btnSave.PerformClick())
+            If Not Ui.Messages.SequenceEqual({"All the property and floor information saved successfully"}) Then Throw New Exception("Save: " & String.Join(" | ", Ui.Messages))
+        Finally
+            f.Close()
+        End Try
+        Return CInt(DB.ReturnScaler("SELECT MAX(PropertyID) FROM Property_Master WHERE NewWardNo = '" & ward & "' AND NewPropertyNumber = '" & propertyNo & "'"))
+    End Function
+
+    ''' <summary>frmMain of the seeded Master Admin (UserId 1), shown.</summary>
+    Public Shared Function MainForm() As frmMain
+        Dim main As New frmMain With {.UserId = 1}
+        main.Show()
+        Return main
+    End Function
+End Class
