@@ -137,7 +137,7 @@ Partial Public Class chkNewAssessment
                     ' carries the same master values.
                     txtFormNo.Text = dtProperty.Rows(0)("FormNumber").ToString
                     txtNewWardNo.Text = dtProperty.Rows(0)("NewWardNo").ToString
-                    cmbZoneNo.SelectedValue = dtProperty.Rows(0)("ZoneNumber").ToString
+                    cmbZoneNo.SelectedValue = dtProperty.Rows(0)("ZoneNumber")
                     txtNewPropertyNo.Text = dtProperty.Rows(0)("NewPropertyNumber").ToString
                     txtOldPropertyNo.Text = dtProperty.Rows(0)("OldPropertyNumber").ToString
                     txtOldTaxableValue.Text = dtProperty.Rows(0)("OldTaxableValue").ToString
@@ -201,7 +201,7 @@ Partial Public Class chkNewAssessment
                         chkUsagePerm.Checked = False
                     End If
 
-                    txtConstructionYear.Text = dtProperty.Rows(0)("BuildingPermissionDate")
+                    txtConstYear.Text = dtProperty.Rows(0)("BuildingPermissionDate")
                     If dtProperty.Rows(0)("UsageChange") = 1 Then
                         chkChangeUsage.Checked = True
                     Else
@@ -220,11 +220,11 @@ Partial Public Class chkNewAssessment
 
                     ' The floor editor fields are filled from the first floor row, so they start
                     ' out showing that floor's values.
-                    cmbFloorNo.SelectedValue = dtProperty.Rows(0)("FloorNumber").ToString
+                    cmbFloorNo.SelectedValue = dtProperty.Rows(0)("FloorNumber")
                     txtConstructionYear.Text = dtProperty.Rows(0)("ConstructionYear").ToString
-                    cmbConstructionType.SelectedValue = dtProperty.Rows(0)("ConstructionType").ToString
-                    cmbFloorUsage.SelectedValue = dtProperty.Rows(0)("UsageType").ToString
-                    cmbFloorOccupantType.SelectedValue = dtProperty.Rows(0)("OccupantTypes").ToString
+                    cmbConstructionType.SelectedValue = dtProperty.Rows(0)("ConstructionType")
+                    cmbFloorUsage.SelectedValue = dtProperty.Rows(0)("UsageType")
+                    cmbFloorOccupantType.SelectedValue = dtProperty.Rows(0)("OccupantTypes")
                     txtRentAmount.Text = dtProperty.Rows(0)("RentAmount").ToString
                     txtOuterArea.Text = dtProperty.Rows(0)("OuterArea").ToString
                     cmbWadhiv.SelectedItem = dtProperty.Rows(0)("Wadhiv").ToString

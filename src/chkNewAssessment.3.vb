@@ -144,9 +144,9 @@ Partial Class chkNewAssessment
         ' Only the first selected row is loaded; a double-click with nothing selected leaves the
         ' fields unchanged.
         If lvFloors.SelectedItems.Count > 0 Then
-            ' FloorNumber is passed as a string, so the floor number list must hold string values
-            ' for this to match.
-            cmbFloorNo.SelectedValue = CType(lvFloors.SelectedItems(0), FloorListViewItem).FloorNumber.ToString
+            ' FloorNumber is passed as an Integer, the type of the floor number list's values, so
+            ' that it matches.
+            cmbFloorNo.SelectedValue = CInt(CType(lvFloors.SelectedItems(0), FloorListViewItem).FloorNumber)
             ' Enum.Parse on the item's enum name gives back the enum's number, so every FillUsage
             ' value must equal the matching EUsageType value, or no entry is selected.
             cmbFloorUsage.SelectedValue = CInt([Enum].Parse(GetType(FloorListViewItem.EUsageType), CType(lvFloors.SelectedItems(0), FloorListViewItem).Usage.ToString))

@@ -48,6 +48,33 @@ Public Class TestData
         Return CInt(DB.ReturnScaler("SELECT MAX(PropertyID) FROM Property_Master WHERE NewWardNo = '" & ward & "' AND NewPropertyNumber = '" & propertyNo & "'"))
     End Function
 
+    ''' <summary>
+    ''' Opens List Property from frmMain's menu and makes the row of propertyId the grid's current row,
+    ''' as a user clicks it, so that the form's buttons act on that property.
+    ''' </summary>
+    Public Shared Function ListProperty(ByVal main As frmMain, ByVal propertyId As Integer) As frmListProperty
+        Ui.Run(Sub() main.ListPropertyToolStripMenuItem.PerformClick())
+        Dim f As frmListProperty = Ui.OpenForm(Of frmListProperty)()
+        SelectRow(f.dgvPropertyList, propertyId)
+        Return f
+    End Function
+
+    ''' <summary>Makes the grid row whose first cell holds id the current row.</summary>
+    Public Shared Sub SelectRow(ByVal grid As DataGridView, ByVal id As Integer)
+        Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToInt32(r.Cells(0).Value) = id)
+        grid.CurrentCell = row.Cells(0)
+    End Sub
+
+    ''' <summary>A user's double-click on a list, e.g. on a floor of chkNewAssessment's lvFloors.</summary>
+    Public Shared Sub DoubleClick(ByVal list As ListView)
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The rows a query returns.</summary>
+    Public Shared Function Rows(ByVal sql As String) As DataRowCollection
+        Return DB.ReturnDataTable(sql).Rows
+    End Function
+
     ''' <summary>frmMain of the seeded Master Admin (UserId 1), shown.</summary>
     Public Shared Function MainForm() As frmMain
         Dim main As New frmMain With {.UserId = 1}

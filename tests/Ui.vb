@@ -13,6 +13,8 @@ Public Class Ui
         Messages.Clear()
         Dim handled As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim t As New Timer With {.Interval = 50}
+        Dim failure As Exception = Nothing
+        Dim dialogs As New List(Of Form)
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If f.GetType().Name = "MessageBoxForm" Then
@@ -26,7 +28,17 @@ Public Class Ui
                                        Exit For
                                    ElseIf f.Modal AndAlso Not handled.Contains(f) Then
                                        handled.Add(f)
-                                       If onDialog IsNot Nothing Then onDialog(f)
+                                       dialogs.Add(f)
+                                       ' Handed on after this tick, so that the timer (which does not tick again while its Tick
+                                       ' runs) answers the message boxes onDialog raises; a failure closes the dialog.
+                                       If onDialog IsNot Nothing Then f.BeginInvoke(New Action(Sub()
+                                                                                                  Try
+                                                                                                      onDialog(f)
+                                                                                                  Catch ex As Exception
+                                                                                                      If failure Is Nothing Then failure = ex
+                                                                                                      f.Close()
+                                                                                                  End Try
+                                                                                              End Sub))
                                        Exit For
                                    End If
                                Next
@@ -35,9 +47,15 @@ Public Class Ui
         Try
             action()
             Application.DoEvents()
+            If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Finally
             t.Stop()
             t.Dispose()
+            ' The closed dialogs are disposed here: Mono's finalizer would otherwise dispose them on its
+            ' own thread, where their layout code fails and ends the process.
+            For Each f As Form In dialogs.Where(Function(x) Not x.Visible AndAlso Not x.IsDisposed)
+                f.Dispose()
+            Next
         End Try
     End Sub
 
