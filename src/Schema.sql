@@ -118,7 +118,8 @@ CREATE TABLE PropertyAction (
     UserId INT NULL,
     Actiondate NVARCHAR(50) NULL,
     OldVersion NVARCHAR(500) NULL,
-    Newchange NVARCHAR(500) NULL
+    Newchange NVARCHAR(500) NULL,
+    Remark NVARCHAR(500) NULL
 )
 GO
 

@@ -51,6 +51,11 @@ Public Class frmRevaluation
             ' Assumes the selected PropertyId still has a row.
             txtOldValue.Text = dt.Rows(0)("OwnerName")
 
+        ElseIf cmbRevaluation.SelectedItem = "Area Change" Then
+            Dim dt As DataTable = DB.ReturnDataTable("Select Area From Property_Master Where PropertyId = @PropertyId", {New SqlClient.SqlParameter("@PropertyId", PropertyID)})
+
+            txtOldValue.Text = dt.Rows(0)("Area")
+
         ElseIf cmbRevaluation.SelectedItem = "Address Change" Then
             Dim dt As New DataTable
             Dim sql As String
@@ -86,8 +91,8 @@ Public Class frmRevaluation
         Dim dt As New DataTable
         Dim SQL As String
 
-        SQL = "Insert Into PropertyAction (PropertyId, Action, Username, Actiondate, OldVersion, Newchange) " & _
-        "Values (" & PropertyID & ", '" & SqlText(action) & "', '" & SqlText(Username) & "', '" & dt1 & "', N'" & SqlText(txtOldValue.Text) & "', N'" & SqlText(txtNewValue.Text) & "' )"
+        SQL = "Insert Into PropertyAction (PropertyId, Action, Username, Actiondate, OldVersion, Newchange, Remark) " & _
+        "Values (" & PropertyID & ", '" & SqlText(action) & "', '" & SqlText(Username) & "', '" & dt1 & "', N'" & SqlText(txtOldValue.Text) & "', N'" & SqlText(txtNewValue.Text) & "', N'" & SqlText(txtRemark.Text) & "' )"
 
         ' Nothing is written without a remark. The value boxes are cleared only after a write.
         If txtRemark.Text = "" Then
