@@ -288,8 +288,8 @@ Public Class frmBillReceipt
                 dr("PaidDate") = PaidDate
                 dr("PaidAmount") = PaidAmount
                 dr("ChequeNo") = ChequeNo
-                dr("BankName") = ChequeDate
-                dr("ChequeDate") = ChequeBank
+                dr("BankName") = ChequeBank
+                dr("ChequeDate") = ChequeDate
                 dr("PaymentMd") = PaymentMd
                 dr("PaymentOption") = PaymentOption
                 If Username = "-" Then

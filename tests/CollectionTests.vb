@@ -1,0 +1,152 @@
+''' <summary>Bill Collection (Collect Bill, List Collection) through frmMain's menus, on bills made by Generate Bill.</summary>
+<Collection("Database")>
+Public Class CollectionTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Heads As String() = {"PropertyTax", "EducationCess", "VEducationCess", "ServiceTax", "TreeTax", "FireTax", "SwachtaTax", "GhankachraTax"}
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.CloseAll()
+    End Sub
+
+    ''' <summary>A property of ward 20, its taxes worked out by Prarup Yadi and its bill for the Settings period (2021-2022) made by Generate Bill. Returns its bill.</summary>
+    Private Shared Function BilledProperty(ByVal main As frmMain, ByVal propertyNo As String) As DataRow
+        Dim id As Integer = TestData.AddProperty(main, "20", propertyNo)
+        Ui.Run(Sub() main.ReportsToolStripMenuItem.PerformClick())
+        Dim filter As frmReportFilter = Ui.OpenForm(Of frmReportFilter)()
+        filter.ComboBox1.SelectedIndex = 1
+        filter.txtWardNo.Text = "20"
+        Ui.Run(Sub() filter.btnViewReportByWard.PerformClick())
+        Ui.Run(Sub() main.GenerateTaxToolStripMenuItem.PerformClick())
+        Dim gen As BillGeneration = Ui.OpenForm(Of BillGeneration)()
+        gen.cmbPrabhagNo.SelectedItem = "20"
+        gen.cmbSession.SelectedItem = "2021-2022"
+        gen.txtPropNo.Text = propertyNo
+        Ui.Run(Sub() gen.btnTaxGen.PerformClick())
+        Return DB.ReturnDataTable("SELECT * FROM BillData WHERE BillYear = '2021-2022' AND PropertyId = " & id).Rows(0)
+    End Function
+
+    ''' <summary>Opens Collect Bill and searches the property's bill.</summary>
+    Private Shared Function Collect(ByVal main As frmMain, ByVal propertyNo As String) As frmBillCollection
+        Ui.Run(Sub() main.CollectBillToolStripMenuItem.PerformClick())
+        Dim f As frmBillCollection = Ui.OpenForm(Of frmBillCollection)()
+        f.txtWardNo.Text = "20"
+        f.txtPropertyNo.Text = propertyNo
+        Ui.Run(Sub() f.Button1.PerformClick())
+        Return f
+    End Function
+
+    ''' <summary>Pays amount (the whole due when Nothing) by cash or cheque; returns the receipt's PropertyMaster row shown in the viewer.</summary>
+    Private Shared Function Pay(ByVal main As frmMain, ByVal propertyNo As String, Optional ByVal amount As String = Nothing, Optional ByVal cheque As Boolean = False) As DataGridViewRow
+        Dim f As frmBillCollection = Collect(main, propertyNo)
+        If cheque Then
+            f.ComboBox1.SelectedIndex = 1
+            f.txtChequeNo.Text = "123456"
+            f.txtChequeDate.Text = "01-12-2026"
+            f.txtBankName.Text = "State Bank"
+        End If
+        If amount IsNot Nothing Then
+            f.ComboBox2.SelectedIndex = 1
+            f.txtAmountBeingPaid.Text = amount
+        End If
+        Dim receipt As DataGridViewRow = Nothing
+        Ui.Run(Sub() f.Button2.PerformClick(), onDialog:=Sub(d)
+                                                             receipt = CType(CType(d, frmBillReceipt).CrystalReportViewer1.Controls("PropertyMaster"), DataGridView).Rows(0)
+                                                             d.Close()
+                                                         End Sub)
+        Return receipt
+    End Function
+
+    Private Shared Function Payments(ByVal bill As DataRow) As DataTable
+        Return DB.ReturnDataTable("SELECT * FROM PaymentData WHERE PropertyId = " & bill("PropertyId").ToString() & " ORDER BY PaymentId")
+    End Function
+
+    <Fact>
+    Public Sub CollectBillTakesAPartChequeThenTheRestInCashThenHasNothingToPay()
+        Dim main As frmMain = TestData.MainForm()
+        Dim bill As DataRow = BilledProperty(main, "2001")
+        Dim total As Decimal = CDec(bill("TotalTax"))
+
+        Dim search As frmBillCollection = Collect(main, "2001")
+        Assert.Equal(total, CDec(search.txtAmountPayable.Text))
+        Assert.Equal("Test Owner", search.txtOwnerName.Text)
+        search.Close()
+
+        ' A part payment above the bill's arrears-free Ghankachra gives every head its share of the
+        ' bill; property tax takes what the rounding leaves.
+        Dim receipt As DataGridViewRow = Pay(main, "2001", "300", cheque:=True)
+        Assert.Equal({"Bill Paid Sucessfully !"}, Ui.Messages)
+        Dim first As DataRow = Payments(bill).Rows(0)
+        Assert.Equal({"CHEQUE", "Part Payment", "123456", "01-12-2026", "State Bank", "1", "Desktop"},
+                     {"PaymentMode", "PaymentOption", "ChequeNo", "ChequeDate", "ChequeBank", "UserId", "Mode"}.Select(Function(c) first(c).ToString()))
+        Assert.Equal(300D, CDec(first("PaidAmount")))
+        Assert.Equal(Date.Today, CDate(first("PaidDate")))
+        For Each head In Heads.Skip(1)
+            Assert.Equal(Math.Round(CDec(bill(head)) * 300D / total, 0), CDec(first(head)))
+        Next
+        Assert.Equal(300D, Heads.Sum(Function(h) CDec(first(h))))
+        Assert.Equal({first("PaymentId").ToString(), "300.00", "123456", "State Bank", "01-12-2026"},
+                     {"PaymentId", "PaidAmount", "ChequeNo", "BankName", "ChequeDate"}.Select(Function(c) receipt.Cells(c).Value.ToString()))
+
+        ' The rest in cash, in full: the two payments together pay each head of the bill.
+        Assert.Equal(total - 300D, CDec(Collect(main, "2001").txtAmountPayable.Text))
+        Pay(main, "2001")
+        Dim paid As DataTable = Payments(bill)
+        Assert.Equal({"CASH ", "Full Payment"}, {paid.Rows(1)("PaymentMode"), paid.Rows(1)("PaymentOption")})
+        For Each head In Heads
+            Assert.Equal(CDec(bill(head)), paid.Rows.Cast(Of DataRow).Sum(Function(r) CDec(r(head))))
+        Next
+
+        Assert.Equal(0D, CDec(Collect(main, "2001").txtAmountPayable.Text))
+        Pay(main, "2001")
+        Assert.Equal({"Nothing to pay !"}, Ui.Messages)
+        Assert.Equal(2, Payments(bill).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ListCollectionSearchesShowsReceiptAndReportAndDeletes()
+        Dim main As frmMain = TestData.MainForm()
+        Dim bill As DataRow = BilledProperty(main, "2002")
+        Pay(main, "2002", "100")
+        Pay(main, "2002", cheque:=True)
+        Dim ids As Integer() = Payments(bill).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("PaymentId"))).ToArray()
+
+        Ui.Run(Sub() main.ListCollectionToolStripMenuItem.PerformClick())
+        Dim list As frmListBillDataCollection = Ui.OpenForm(Of frmListBillDataCollection)()
+        Dim listed = Function() CType(list.dgvPropertyList.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("PaymentId"))).ToList()
+        Assert.Empty(ids.Except(listed()))
+
+        list.txtBillId.Text = "2002"
+        list.txtPaymentId.Text = "20"
+        list.cmbUser.SelectedValue = "admin"
+        list.cmbCollectionMode.SelectedItem = "Cheque"
+        list.DateTimePicker1.Value = Date.Today
+        list.DateTimePicker2.Value = Date.Today
+        Ui.Run(Sub() list.btnSearch.PerformClick())
+        Assert.Equal({ids(1)}, listed())
+
+        list.dgvPropertyList.CurrentCell = list.dgvPropertyList.Rows(0).Cells(0)
+        Ui.Run(Sub() list.btnEdit.PerformClick())
+        Dim receipt = CType(Ui.OpenForm(Of frmBillReceipt)().CrystalReportViewer1.Controls("PropertyMaster"), DataGridView)
+        Assert.Equal(ids(1).ToString(), receipt.Rows(0).Cells("PaymentId").Value.ToString())
+
+        Dim report As DataGridView = Nothing
+        Ui.Run(Sub() list.Button2.PerformClick(), onDialog:=Sub(d)
+                                                                report = CType(CType(d, frmCollectionReport).CrystalReportViewer1.Controls("PropertyMaster"), DataGridView)
+                                                                d.Close()
+                                                            End Sub)
+        Dim reported = report.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("NewPropertyNumber").Value = "2002").ToList()
+        Assert.Equal({ids(1).ToString()}, reported.Select(Function(r) r.Cells("BillId").Value.ToString()))
+        Assert.Equal(CInt(bill("TotalTax")) - 100, CInt(reported(0).Cells("PaidAmount").Value))
+
+        Ui.Run(Sub() list.Button3.PerformClick())
+        list.dgvPropertyList.CurrentCell = list.dgvPropertyList.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = ids(0)).Cells(0)
+        Ui.Run(Sub() list.Button1.PerformClick())
+        Assert.Equal({"Delete a payment record?", "Payment Deleted Successfully"}, Ui.Messages)
+        Assert.Equal(1, Payments(bill).Rows.Count)
+        Assert.True(DB.RecordExists("SELECT * FROM PropertyAction WHERE Action = 'PaymentDeleted' AND PropertyId = " & ids(0)))
+        Ui.Run(Sub() list.Button3.PerformClick())
+        Assert.DoesNotContain(ids(0), listed())
+    End Sub
+
+End Class
