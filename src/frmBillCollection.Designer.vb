@@ -130,6 +130,7 @@ Partial Class frmBillCollection
         Me.Label22.Name = "Label22"
         Me.Label22.Size = New System.Drawing.Size(0, 13)
         Me.Label22.TabIndex = 28
+        Me.Label22.Visible = False
         '
         'Label26
         '
