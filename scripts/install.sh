@@ -4,7 +4,7 @@
 need=""
 command -v mono >/dev/null || need="$need mono-complete"
 command -v Xvfb >/dev/null || need="$need xvfb"
-command -v python3 >/dev/null || need="$need python3"
+[ -x /usr/bin/python3 ] || need="$need python3"
 [ -e /usr/lib/x86_64-linux-gnu/libsqlite3.so.0 ] || [ -e /usr/lib/aarch64-linux-gnu/libsqlite3.so.0 ] || need="$need libsqlite3-0"
 if [ -n "$need" ]; then
   export DEBIAN_FRONTEND=noninteractive

@@ -16,7 +16,7 @@ mono "$server" --port "$port" --db data/propertydb.db --schema src/Schema.sql > 
 sql=$!
 for i in $(seq 1 100); do grep -q ready data/sqlserver.log && break; sleep 0.1; done
 imgport=$(sed -n 's/.*key="IMAGE_STORE_URL" value="[^"]*:\([0-9]*\)".*/\1/p' src/App.config)
-python3 -m http.server "$imgport" --bind 127.0.0.1 --directory stubs/ImageStore > data/imagestore.log 2>&1 &
+/usr/bin/python3 -m http.server "$imgport" --bind 127.0.0.1 --directory stubs/ImageStore > data/imagestore.log 2>&1 &
 img=$!
 trap 'kill $sql $img 2>/dev/null' EXIT
 # The program runs in data/, which holds the folder that List Property's "Download Image" saves into.

@@ -10,7 +10,7 @@ Public Class DownloadImageTests
         Dim store As String = Path.Combine(root, "stubs", "ImageStore")
         Dim work As String = Path.Combine(Path.GetTempPath(), "pm-download-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(work, "D:/.Net version/SampleProject/bin/Debug/Images"))
-        Dim server As Process = Process.Start(New ProcessStartInfo("python3", "-m http.server " & New Uri(url).Port & " --bind 127.0.0.1 --directory """ & store & """") With {.UseShellExecute = False, .RedirectStandardError = True})
+        Dim server As Process = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m http.server " & New Uri(url).Port & " --bind 127.0.0.1 --directory """ & store & """") With {.UseShellExecute = False, .RedirectStandardError = True})
         Dim before As String = Environment.CurrentDirectory
         Dim main As New frmMain With {.UserId = 1}
         Try

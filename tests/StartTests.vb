@@ -65,7 +65,7 @@ Public Class LogoutTests
             Dim output As String = child.StandardOutput.ReadToEnd()
             Assert.True(child.WaitForExit(60000))
             Assert.DoesNotContain("still running", output)
-            Assert.DoesNotContain("Total: 1", output)
+            Assert.True(Not output.Contains("Total: 1"), output)
         End Using
     End Sub
 End Class
