@@ -127,4 +127,13 @@ Public Class frmListBillData
         reportform.ReportType = "PropertyID"
         reportform.Show()
     End Sub
+    ''' <summary>
+    ''' A cell edited in the grid is saved to the same column of that bill.
+    ''' </summary>
+    Private Sub dgvPropertyList_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvPropertyList.CellValueChanged
+        Dim ColumnName As String = dgvPropertyList.Columns(e.ColumnIndex).DataPropertyName
+        Dim DatabaseUpdate As String = "Update BillData Set [" & ColumnName & "] = @Value Where BillId = @BillId"
+        DB.ExecDB(DatabaseUpdate, New Data.SqlClient.SqlParameter() {New Data.SqlClient.SqlParameter("@Value", dgvPropertyList.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), New Data.SqlClient.SqlParameter("@BillId", dgvPropertyList.Rows(e.RowIndex).Cells("BillId").Value)})
+        MessageBox.Show("Data Updated Successfully", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
 End Class

@@ -61,7 +61,7 @@ Public Class frmUpdateTaxes
 
             If dtFinal.Rows.Count > 0 Then
 
-                Dim UpdateQuery As String = "Update FinalTaxes Set PropertyId = " & PropId & ", PropertyTax = " & c_PTax & " , EducationCess = " & c_EC & ", VEducationCess = " & c_VEC & ", TreeTax = " & c_TT & ", FireTax = " & c_FT & ", SwachtaTax = " & c_ST & ", TotalTax = " & c_GTax & " Where PropertyId =" & PropId
+                Dim UpdateQuery As String = "Update FinalTaxes Set PropertyId = " & PropId & ", PropertyTax = " & c_PTax & " , EducationCess = " & c_EC & ", VEducationCess = " & c_VEC & ", ServiceTax = " & c_HT & ", TreeTax = " & c_TT & ", FireTax = " & c_FT & ", SwachtaTax = " & c_ST & ", TotalTax = " & c_GTax & " Where PropertyId =" & PropId
                 DB.ExecDB(UpdateQuery)
 
             ElseIf dtFinal.Rows.Count = 0 Then

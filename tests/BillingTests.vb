@@ -60,7 +60,7 @@ Public Class BillingTests
     End Sub
 
     <Fact>
-    Public Sub BillListSearchesPrintsAndDeletesBills()
+    Public Sub BillListSearchesEditsPrintsAndDeletesBills()
         Dim main As frmMain = TestData.MainForm()
         Dim id As Integer = TestData.AddProperty(main, "19", "1901")
         Generate(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "19", "2021-2022")
@@ -76,6 +76,8 @@ Public Class BillingTests
         Assert.Equal(billId, grid.Rows(0).Cells(0).Value.ToString())
         Assert.Equal(1, CType(grid.DataSource, DataTable).Rows.Count)
 
+        Ui.Run(Sub() grid.Rows(0).Cells("BarCode").Value = "B-77")
+        Assert.Equal("B-77", DB.ReturnScaler("SELECT BarCode FROM BillData WHERE BillId = " & billId))
         grid.CurrentCell = grid.Rows(0).Cells(0)
         Ui.Run(Sub() list.btnEdit.PerformClick())
         Dim report As DataGridView = Ui.OpenForm(Of frmBill)().CrystalReportViewer1.Controls.OfType(Of DataGridView)().First(Function(g) g.Name = "PropertyMaster")
@@ -108,5 +110,12 @@ Public Class BillingTests
         Dim rows As DataTable = DB.ReturnDataTable("SELECT f.TotalTax, p.FinalGrossTax FROM FinalTaxes f JOIN Property_Master p ON p.PropertyID = f.PropertyId WHERE f.PropertyId IN (" & first & ", " & second & ")")
         Assert.Equal(2, rows.Rows.Count)
         Assert.All(rows.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(r("FinalGrossTax"), r("TotalTax")))
+
+        ' A second run updates every figure of the row from afterobjection, the service tax too.
+        DB.ExecDB("INSERT INTO afterobjection (PropertyId, RateableValue, PropertyTax, EducationCess, VEducationCess, ServiceTax, FireTax, TreeTax, SwachtaTax, GrossTax) VALUES (" & first & ", 1000, 100, 5, 5, 40, 2, 1, 0, 153)")
+        f.txtPropertyId.Text = first.ToString()
+        Ui.Run(Sub() f.Button1.PerformClick())
+        Dim updated As DataRow = DB.ReturnDataTable("SELECT ServiceTax, TotalTax FROM FinalTaxes WHERE PropertyId = " & first).Rows(0)
+        Assert.Equal({40D, 153D}, {CDec(updated("ServiceTax")), CDec(updated("TotalTax"))})
     End Sub
 End Class
