@@ -4,9 +4,6 @@
 ''' </summary>
 Public Class Ui
     Public Shared Messages As New List(Of String)
-    ' The modal forms seen, disposed by CloseAll: Mono's finalizer would otherwise dispose them on
-    ' its own thread, where their layout code fails and ends the process.
-    Private Shared ReadOnly Dialogs As New List(Of Form)
 
     ''' <summary>
     ''' Runs action. Every message box is answered with the button named answer (else its first
@@ -17,6 +14,7 @@ Public Class Ui
         Dim handled As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim t As New Timer With {.Interval = 50}
         Dim failure As Exception = Nothing
+        Dim dialogs As New List(Of Form)
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If f.GetType().Name = "MessageBoxForm" Then
@@ -30,7 +28,7 @@ Public Class Ui
                                        Exit For
                                    ElseIf f.Modal AndAlso Not handled.Contains(f) Then
                                        handled.Add(f)
-                                       Dialogs.Add(f)
+                                       dialogs.Add(f)
                                        ' Handed on after this tick, so that the timer (which does not tick again while its Tick
                                        ' runs) answers the message boxes onDialog raises; a failure closes the dialog.
                                        If onDialog IsNot Nothing Then f.BeginInvoke(New Action(Sub()
@@ -53,6 +51,11 @@ Public Class Ui
         Finally
             t.Stop()
             t.Dispose()
+            ' The closed dialogs are disposed here: Mono's finalizer would otherwise dispose them on its
+            ' own thread, where their layout code fails and ends the process.
+            For Each f As Form In dialogs.Where(Function(x) Not x.Visible AndAlso Not x.IsDisposed)
+                f.Dispose()
+            Next
         End Try
     End Sub
 
@@ -61,11 +64,10 @@ Public Class Ui
         Return Application.OpenForms.OfType(Of T)().LastOrDefault()
     End Function
 
-    ''' <summary>Closes every open form and the dialogs shown meanwhile, so that each test starts on a clean screen.</summary>
+    ''' <summary>Closes every open form, so that each test starts on a clean screen.</summary>
     Public Shared Sub CloseAll()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().Concat(Dialogs).ToList()
-            If Not f.IsDisposed Then f.Dispose()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
         Next
-        Dialogs.Clear()
     End Sub
 End Class
