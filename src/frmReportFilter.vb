@@ -68,15 +68,19 @@ Public Class frmReportFilter
 
         Dim strSql As String
         ' The selected item text is used as the column name, so cmbReportType's items must match
-        ' Property_Master column names.
+        ' Property_Master column names; an ObjectionId is looked up among the objections instead
+        ' (SObjectionId of SecondObjection for the second-objection notice).
         strSql = "SELECT * FROM Property_Master WHERE " + cmbReportType.SelectedItem + "='" + txtFormNo.Text.Replace("'", "''") + "'"
         Dim dt As DataTable
-        dt = DB.ReturnDataTable(strSql)
+        If cmbReportType.SelectedItem = "ObjectionId" Then
+            dt = DB.ReturnDataTable(If(ComboBox1.SelectedIndex = 9, "SELECT * FROM SecondObjection WHERE SObjectionId=@Id", "SELECT * FROM Objection WHERE ObjectionId=@Id"), {New SqlClient.SqlParameter("@Id", txtFormNo.Text)})
+        Else
+            dt = DB.ReturnDataTable(strSql)
+        End If
 
         If dt.Rows.Count > 0 Then
             Dim objReport As Object
-            ' Unlike the ward handler, this chain stops at index 10, so indexes 10 to 12 and -1
-            ' all open frmAssessmentNakal.
+            ' Index 10 and no selection (-1) open frmAssessmentNakal.
             If ComboBox1.SelectedIndex = 0 Then
                 objReport = New PropertyViewer
             ElseIf ComboBox1.SelectedIndex = 1 Then
@@ -97,6 +101,10 @@ Public Class frmReportFilter
                 objReport = New frmCollectionRegister
             ElseIf ComboBox1.SelectedIndex = 9 Then
                 objReport = New frmSecondObjectionNotice
+            ElseIf ComboBox1.SelectedIndex = 11 Then
+                objReport = New frmDemandRegister
+            ElseIf ComboBox1.SelectedIndex = 12 Then
+                objReport = New frmDemandRegisterBackPage
             Else
                 objReport = New frmAssessmentNakal
             End If

@@ -56,7 +56,7 @@ Public Class frmSecondObjectionNotice
             If FormNumber <> "" Then
                 ' Single quotes are doubled so a value like O'Neil stays inside the quoted
                 ' literal.
-                strsqlData = "Select SecondObjection.*, Property_Master.NewWardNo,Property_Master.ContactNo,Property_Master.Longitide,Property_Master.Latitude, Property_Master.OldPropertyNumber,Property_Master.OwnerName,Property_Master.TenantName, Property_Master.NewPropertyNumber, Property_Master.Address From Property_Master Inner Join SecondObjection on Property_Master.PropertyId = SecondObjection.PropertyId where ObjectionId >='" & Replace(FormNumber, "'", "''") & "'And ObjectionId <= '" & Replace(FormNumberFrom, "'", "''") & "' And NewWardNo= '" & Replace(PrabhagNo, "'", "''") & "'  ORDER BY ObjectionId ASC"
+                strsqlData = "Select SecondObjection.*, Property_Master.NewWardNo,Property_Master.ContactNo,Property_Master.Longitide,Property_Master.Latitude, Property_Master.OldPropertyNumber,Property_Master.OwnerName,Property_Master.TenantName, Property_Master.NewPropertyNumber, Property_Master.Address From Property_Master Inner Join SecondObjection on Property_Master.PropertyId = SecondObjection.PropertyId where SObjectionId >='" & Replace(FormNumber, "'", "''") & "'And SObjectionId <= '" & Replace(FormNumberFrom, "'", "''") & "' And NewWardNo= '" & Replace(PrabhagNo, "'", "''") & "'  ORDER BY SObjectionId ASC"
                 dtData = DB.ReturnDataTable(strsqlData)
             Else
                 strsqlData = "Select SecondObjection.*, Property_Master.NewWardNo,Property_Master.ContactNo,Property_Master.Longitide,Property_Master.Latitude, Property_Master.OldPropertyNumber,Property_Master.OwnerName,Property_Master.TenantName, Property_Master.NewPropertyNumber, Property_Master.Address From Property_Master Inner Join SecondObjection on Property_Master.PropertyId = SecondObjection.PropertyId where NewWardNo='" & Replace(PrabhagNo, "'", "''") & "' ORDER BY Property_Master.FormNumber ASC"
@@ -75,8 +75,7 @@ Public Class frmSecondObjectionNotice
                 strOwnerName = dtData.Rows(iCount).Item("OwnerName").ToString
                 strTenantName = dtData.Rows(iCount).Item("TenantName").ToString
                 strAddress = dtData.Rows(iCount).Item("Address").ToString
-                ' The printed objection number comes from SObjectionId, while the range filter
-                ' above uses ObjectionId.
+                ' The printed objection number is the SObjectionId that the range filter above uses.
                 strObjectionId = dtData.Rows(iCount).Item("SObjectionId").ToString
                 strLongitide = dtData.Rows(iCount).Item("Longitide").ToString
                 strLatitude = dtData.Rows(iCount).Item("Latitude").ToString
