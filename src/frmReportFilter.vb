@@ -68,15 +68,11 @@ Public Class frmReportFilter
 
         Dim strSql As String
         ' The selected item text is used as the column name, so cmbReportType's items must match
-        ' Property_Master column names; an ObjectionId is looked up among the objections instead
-        ' (SObjectionId of SecondObjection for the second-objection notice).
+        ' Property_Master column names.
         strSql = "SELECT * FROM Property_Master WHERE " + cmbReportType.SelectedItem + "='" + txtFormNo.Text.Replace("'", "''") + "'"
         Dim dt As DataTable
-        If cmbReportType.SelectedItem = "ObjectionId" Then
-            dt = DB.ReturnDataTable(If(ComboBox1.SelectedIndex = 9, "SELECT * FROM SecondObjection WHERE SObjectionId=@Id", "SELECT * FROM Objection WHERE ObjectionId=@Id"), {New SqlClient.SqlParameter("@Id", txtFormNo.Text)})
-        Else
-            dt = DB.ReturnDataTable(strSql)
-        End If
+        ' The second-objection notice's ObjectionId is SecondObjection's SObjectionId.
+        dt = If(ComboBox1.SelectedIndex = 9 And cmbReportType.SelectedItem = "ObjectionId", DB.ReturnDataTable("SELECT * FROM SecondObjection WHERE SObjectionId=@Id", {New SqlClient.SqlParameter("@Id", txtFormNo.Text)}), DB.ReturnDataTable(strSql))
 
         If dt.Rows.Count > 0 Then
             Dim objReport As Object
