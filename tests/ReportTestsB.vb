@@ -37,6 +37,20 @@ Public Class ReportTestsB
         Return columns.Select(Function(c) CDec(row.Cells(c).Value)).ToArray()
     End Function
 
+    ''' <summary>Clicks button of List Property on the row of propertyId and hands the dialog it opens to fill.</summary>
+    Private Shared Sub OnProperty(ByVal main As frmMain, ByVal propertyId As Integer, ByVal button As Func(Of frmListProperty, Button), ByVal fill As Action(Of Form))
+        Ui.Run(Sub() main.ListPropertyToolStripMenuItem.PerformClick())
+        Dim l As frmListProperty = Ui.OpenForm(Of frmListProperty)()
+        l.dgvPropertyList.CurrentCell = l.dgvPropertyList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = propertyId).Cells(0)
+        Dim dialog As Form = Nothing
+        Ui.Run(Sub() button(l).PerformClick(), onDialog:=Sub(d)
+                                                             dialog = d
+                                                             fill(d)
+                                                         End Sub)
+        ' Disposed here, before its owner: Mono's finalizer fails on a dialog left undisposed.
+        dialog.Dispose()
+    End Sub
+
     <Fact>
     Public Sub AssessmentNakalByWardComputesAndStoresTheTaxes()
         Dim main = TestData.MainForm()
@@ -75,5 +89,49 @@ Public Class ReportTestsB
         ' The stored taxes (see the AssessmentNakal test) and the stored gross 428 plus the flat
         ' residential charge 180.
         Assert.Equal({286D, 50D, 31D, 19D, 12D, 30D, 180D, 608D}, Figures(reg(1), "FinalNetTax", "FinalEduCess", "OldPropertyTax", "FinalFireTax", "FinalTreeTax", "FinalGhanKachra", "OldTaxableValue", "FinalGrossTax"))
+    End Sub
+
+    <Fact>
+    Public Sub SecondObjectionNoticeByObjectionIdRange()
+        Dim main = TestData.MainForm()
+        Dim ids As New List(Of Integer)
+        For Each no In {"B83/1", "B83/2"}
+            Dim id = TestData.AddProperty(main, "B83", no, owner:="Ram  Lal " & no)
+            OnProperty(main, id, Function(l) l.Button5, Sub(d)
+                                                            Dim o = DirectCast(d, frmAddSecondObjection)
+                                                            o.txtApplicationDate.Text = "02-06-2021" : o.txtOutWardNo.Text = "OW-" & no : o.txtRemark.Text = "Rate too high"
+                                                            o.txtHearingDate.Text = "12-06-2021" : o.txtHearingTime.Text = "11:30"
+                                                            Ui.Run(Sub() o.btnAddObjection.PerformClick())
+                                                        End Sub)
+            ids.Add(CInt(DB.ReturnScaler("SELECT SObjectionId FROM SecondObjection WHERE PropertyID = " & id)))
+        Next
+        Report(Of frmSecondObjectionNotice)(main, 9, "B83", (ids(1) + 100).ToString(), "", "ObjectionId")
+        Assert.Equal({"No such form number is found against the property"}, Ui.Messages)
+
+        Dim r = Rows(Report(Of frmSecondObjectionNotice)(main, 9, "B83", ids(1).ToString(), ids(1).ToString(), "ObjectionId"), "PropertyMaster").Single()
+        Assert.Equal({ids(1).ToString(), "B83/2", "Ram Lal B83/2", "02-06-2021", "12-06-2021", "11:30", "01-04-2021"},
+                     {"ObjectionId", "NewPropertyNumber", "OwnerName", "ApplicationDate", "HearingDate", "HearingTime", "NoticeDate"}.Select(Function(c) r.Cells(c).Value))
+        Assert.Equal(2, Rows(Report(Of frmSecondObjectionNotice)(main, 9, "B83"), "PropertyMaster").Length)
+    End Sub
+
+    <Fact>
+    Public Sub YadiBackPageByWardShowsTheHearingFiguresOfObjectedProperties()
+        Dim main = TestData.MainForm()
+        Dim a = TestData.AddProperty(main, "B84", "B84/1", floors:={(2, 83, 12D, 0D)})
+        TestData.AddProperty(main, "B84", "B84/2", floors:={(2, 83, 12D, 0D)})
+        Report(Of frmAssessmentNakal)(main, 10, "B84")
+        OnProperty(main, a, Function(l) l.Button2, Sub(d)
+                                                       Dim o = DirectCast(d, Form1)
+                                                       o.txtApplicationDate.Text = "01-05-2021" : o.txtApplicationBy.Text = "Owner" : o.txtContactNo.Text = "9000000000"
+                                                       o.cmbObjectionReason.SelectedIndex = 0 : o.txtRemark.Text = "-"
+                                                       o.txtHearingDate.Text = "10-05-2021" : o.txtHearingTime.Text = "10:00"
+                                                       Ui.Run(Sub() o.btnAddObjection.PerformClick())
+                                                   End Sub)
+        Dim reg = Rows(Report(Of frmBackPage)(main, 7, "B84"), "PropertyMaster")
+        Assert.Equal({"B84/1", "B84/2"}, reg.Select(Function(r) r.Cells("NewPropertyNumber").Value))
+        ' The objected property shows its stored taxes (see the AssessmentNakal test) under hearing.
+        Assert.Equal("Hearing", reg(0).Cells("HearingText").Value)
+        Assert.Equal({1242D, 286D, 50D, 31D, 19D, 12D, 30D, 428D}, Figures(reg(0), "ObjTaxableValue", "ObjNetTax", "ObjEduCess", "ObjVEduCess", "ObjFireTax", "ObjTreeTax", "ObjGhanKachra", "ObjGrossTax"))
+        Assert.Equal({" ", " ", " "}, {reg(1).Cells("HearingText").Value, reg(1).Cells("ObjGrossTax").Value, reg(0).Cells("AppealGrossTax").Value})
     End Sub
 End Class
