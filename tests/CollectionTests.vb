@@ -37,7 +37,7 @@ Public Class CollectionTests
     End Function
 
     ''' <summary>Pays amount (the whole due when Nothing) by cash or cheque; returns the receipt's PropertyMaster row shown in the viewer.</summary>
-    Private Shared Function Pay(ByVal main As frmMain, ByVal propertyNo As String, Optional ByVal amount As String = Nothing, Optional ByVal cheque As Boolean = False) As DataGridViewRow
+    Private Shared Function Pay(ByVal main As frmMain, ByVal propertyNo As String, Optional ByVal amount As String = Nothing, Optional ByVal cheque As Boolean = False) As DataRow
         Dim f As frmBillCollection = Collect(main, propertyNo)
         If cheque Then
             f.ComboBox1.SelectedIndex = 1
@@ -49,9 +49,9 @@ Public Class CollectionTests
             f.ComboBox2.SelectedIndex = 1
             f.txtAmountBeingPaid.Text = amount
         End If
-        Dim receipt As DataGridViewRow = Nothing
+        Dim receipt As DataRow = Nothing
         Ui.Run(Sub() f.Button2.PerformClick(), onDialog:=Sub(d)
-                                                             receipt = CType(CType(d, frmBillReceipt).CrystalReportViewer1.Controls("PropertyMaster"), DataGridView).Rows(0)
+                                                             receipt = Ui.ReportTable(CType(d, frmBillReceipt).CrystalReportViewer1, "PropertyMaster").Rows(0)
                                                              d.Close()
                                                          End Sub)
         Return receipt
@@ -74,7 +74,7 @@ Public Class CollectionTests
 
         ' A part payment above the bill's arrears-free Ghankachra gives every head its share of the
         ' bill; property tax takes what the rounding leaves.
-        Dim receipt As DataGridViewRow = Pay(main, "2001", "300", cheque:=True)
+        Dim receipt As DataRow = Pay(main, "2001", "300", cheque:=True)
         Assert.Equal({"Bill Paid Sucessfully !"}, Ui.Messages)
         Dim first As DataRow = Payments(bill).Rows(0)
         Assert.Equal({"CHEQUE", "Part Payment", "123456", "01-12-2026", "State Bank", "1", "Desktop"},
@@ -86,7 +86,7 @@ Public Class CollectionTests
         Next
         Assert.Equal(300D, Heads.Sum(Function(h) CDec(first(h))))
         Assert.Equal({first("PaymentId").ToString(), "300.00", "123456", "State Bank", "01-12-2026"},
-                     {"PaymentId", "PaidAmount", "ChequeNo", "BankName", "ChequeDate"}.Select(Function(c) receipt.Cells(c).Value.ToString()))
+                     {"PaymentId", "PaidAmount", "ChequeNo", "BankName", "ChequeDate"}.Select(Function(c) receipt(c).ToString()))
 
         ' The rest in cash, in full: the two payments together pay each head of the bill.
         Assert.Equal(total - 300D, CDec(Collect(main, "2001").txtAmountPayable.Text))
@@ -130,14 +130,14 @@ Public Class CollectionTests
         Dim receipt = CType(Ui.OpenForm(Of frmBillReceipt)().CrystalReportViewer1.Controls("PropertyMaster"), DataGridView)
         Assert.Equal(ids(1).ToString(), receipt.Rows(0).Cells("PaymentId").Value.ToString())
 
-        Dim report As DataGridView = Nothing
+        Dim report As DataTable = Nothing
         Ui.Run(Sub() list.Button2.PerformClick(), onDialog:=Sub(d)
-                                                                report = CType(CType(d, frmCollectionReport).CrystalReportViewer1.Controls("PropertyMaster"), DataGridView)
+                                                                report = Ui.ReportTable(CType(d, frmCollectionReport).CrystalReportViewer1, "PropertyMaster")
                                                                 d.Close()
                                                             End Sub)
-        Dim reported = report.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("NewPropertyNumber").Value = "2002").ToList()
-        Assert.Equal({ids(1).ToString()}, reported.Select(Function(r) r.Cells("BillId").Value.ToString()))
-        Assert.Equal(CInt(bill("TotalTax")) - 100, CInt(reported(0).Cells("PaidAmount").Value))
+        Dim reported = report.Rows.Cast(Of DataRow).Where(Function(r) r("NewPropertyNumber").ToString() = "2002").ToList()
+        Assert.Equal({ids(1).ToString()}, reported.Select(Function(r) r("BillId").ToString()))
+        Assert.Equal(CInt(bill("TotalTax")) - 100, CInt(reported(0)("PaidAmount")))
 
         Ui.Run(Sub() list.Button3.PerformClick())
         list.dgvPropertyList.CurrentCell = list.dgvPropertyList.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = ids(0)).Cells(0)

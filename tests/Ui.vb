@@ -64,6 +64,19 @@ Public Class Ui
         Return Application.OpenForms.OfType(Of T)().LastOrDefault()
     End Function
 
+    ''' <summary>What the report viewer shows of one table, copied out of its grid as text.</summary>
+    Public Shared Function ReportTable(ByVal viewer As Control, ByVal name As String) As DataTable
+        Dim grid As DataGridView = CType(viewer.Controls(name), DataGridView)
+        Dim table As New DataTable(name)
+        For Each column As DataGridViewColumn In grid.Columns
+            table.Columns.Add(column.Name)
+        Next
+        For Each row As DataGridViewRow In grid.Rows
+            table.Rows.Add(row.Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.Value).ToArray())
+        Next
+        Return table
+    End Function
+
     ''' <summary>Closes every open form, so that each test starts on a clean screen.</summary>
     Public Shared Sub CloseAll()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
