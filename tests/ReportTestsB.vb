@@ -37,18 +37,29 @@ Public Class ReportTestsB
         Return columns.Select(Function(c) CDec(row.Cells(c).Value)).ToArray()
     End Function
 
-    ''' <summary>Clicks button of List Property on the row of propertyId and hands the dialog it opens to fill.</summary>
-    Private Shared Sub OnProperty(ByVal main As frmMain, ByVal propertyId As Integer, ByVal button As Func(Of frmListProperty, Button), ByVal fill As Action(Of Form))
-        Ui.Run(Sub() main.ListPropertyToolStripMenuItem.PerformClick())
-        Dim l As frmListProperty = Ui.OpenForm(Of frmListProperty)()
-        l.dgvPropertyList.CurrentCell = l.dgvPropertyList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = propertyId).Cells(0)
-        Dim dialog As Form = Nothing
-        Ui.Run(Sub() button(l).PerformClick(), onDialog:=Sub(d)
-                                                             dialog = d
-                                                             fill(d)
-                                                         End Sub)
-        ' Disposed here, before its owner: Mono's finalizer fails on a dialog left undisposed.
-        dialog.Dispose()
+    ''' <summary>Clicks button (of List Property on the row of propertyId, or given) and hands the dialog it opens to fill.</summary>
+    Private Shared Sub Dialog(Of T As Form)(ByVal main As frmMain, ByVal propertyId As Integer, ByVal button As Func(Of frmListProperty, Button), ByVal fill As Action(Of T))
+        Dim l As frmListProperty = TestData.ListProperty(main, propertyId)
+        Dialog(button(l), fill)
+        l.Close()
+    End Sub
+
+    Private Shared Sub Dialog(Of T As Form)(ByVal button As Button, ByVal fill As Action(Of T))
+        Ui.Run(Sub() button.PerformClick(), onDialog:=Sub(d) fill(CType(d, T)))
+    End Sub
+
+    Private Shared Sub Fill(ByVal boxes As TextBox(), ByVal texts As String)
+        For i = 0 To boxes.Length - 1
+            boxes(i).Text = texts.Split(" "c)(i)
+        Next
+    End Sub
+
+    ''' <summary>Adds the arrears (Thakbaki) of BillPeriod 2021-2022 from List Property, in the order of the boxes below.</summary>
+    Private Shared Sub AddThakbaki(ByVal main As frmMain, ByVal propertyId As Integer, ByVal heads As String)
+        Dialog(Of frmAddThakbaki)(main, propertyId, Function(l) l.Button3, Sub(f)
+                                                                             Fill({f.txtPropertyTax, f.txtEduCess, f.txtVEduCess, f.txtServiceTax, f.txtTreeTax, f.txtFireTax, f.txtSwachta, f.txtGrandTotal}, heads)
+                                                                             f.btnSave.PerformClick()
+                                                                         End Sub)
     End Sub
 
     <Fact>
@@ -69,9 +80,9 @@ Public Class ReportTestsB
         Assert.Equal({286D, 50D, 31D, 0D, 19D, 12D, 30D, 180D, 608D}, Figures(r, "FinalNetTax", "FinalEduCess", "OldPropertyTax", "FinalServiceTax", "FinalFireTax", "FinalTreeTax", "FinalGhanKachra", "GrandGhankachraTax", "FinalGrossTax"))
         Assert.Equal({"Y", "Residential", " "}, {r.Cells("Legal").Value, r.Cells("UsageType").Value, r.Cells("HearingText").Value})
         ' Stored without the flat charge; the floor keeps its own figures.
-        Dim pm = DB.ReturnDataTable("SELECT FinalTaxableValue, FinalPropertyTax, FinalGrossTax FROM Property_Master WHERE PropertyID = " & id).Rows(0)
+        Dim pm = TestData.Rows("SELECT FinalTaxableValue, FinalPropertyTax, FinalGrossTax FROM Property_Master WHERE PropertyID = " & id)(0)
         Assert.Equal({1242D, 286D, 428D}, pm.ItemArray.Select(Function(v) CDec(v)))
-        Dim fl = DB.ReturnDataTable("SELECT Rate, AnnualLettingValue, Depreciation, RatableValue FROM Property_Floor WHERE PropertyID = " & id).Rows(0)
+        Dim fl = TestData.Rows("SELECT Rate, AnnualLettingValue, Depreciation, RatableValue FROM Property_Floor WHERE PropertyID = " & id)(0)
         Assert.Equal({115D, 1380D, 138D, 1242D}, fl.ItemArray.Select(Function(v) CDec(v)))
     End Sub
 
@@ -97,12 +108,10 @@ Public Class ReportTestsB
         Dim ids As New List(Of Integer)
         For Each no In {"B83/1", "B83/2"}
             Dim id = TestData.AddProperty(main, "B83", no, owner:="Ram  Lal " & no)
-            OnProperty(main, id, Function(l) l.Button5, Sub(d)
-                                                            Dim o = DirectCast(d, frmAddSecondObjection)
-                                                            o.txtApplicationDate.Text = "02-06-2021" : o.txtOutWardNo.Text = "OW-" & no : o.txtRemark.Text = "Rate too high"
-                                                            o.txtHearingDate.Text = "12-06-2021" : o.txtHearingTime.Text = "11:30"
-                                                            Ui.Run(Sub() o.btnAddObjection.PerformClick())
-                                                        End Sub)
+            Dialog(Of frmAddSecondObjection)(main, id, Function(l) l.Button5, Sub(o)
+                                                                                  Fill({o.txtApplicationDate, o.txtOutWardNo, o.txtHearingDate, o.txtHearingTime}, "02-06-2021 OW-" & no & " 12-06-2021 11:30")
+                                                                                  o.btnAddObjection.PerformClick()
+                                                                              End Sub)
             ids.Add(CInt(DB.ReturnScaler("SELECT SObjectionId FROM SecondObjection WHERE PropertyID = " & id)))
         Next
         Report(Of frmSecondObjectionNotice)(main, 9, "B83", (ids(1) + 100).ToString(), "", "ObjectionId")
@@ -120,18 +129,55 @@ Public Class ReportTestsB
         Dim a = TestData.AddProperty(main, "B84", "B84/1", floors:={(2, 83, 12D, 0D)})
         TestData.AddProperty(main, "B84", "B84/2", floors:={(2, 83, 12D, 0D)})
         Report(Of frmAssessmentNakal)(main, 10, "B84")
-        OnProperty(main, a, Function(l) l.Button2, Sub(d)
-                                                       Dim o = DirectCast(d, Form1)
-                                                       o.txtApplicationDate.Text = "01-05-2021" : o.txtApplicationBy.Text = "Owner" : o.txtContactNo.Text = "9000000000"
-                                                       o.cmbObjectionReason.SelectedIndex = 0 : o.txtRemark.Text = "-"
-                                                       o.txtHearingDate.Text = "10-05-2021" : o.txtHearingTime.Text = "10:00"
-                                                       Ui.Run(Sub() o.btnAddObjection.PerformClick())
-                                                   End Sub)
+        Dialog(Of Form1)(main, a, Function(l) l.Button2, Sub(o) o.btnAddObjection.PerformClick())
+
         Dim reg = Rows(Report(Of frmBackPage)(main, 7, "B84"), "PropertyMaster")
         Assert.Equal({"B84/1", "B84/2"}, reg.Select(Function(r) r.Cells("NewPropertyNumber").Value))
         ' The objected property shows its stored taxes (see the AssessmentNakal test) under hearing.
         Assert.Equal("Hearing", reg(0).Cells("HearingText").Value)
         Assert.Equal({1242D, 286D, 50D, 31D, 19D, 12D, 30D, 428D}, Figures(reg(0), "ObjTaxableValue", "ObjNetTax", "ObjEduCess", "ObjVEduCess", "ObjFireTax", "ObjTreeTax", "ObjGhanKachra", "ObjGrossTax"))
         Assert.Equal({" ", " ", " "}, {reg(1).Cells("HearingText").Value, reg(1).Cells("ObjGrossTax").Value, reg(0).Cells("AppealGrossTax").Value})
+    End Sub
+
+    <Fact>
+    Public Sub DemandRegisterByFormNumberAddsTheArrearsToTheFiguresAfterHearing()
+        Dim main = TestData.MainForm()
+        Dim id = TestData.AddProperty(main, "B85", "B85/1")
+        AddThakbaki(main, id, "100.6 20 10 0 5 7 30 172.6")
+        Dialog(Of Form1)(main, id, Function(l) l.Button2, Sub(o) o.btnAddObjection.PerformClick())
+        Ui.Run(Sub() main.FirstObjectionListToolStripMenuItem.PerformClick())
+        Dim list = Ui.OpenForm(Of frmListObjection)()
+        list.txtOwnerName.Text = "B85"
+        Ui.Run(Sub() list.btnSearch.PerformClick())
+        Dialog(Of frmAddRVafterObjection)(list.btnafterobjRV, Sub(f)
+                                                                 Fill({f.txtRateableValue, f.txtPropertyTax, f.txtEducationCess, f.txtVEducationCess, f.txtServiceTax, f.txtFireTax, f.txtTreeTax, f.txtSwachtaTax, f.txtGrossTax}, "4000 400 40 100 0 60 40 60 700")
+                                                                 f.btnSave.PerformClick()
+                                                             End Sub)
+
+        ' The figures after hearing, the arrears rounded, and their sums rounded: 100.6 + 400 = 501,
+        ' 172.6 + 700 = 873.
+        Dim r = Rows(Report(Of frmDemandRegister)(main, 11, "B85", "B85/1", "B85/1", "FormNumber"), "PropertyMaster").Single()
+        Assert.Equal({400D, 40D, 100D, 0D, 40D, 60D, 60D, 700D}, Figures(r, "FinalNetTax", "FinalEduCess", "FinalVEduCess", "FinalServiceTax", "FinalTreeTax", "FinalFireTax", "FinalGhanKachra", "FinalGrossTax"))
+        Assert.Equal({101D, 20D, 10D, 173D}, Figures(r, "ThakbakiPropertyTax", "ThakbakiEducationTax", "ThakbakiVEducationTax", "ThakbakiTotalTax"))
+        Assert.Equal({501D, 60D, 110D, 0D, 45D, 67D, 90D, 873D}, Figures(r, "GrandPropertyTax", "GrandEducationTax", "GrandVEducationTax", "GrandServiceTax", "GrandTreeTax", "GrandFireTax", "GrandSwachhtaTax", "GrandTotalTax"))
+    End Sub
+
+    <Fact>
+    Public Sub DemandRegisterPage2ByPropertyIdAddsTheUnpaidArrearsToTheBill()
+        Dim main = TestData.MainForm()
+        Dim id = TestData.AddProperty(main, "12", "B86/1", floors:={(2, 83, 12D, 0D)})
+        Report(Of frmAssessmentNakal)(main, 10, "12", "B86/1", "", "FormNumber")
+        Ui.Run(Sub() main.GenerateTaxToolStripMenuItem.PerformClick())
+        Dim gen = Ui.OpenForm(Of BillGeneration)()
+        gen.cmbPrabhagNo.SelectedItem = "12" : gen.cmbSession.SelectedItem = "2021-2022" : gen.txtPropNo.Text = "B86/1"
+        Ui.Run(Sub() gen.btnTaxGen.PerformClick())
+        AddThakbaki(main, id, "100.6 20 10 0 5 7 30 172.6")
+
+        ' The bill of 2021-2022 carries the stored taxes (see the AssessmentNakal test; the bill
+        ' puts the 2.5% head under EducationCess) with the flat charge 180 in its total 608.
+        Dim r = Rows(Report(Of frmDemandRegisterBackPage)(main, 12, "12", id.ToString(), id.ToString()), "PropertyMaster").Single()
+        Assert.Equal({286D, 31D, 50D, 12D, 19D, 30D, 608D}, Figures(r, "FinalNetTax", "FinalEduCess", "FinalVEduCess", "FinalTreeTax", "FinalFireTax", "FinalGhanKachra", "FinalGrossTax"))
+        Assert.Equal({100.6D, 172.6D}, Figures(r, "ThakbakiPropertyTax", "ThakbakiTotalTax"))
+        Assert.Equal({387D, 51D, 60D, 0D, 17D, 26D, 60D, 781D}, Figures(r, "GrandPropertyTax", "GrandEducationTax", "GrandVEducationTax", "GrandServiceTax", "GrandTreeTax", "GrandFireTax", "GrandSwachhtaTax", "GrandTotalTax"))
     End Sub
 End Class
