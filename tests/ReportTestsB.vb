@@ -57,9 +57,9 @@ Public Class ReportTestsB
     ''' <summary>Adds the arrears (Thakbaki) of BillPeriod 2021-2022 from List Property, in the order of the boxes below.</summary>
     Private Shared Sub AddThakbaki(ByVal main As frmMain, ByVal propertyId As Integer, ByVal heads As String)
         Dialog(Of frmAddThakbaki)(main, propertyId, Function(l) l.Button3, Sub(f)
-                                                                             Fill({f.txtPropertyTax, f.txtEduCess, f.txtVEduCess, f.txtServiceTax, f.txtTreeTax, f.txtFireTax, f.txtSwachta, f.txtGrandTotal}, heads)
-                                                                             f.btnSave.PerformClick()
-                                                                         End Sub)
+            Fill({f.txtPropertyTax, f.txtEduCess, f.txtVEduCess, f.txtServiceTax, f.txtTreeTax, f.txtFireTax, f.txtSwachta, f.txtGrandTotal}, heads)
+            f.btnSave.PerformClick()
+        End Sub)
     End Sub
 
     <Fact>
@@ -109,9 +109,9 @@ Public Class ReportTestsB
         For Each no In {"B83/1", "B83/2"}
             Dim id = TestData.AddProperty(main, "B83", no, owner:="Ram  Lal " & no)
             Dialog(Of frmAddSecondObjection)(main, id, Function(l) l.Button5, Sub(o)
-                                                                                  Fill({o.txtApplicationDate, o.txtOutWardNo, o.txtHearingDate, o.txtHearingTime}, "02-06-2021 OW-" & no & " 12-06-2021 11:30")
-                                                                                  o.btnAddObjection.PerformClick()
-                                                                              End Sub)
+                Fill({o.txtApplicationDate, o.txtOutWardNo, o.txtHearingDate, o.txtHearingTime}, "02-06-2021 OW-" & no & " 12-06-2021 11:30")
+                o.btnAddObjection.PerformClick()
+            End Sub)
             ids.Add(CInt(DB.ReturnScaler("SELECT SObjectionId FROM SecondObjection WHERE PropertyID = " & id)))
         Next
         Report(Of frmSecondObjectionNotice)(main, 9, "B83", (ids(1) + 100).ToString(), "", "ObjectionId")
@@ -150,9 +150,9 @@ Public Class ReportTestsB
         list.txtOwnerName.Text = "B85"
         Ui.Run(Sub() list.btnSearch.PerformClick())
         Dialog(Of frmAddRVafterObjection)(list.btnafterobjRV, Sub(f)
-                                                                 Fill({f.txtRateableValue, f.txtPropertyTax, f.txtEducationCess, f.txtVEducationCess, f.txtServiceTax, f.txtFireTax, f.txtTreeTax, f.txtSwachtaTax, f.txtGrossTax}, "4000 400 40 100 0 60 40 60 700")
-                                                                 f.btnSave.PerformClick()
-                                                             End Sub)
+            Fill({f.txtRateableValue, f.txtPropertyTax, f.txtEducationCess, f.txtVEducationCess, f.txtServiceTax, f.txtFireTax, f.txtTreeTax, f.txtSwachtaTax, f.txtGrossTax}, "4000 400 40 100 0 60 40 60 700")
+            f.btnSave.PerformClick()
+        End Sub)
 
         ' The figures after hearing, the arrears rounded, and their sums rounded: 100.6 + 400 = 501,
         ' 172.6 + 700 = 873.
