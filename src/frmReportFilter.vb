@@ -71,12 +71,12 @@ Public Class frmReportFilter
         ' Property_Master column names.
         strSql = "SELECT * FROM Property_Master WHERE " + cmbReportType.SelectedItem + "='" + txtFormNo.Text.Replace("'", "''") + "'"
         Dim dt As DataTable
-        dt = DB.ReturnDataTable(strSql)
+        ' The second-objection notice's ObjectionId is SecondObjection's SObjectionId.
+        dt = If(ComboBox1.SelectedIndex = 9 And cmbReportType.SelectedItem = "ObjectionId", DB.ReturnDataTable("SELECT * FROM SecondObjection WHERE SObjectionId=@Id", {New SqlClient.SqlParameter("@Id", txtFormNo.Text)}), DB.ReturnDataTable(strSql))
 
         If dt.Rows.Count > 0 Then
             Dim objReport As Object
-            ' Unlike the ward handler, this chain stops at index 10, so indexes 10 to 12 and -1
-            ' all open frmAssessmentNakal.
+            ' Index 10 and no selection (-1) open frmAssessmentNakal.
             If ComboBox1.SelectedIndex = 0 Then
                 objReport = New PropertyViewer
             ElseIf ComboBox1.SelectedIndex = 1 Then
@@ -97,6 +97,10 @@ Public Class frmReportFilter
                 objReport = New frmCollectionRegister
             ElseIf ComboBox1.SelectedIndex = 9 Then
                 objReport = New frmSecondObjectionNotice
+            ElseIf ComboBox1.SelectedIndex = 11 Then
+                objReport = New frmDemandRegister
+            ElseIf ComboBox1.SelectedIndex = 12 Then
+                objReport = New frmDemandRegisterBackPage
             Else
                 objReport = New frmAssessmentNakal
             End If
