@@ -34,15 +34,27 @@ Public Class ScreensTests
     End Sub
 
     <Fact>
-    Public Sub SettingShowsAndSavesTheSettingsRow()
+    Public Sub SettingShowsAndSavesTheSettingsRowThatTheNextReportPrints()
         Ui.Run(Sub() main.SettingToolStripMenuItem.PerformClick())
         Dim setting As frmSetting = Ui.OpenForm(Of frmSetting)()
         Assert.Equal("Municipal Council", setting.txtCouncilName.Text)
-        setting.txtBillPeriod.Text = "2021-2022"
+        setting.txtCouncilName.Text = "Nagar Parishad"
         setting.txtNoticeDate.Text = "15-12-2026"
         Ui.Run(Sub() setting.btnSave.PerformClick())
-        Assert.Equal("15-12-2026", DB.ReturnScaler("Select NoticeDate From Settings"))
-        Assert.Equal(1, DB.ReturnDataTable("Select * From Settings").Rows.Count)
+        Try
+            Assert.Equal("15-12-2026", DB.ReturnScaler("Select NoticeDate From Settings"))
+            Assert.Equal(1, DB.ReturnDataTable("Select * From Settings").Rows.Count)
+            ' The next report prints what was saved.
+            TestData.AddProperty(main, "72", "72/1")
+            Ui.Run(Sub() main.ReportsToolStripMenuItem.PerformClick())
+            Dim filter As frmReportFilter = Ui.OpenForm(Of frmReportFilter)()
+            filter.ComboBox1.SelectedItem = "Calculation Sheet"
+            filter.txtWardNo.Text = "72"
+            Ui.Run(Sub() filter.btnViewReportByWard.PerformClick())
+            Assert.Equal("Nagar Parishad", Ui.ReportTable(Ui.OpenForm(Of PropertyViewer)().CrystalReportViewer1, "PropertyMaster").Rows(0)("CouncilName"))
+        Finally
+            DB.ExecDB("Update Settings Set CouncilName = 'Municipal Council'")
+        End Try
     End Sub
 
     <Fact>
