@@ -7,16 +7,6 @@ Public Class BillingTests
         Ui.CloseAll()
     End Sub
 
-    ''' <summary>Opens a generation form from its menu item and generates the bills of a ward (or one property) for a session.</summary>
-    Private Shared Sub Generate(Of T As Form)(ByVal item As ToolStripMenuItem, ByVal ward As String, ByVal session As String, Optional ByVal propertyNo As String = "")
-        Ui.Run(Sub() item.PerformClick())
-        Dim f As Form = Ui.OpenForm(Of T)()
-        CType(f.Controls("cmbPrabhagNo"), ComboBox).SelectedItem = ward
-        CType(f.Controls("cmbSession"), ComboBox).SelectedItem = session
-        f.Controls("txtPropNo").Text = propertyNo
-        Ui.Run(Sub() CType(f.Controls("btnTaxGen"), Button).PerformClick())
-    End Sub
-
     Private Shared Function Bills(ByVal propertyId As Integer) As DataTable
         Return DB.ReturnDataTable("SELECT * FROM BillData WHERE PropertyId = " & propertyId & " ORDER BY BillYear")
     End Function
@@ -26,9 +16,9 @@ Public Class BillingTests
         Dim main As frmMain = TestData.MainForm()
         Dim id As Integer = TestData.AddProperty(main, "17", "1701")
 
-        Generate(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "17", "2020-2021")
+        TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "17", "2020-2021")
         Assert.Equal({"Bill Generated Successfully"}, Ui.Messages)
-        Generate(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "17", "2021-2022")
+        TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "17", "2021-2022")
         Dim b As DataTable = Bills(id)
         Assert.Equal(2, b.Rows.Count)
         ' Residential: the 180 penalty of BillPeriod 2021-2022, in GhankachraTax and the total.
@@ -38,7 +28,7 @@ Public Class BillingTests
         ' The second bill is the first one unpaid plus this session's taxes and penalty.
         Assert.Equal(2 * CDec(b.Rows(0)("TotalTax")), CDec(b.Rows(1)("TotalTax")))
 
-        Generate(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "17", "2021-2022", "1701")
+        TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "17", "2021-2022", "1701")
         Assert.Contains("Bill for session 2021-2022 already generated!", Ui.Messages)
         Assert.Equal(2, Bills(id).Rows.Count)
     End Sub
@@ -48,9 +38,9 @@ Public Class BillingTests
         Dim main As frmMain = TestData.MainForm()
         Dim id As Integer = TestData.AddProperty(main, "18", "1801")
 
-        Generate(Of BillGenerationManual)(main.ManualBillGenerationToolStripMenuItem, "18", "2020-2021", "1801")
+        TestData.GenerateBills(Of BillGenerationManual)(main.ManualBillGenerationToolStripMenuItem, "18", "2020-2021", "1801")
         Assert.Same(main, Ui.OpenForm(Of BillGenerationManual)().MdiParent)
-        Generate(Of BillGenerationManual)(main.ManualBillGenerationToolStripMenuItem, "18", "2021-2022")
+        TestData.GenerateBills(Of BillGenerationManual)(main.ManualBillGenerationToolStripMenuItem, "18", "2021-2022")
         Assert.Equal({"Bill Generated Successfully"}, Ui.Messages)
         Dim b As DataTable = Bills(id)
         Assert.Equal({"2020-2021", "2021-2022"}, b.Rows.Cast(Of DataRow).Select(Function(r) r("BillYear")))
@@ -63,7 +53,7 @@ Public Class BillingTests
     Public Sub BillListSearchesEditsPrintsAndDeletesBills()
         Dim main As frmMain = TestData.MainForm()
         Dim id As Integer = TestData.AddProperty(main, "19", "1901")
-        Generate(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "19", "2021-2022")
+        TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "19", "2021-2022")
         Dim billId As String = Bills(id).Rows(0)("BillId").ToString()
 
         Ui.Run(Sub() main.BillListToolStripMenuItem.PerformClick())

@@ -12,17 +12,8 @@ Public Class CollectionTests
     ''' <summary>A property of ward 20, its taxes worked out by Prarup Yadi and its bill for the Settings period (2021-2022) made by Generate Bill. Returns its bill.</summary>
     Private Shared Function BilledProperty(ByVal main As frmMain, ByVal propertyNo As String) As DataRow
         Dim id As Integer = TestData.AddProperty(main, "20", propertyNo)
-        Ui.Run(Sub() main.ReportsToolStripMenuItem.PerformClick())
-        Dim filter As frmReportFilter = Ui.OpenForm(Of frmReportFilter)()
-        filter.ComboBox1.SelectedIndex = 1
-        filter.txtWardNo.Text = "20"
-        Ui.Run(Sub() filter.btnViewReportByWard.PerformClick())
-        Ui.Run(Sub() main.GenerateTaxToolStripMenuItem.PerformClick())
-        Dim gen As BillGeneration = Ui.OpenForm(Of BillGeneration)()
-        gen.cmbPrabhagNo.SelectedItem = "20"
-        gen.cmbSession.SelectedItem = "2021-2022"
-        gen.txtPropNo.Text = propertyNo
-        Ui.Run(Sub() gen.btnTaxGen.PerformClick())
+        TestData.OpenReport(Of frmDemandNotice)(main, "Prarup Yadi", "20")
+        TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "20", "2021-2022", propertyNo)
         Return DB.ReturnDataTable("SELECT * FROM BillData WHERE BillYear = '2021-2022' AND PropertyId = " & id).Rows(0)
     End Function
 

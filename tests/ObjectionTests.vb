@@ -143,11 +143,7 @@ Public Class ObjectionTests
         Assert.Equal({2000D}, Column("SELECT RateableValue FROM afterobjection WHERE PropertyId = " & id))
 
         ' Generate Bill takes the after-hearing figures in place of the property's Final* ones.
-        Ui.Run(Sub() main.GenerateTaxToolStripMenuItem.PerformClick())
-        Dim gen As BillGeneration = Ui.OpenForm(Of BillGeneration)()
-        gen.cmbPrabhagNo.SelectedItem = "11"
-        gen.cmbSession.SelectedItem = "2021-2022"
-        Ui.Run(Sub() gen.btnTaxGen.PerformClick())
+        TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "11", "2021-2022")
         Dim bill As DataRow = TestData.Rows("SELECT * FROM BillData WHERE PropertyId = " & id)(0)
         Assert.Equal({2000D, 200D, 10D, 5D, 20D, 4D, 3D, 2D}, {"FinalTaxableValue", "PropertyTax", "EducationCess", "VEducationCess", "ServiceTax", "FireTax", "TreeTax", "SwachtaTax"}.Select(Function(c) CDec(bill(c))))
     End Sub

@@ -15,34 +15,10 @@ Public Class ReportTestsA
     End Sub
 
     ''' <summary>Picks the report in frmReportFilter; Print by ward, or by number when from is given.</summary>
-    Private Function OpenReport(Of T As Form)(ByVal report As String, ByVal ward As String, Optional ByVal from As String = Nothing, Optional ByVal type As String = "FormNumber") As T
-        Ui.Run(Sub() main.ReportsToolStripMenuItem.PerformClick())
-        Dim filter = Ui.OpenForm(Of frmReportFilter)()
-        filter.ComboBox1.SelectedItem = report
-        filter.txtWardNo.Text = ward
-        If from Is Nothing Then
-            Ui.Run(Sub() filter.btnViewReportByWard.PerformClick())
-        Else
-            filter.cmbReportType.SelectedItem = type
-            filter.txtFormNo.Text = from
-            filter.txtForm2.Text = from
-            Ui.Run(Sub() filter.btnViewReportByFormNo.PerformClick())
-        End If
-        Return Ui.OpenForm(Of T)()
-    End Function
-
     ''' <summary>Asserts the first row of a table in the report viewer; numbers without trailing zeros.</summary>
     Private Shared Sub Check(ByVal report As Form, ByVal table As String, ByVal columns As String, ByVal expected As String)
         Dim grid = CType(report.Controls.Find(table, True)(0), DataGridView)
         Assert.Equal(expected.Split("|"c), columns.Split(" "c).Select(Function(c) Convert.ToString(grid.Rows(0).Cells(c).Value)).Select(Function(v) If(IsNumeric(v), CDec(v).ToString("0.##"), Text.RegularExpressions.Regex.Replace(v, "\s+", " "))))
-    End Sub
-
-    Private Sub GenerateBills(ByVal ward As String, ByVal session As String)
-        Ui.Run(Sub() main.GenerateTaxToolStripMenuItem.PerformClick())
-        Dim f = Ui.OpenForm(Of BillGeneration)()
-        f.cmbPrabhagNo.SelectedItem = ward
-        f.cmbSession.SelectedItem = session
-        Ui.Run(Sub() f.btnTaxGen.PerformClick())
     End Sub
 
     Private Sub AddObjection(ByVal propertyId As Integer, ByVal by As String, ByVal hearingDate As String)
@@ -64,7 +40,7 @@ Public Class ReportTestsA
     <Fact>
     Public Sub CalculationSheetShowsFloorValuationAndTaxes()
         TestData.AddProperty(main, "131", "131/1", floors:=oneFloor)
-        Dim sheet = OpenReport(Of PropertyViewer)("Calculation Sheet", "131")
+        Dim sheet = TestData.OpenReport(Of PropertyViewer)(main, "Calculation Sheet", "131")
         Check(sheet, "PropertyFloor", "ValuationRateSqMt Value MaintenanceExpanse TaxableValue", "115|1380|138|1242")
         Check(sheet, "PropertyMaster", "FinalTaxableValue FinalNetTax FinalEduCess FinalServiceTax FinalVEduCess FinalFireTax FinalTreeTax FinalGhanKachra FinalGrossTax", "1242|286|50|0|31|19|12|30|428")
         ' Old scheme: 1000 + 30% = 1300, 23% = 299, residential cess 4% = 52, fire 2% of 299, tree 1%.
@@ -77,7 +53,7 @@ Public Class ReportTestsA
         ' the B slab for the shop: cess 8% = 120, 2% = 30; fire 22.5 -> 22, tree 15, 2.5% 37.5 -> 38,
         ' 23% = 345, toilet 30: 600; the notice adds the residential charge 180 of a 2021 period.
         Dim id = TestData.AddProperty(main, "132", "132/1", floors:={(2, 83, 12D, 0D), (3, 84, 2D, 0D)})
-        Dim yadi = OpenReport(Of frmDemandNotice)("Prarup Yadi", "132")
+        Dim yadi = TestData.OpenReport(Of frmDemandNotice)(main, "Prarup Yadi", "132")
         Check(yadi, "PropertyMaster", "FinalTaxableValue FinalNetTax FinalEduCess FinalServiceTax OldPropertyTax FinalFireTax FinalTreeTax FinalGhanKachra ResGross FinalGrossTax", "1500|345|120|30|38|22|15|30|180|780")
         Check(yadi, "FloorDetails", "OuterArea1 OuterArea2 OuterArea3", "12|2|-")
         Dim stored = DB.ReturnDataTable("SELECT FinalTaxableValue, FinalPropertyTax, FinalEducationCess, FinalVEducationCess, FinalServiceTax, FinalSwachtaTax, FinalGrossTax FROM Property_Master WHERE PropertyID = " & id).Rows(0)
@@ -88,8 +64,8 @@ Public Class ReportTestsA
     Public Sub Notice119ShowsTheStoredTaxesByFormNumber()
         TestData.AddProperty(main, "133", "133/1", floors:=oneFloor)
         TestData.AddProperty(main, "133", "133/2", floors:={(2, 83, 13D, 0D)})
-        OpenReport(Of frmDemandNotice)("Prarup Yadi", "133")
-        Dim notice = OpenReport(Of frmSuchnaNotice)("119 Notice", "133", "133/1")
+        TestData.OpenReport(Of frmDemandNotice)(main, "Prarup Yadi", "133")
+        Dim notice = TestData.OpenReport(Of frmSuchnaNotice)(main, "119 Notice", "133", "133/1", "133/1", "FormNumber")
         Assert.Equal(1, CType(notice.Controls.Find("PropertyMaster", True)(0), DataGridView).Rows.Count)
         Check(notice, "PropertyMaster", "FinalTaxableValue FinalNetTax FinalEduCess FinalVEduCess FinalFireTax FinalTreeTax FinalGhanKachra FinalGrossTax", "1242|286|50|31|19|12|30|428")
     End Sub
@@ -99,10 +75,10 @@ Public Class ReportTestsA
         ' The 2020-2021 bill: 286, 31 (its EducationCess holds the 2.5% part), 50, fire 19, tree 12,
         ' 30 and the 180 charge = 608, unpaid, so the 2021-2022 bill is twice that: 1216.
         TestData.AddProperty(main, "14", "14/1", floors:=oneFloor)
-        OpenReport(Of frmDemandNotice)("Prarup Yadi", "14")
-        GenerateBills("14", "2020-2021")
-        GenerateBills("14", "2021-2022")
-        Dim bill = OpenReport(Of frmBill)("150 Notice / Bill", "14")
+        TestData.OpenReport(Of frmDemandNotice)(main, "Prarup Yadi", "14")
+        TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "14", "2020-2021")
+        TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "14", "2021-2022")
+        Dim bill = TestData.OpenReport(Of frmBill)(main, "150 Notice / Bill", "14")
         Check(bill, "PropertyMaster", "GrandPropertyTax GrandEducationTax GrandVEducationTax GrandFireTax GrandTreeTax GrandSwachhtaTax GrandGhankachraTax GrandTotalTax", "572|62|100|38|24|60|360|1216")
         Check(bill, "PropertyMaster", "ThakbakiPropertyTax ThakbakiEducationTax ThakbakiVEducationTax ThakbakiFireTax ThakbakiTreeTax ThakbakiSwachhtaTax ThakbakiGhankachraTax ThakbakiTotalTax", "286|31|50|19|12|30|180|608")
         Check(bill, "PropertyMaster", "InWords BillDate", "Rupees One Thousand Two Hundreds Sixteen Only|" & Date.Today.ToString("dd-MM-yyyy"))
@@ -114,9 +90,9 @@ Public Class ReportTestsA
         ' the bills of the period hold the same, so there are no arrears.
         TestData.AddProperty(main, "15", "15/1", floors:=oneFloor)
         TestData.AddProperty(main, "15", "15/2", floors:={(2, 83, 12D, 0D), (3, 84, 2D, 0D)})
-        OpenReport(Of frmDemandNotice)("Prarup Yadi", "15")
-        GenerateBills("15", "2021-2022")
-        Dim summary = OpenReport(Of TotalSummary)("TotalSummary", "15")
+        TestData.OpenReport(Of frmDemandNotice)(main, "Prarup Yadi", "15")
+        TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "15", "2021-2022")
+        Dim summary = TestData.OpenReport(Of TotalSummary)(main, "TotalSummary", "15")
         Check(summary, "PropertyMaster", "FinalTaxableValue ThakbakiPropertyTax ThakbakiEducationTax ThakbakiVEducationTax ThakbakiServiceTax ThakbakiFireTax ThakbakiTreeTax ThakbakiSwachhtaTax ThakbakiTotalTax", "2742|631|69|170|30|41|27|60|1028")
         Check(summary, "PropertyMaster", "GrandPropertyTax GrandEducationTax GrandTotalTax FinalGrossTax ResiProperty CommProperty OtherProperty", "0|0|0|1028|2|1|0")
     End Sub
@@ -125,7 +101,7 @@ Public Class ReportTestsA
     Public Sub Notice120ShowsTheObjectionByItsId()
         AddObjection(TestData.AddProperty(main, "161", "161/1", floors:=oneFloor), "Objector A", "15-06-2021")
         Dim id = DB.ReturnScaler("SELECT MAX(ObjectionId) FROM Objection").ToString()
-        Dim notice = OpenReport(Of frm120Notice)("120 Notice", "161", id, "ObjectionId")
+        Dim notice = TestData.OpenReport(Of frm120Notice)(main, "120 Notice", "161", id, id, "ObjectionId")
         Check(notice, "PropertyMaster", "ObjectionId NewPropertyNumber ApplicationBy ContactNo HearingDate", id & "|161/1|Objector A|9876|15-06-2021")
     End Sub
 
@@ -133,17 +109,17 @@ Public Class ReportTestsA
     Public Sub Notice44ShowsTheHearingAndTheFinalTaxes()
         TestData.AddProperty(main, "162", "162/1", floors:=oneFloor)
         Dim id = TestData.AddProperty(main, "162", "162/2", floors:=oneFloor)
-        OpenReport(Of frmDemandNotice)("Prarup Yadi", "162")
+        TestData.OpenReport(Of frmDemandNotice)(main, "Prarup Yadi", "162")
         AddObjection(id, "Objector B", "16-06-2021")
-        Dim notice = OpenReport(Of frmRule44)("Notice-44", "162")
+        Dim notice = TestData.OpenReport(Of frmRule44)(main, "Notice-44", "162")
         Check(notice, "PropertyMaster", "NewPropertyNumber ApplicationBy HearingDate FinalTaxableValue FinalGrossTax", "162/2|Objector B|16-06-2021|1242|428")
     End Sub
 
     <Fact>
     Public Sub EmptyBoxAndWardWithoutPropertyAreTold()
-        OpenReport(Of frmReportFilter)("Calculation Sheet", "")
+        TestData.OpenReport(Of frmReportFilter)(main, "Calculation Sheet", "")
         Assert.Equal({"Fill the box to print the report"}, Ui.Messages)
-        Assert.Null(OpenReport(Of PropertyViewer)("Calculation Sheet", "139"))
+        Assert.Null(TestData.OpenReport(Of PropertyViewer)(main, "Calculation Sheet", "139"))
         Assert.Equal({"No such zone is found against the property"}, Ui.Messages)
     End Sub
 End Class

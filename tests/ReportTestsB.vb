@@ -10,24 +10,6 @@ Public Class ReportTestsB
         Ui.CloseAll()
     End Sub
 
-    ''' <summary>
-    ''' Opens Report > Reports, picks the report of ComboBox1 index and the ward, then prints by ward, or
-    ''' by number when fromNo is given; returns the report form of type T that opened.
-    ''' </summary>
-    Private Shared Function Report(Of T As Form)(ByVal main As frmMain, ByVal index As Integer, ByVal ward As String, Optional ByVal fromNo As String = Nothing, Optional ByVal toNo As String = "", Optional ByVal type As String = "PropertyId") As T
-        Ui.Run(Sub() main.ReportsToolStripMenuItem.PerformClick())
-        Dim f As frmReportFilter = Ui.OpenForm(Of frmReportFilter)()
-        f.ComboBox1.SelectedIndex = index
-        f.txtWardNo.Text = ward
-        If fromNo Is Nothing Then
-            Ui.Run(Sub() f.btnViewReportByWard.PerformClick())
-        Else
-            f.txtFormNo.Text = fromNo : f.txtForm2.Text = toNo : f.cmbReportType.SelectedItem = type
-            Ui.Run(Sub() f.btnViewReportByFormNo.PerformClick())
-        End If
-        Return Ui.OpenForm(Of T)()
-    End Function
-
     ''' <summary>The rows of the viewer's grid that shows the report's table.</summary>
     Private Shared Function Rows(ByVal report As Form, ByVal table As String) As DataGridViewRow()
         Return DirectCast(report.Controls.Find(table, True).Single(), DataGridView).Rows.Cast(Of DataGridViewRow)().ToArray()
@@ -66,16 +48,16 @@ Public Class ReportTestsB
     Public Sub AssessmentNakalByWardComputesAndStoresTheTaxes()
         Dim main = TestData.MainForm()
         Dim id = TestData.AddProperty(main, "B81", "B81/1", floors:={(2, 83, 12D, 0D)})
-        Report(Of frmAssessmentNakal)(main, 10, "")
+        TestData.OpenReport(Of frmAssessmentNakal)(main, "AssessmentNakal", "")
         Assert.Equal({"Fill the box to print the report"}, Ui.Messages)
-        Report(Of frmAssessmentNakal)(main, 10, "B8X")
+        TestData.OpenReport(Of frmAssessmentNakal)(main, "AssessmentNakal", "B8X")
         Assert.Equal({"No such zone is found against the property"}, Ui.Messages)
 
         ' 12 sq m of class A built 2001 in zone 1: 12 x 115 = 1380, less 10% = 1242, which lies
         ' between the old value 1000 and 1.5 x 1000, so it stands. On 1242: general 23% = 286,
         ' residential slab 4% = 50, 2.5% = 31, fire 1.5% = 19, tree 1% = 12, one toilet 30, and the
         ' flat residential charge 180 from 2021 on.
-        Dim r = Rows(Report(Of frmAssessmentNakal)(main, 10, "B81"), "PropertyMaster").Single()
+        Dim r = Rows(TestData.OpenReport(Of frmAssessmentNakal)(main, "AssessmentNakal", "B81"), "PropertyMaster").Single()
         Assert.Equal({1380D, 138D, 1242D, 1242D, 1500D}, Figures(r, "FloorTotalValuation", "MaintenanceExpanse", "TaxablePropertyValue", "FinalTaxableValue", "ThreeTimesRatableValue"))
         Assert.Equal({286D, 50D, 31D, 0D, 19D, 12D, 30D, 180D, 608D}, Figures(r, "FinalNetTax", "FinalEduCess", "OldPropertyTax", "FinalServiceTax", "FinalFireTax", "FinalTreeTax", "FinalGhanKachra", "GrandGhankachraTax", "FinalGrossTax"))
         Assert.Equal({"Y", "Residential", " "}, {r.Cells("Legal").Value, r.Cells("UsageType").Value, r.Cells("HearingText").Value})
@@ -92,9 +74,9 @@ Public Class ReportTestsB
         Dim a = TestData.AddProperty(main, "B82", "B82/1", floors:={(2, 83, 12D, 0D)})
         Dim b = TestData.AddProperty(main, "B82", "B82/2", owner:="Sita   Devi", floors:={(2, 83, 12D, 0D)})
         TestData.AddProperty(main, "B82", "B82/3")
-        Report(Of frmAssessmentNakal)(main, 10, "B82")
+        TestData.OpenReport(Of frmAssessmentNakal)(main, "AssessmentNakal", "B82")
 
-        Dim reg = Rows(Report(Of frmCollectionRegister)(main, 8, "B82", a.ToString(), b.ToString()), "PropertyMaster")
+        Dim reg = Rows(TestData.OpenReport(Of frmCollectionRegister)(main, "CollectionRegister", "B82", a.ToString(), b.ToString()), "PropertyMaster")
         Assert.Equal({"B82/1", "B82/2"}, reg.Select(Function(r) r.Cells("NewPropertyNumber").Value))
         Assert.Equal("Sita Devi", reg(1).Cells("OwnerName").Value)
         ' The stored taxes (see the AssessmentNakal test) and the stored gross 428 plus the flat
@@ -114,13 +96,13 @@ Public Class ReportTestsB
             End Sub)
             ids.Add(CInt(DB.ReturnScaler("SELECT SObjectionId FROM SecondObjection WHERE PropertyID = " & id)))
         Next
-        Report(Of frmSecondObjectionNotice)(main, 9, "B83", (ids(1) + 100).ToString(), "", "ObjectionId")
+        TestData.OpenReport(Of frmSecondObjectionNotice)(main, "SecondObjectioNotice", "B83", (ids(1) + 100).ToString(), "", "ObjectionId")
         Assert.Equal({"No such form number is found against the property"}, Ui.Messages)
 
-        Dim r = Rows(Report(Of frmSecondObjectionNotice)(main, 9, "B83", ids(1).ToString(), ids(1).ToString(), "ObjectionId"), "PropertyMaster").Single()
+        Dim r = Rows(TestData.OpenReport(Of frmSecondObjectionNotice)(main, "SecondObjectioNotice", "B83", ids(1).ToString(), ids(1).ToString(), "ObjectionId"), "PropertyMaster").Single()
         Assert.Equal({ids(1).ToString(), "B83/2", "Ram Lal B83/2", "02-06-2021", "12-06-2021", "11:30", "01-04-2021"},
                      {"ObjectionId", "NewPropertyNumber", "OwnerName", "ApplicationDate", "HearingDate", "HearingTime", "NoticeDate"}.Select(Function(c) r.Cells(c).Value))
-        Assert.Equal(2, Rows(Report(Of frmSecondObjectionNotice)(main, 9, "B83"), "PropertyMaster").Length)
+        Assert.Equal(2, Rows(TestData.OpenReport(Of frmSecondObjectionNotice)(main, "SecondObjectioNotice", "B83"), "PropertyMaster").Length)
     End Sub
 
     <Fact>
@@ -128,10 +110,10 @@ Public Class ReportTestsB
         Dim main = TestData.MainForm()
         Dim a = TestData.AddProperty(main, "B84", "B84/1", floors:={(2, 83, 12D, 0D)})
         TestData.AddProperty(main, "B84", "B84/2", floors:={(2, 83, 12D, 0D)})
-        Report(Of frmAssessmentNakal)(main, 10, "B84")
+        TestData.OpenReport(Of frmAssessmentNakal)(main, "AssessmentNakal", "B84")
         Dialog(Of Form1)(main, a, Function(l) l.Button2, Sub(o) o.btnAddObjection.PerformClick())
 
-        Dim reg = Rows(Report(Of frmBackPage)(main, 7, "B84"), "PropertyMaster")
+        Dim reg = Rows(TestData.OpenReport(Of frmBackPage)(main, "YadiBackPage", "B84"), "PropertyMaster")
         Assert.Equal({"B84/1", "B84/2"}, reg.Select(Function(r) r.Cells("NewPropertyNumber").Value))
         ' The objected property shows its stored taxes (see the AssessmentNakal test) under hearing.
         Assert.Equal("Hearing", reg(0).Cells("HearingText").Value)
@@ -156,7 +138,7 @@ Public Class ReportTestsB
 
         ' The figures after hearing, the arrears rounded, and their sums rounded: 100.6 + 400 = 501,
         ' 172.6 + 700 = 873.
-        Dim r = Rows(Report(Of frmDemandRegister)(main, 11, "B85", "B85/1", "B85/1", "FormNumber"), "PropertyMaster").Single()
+        Dim r = Rows(TestData.OpenReport(Of frmDemandRegister)(main, "DemandRegister", "B85", "B85/1", "B85/1", "FormNumber"), "PropertyMaster").Single()
         Assert.Equal({400D, 40D, 100D, 0D, 40D, 60D, 60D, 700D}, Figures(r, "FinalNetTax", "FinalEduCess", "FinalVEduCess", "FinalServiceTax", "FinalTreeTax", "FinalFireTax", "FinalGhanKachra", "FinalGrossTax"))
         Assert.Equal({101D, 20D, 10D, 173D}, Figures(r, "ThakbakiPropertyTax", "ThakbakiEducationTax", "ThakbakiVEducationTax", "ThakbakiTotalTax"))
         Assert.Equal({501D, 60D, 110D, 0D, 45D, 67D, 90D, 873D}, Figures(r, "GrandPropertyTax", "GrandEducationTax", "GrandVEducationTax", "GrandServiceTax", "GrandTreeTax", "GrandFireTax", "GrandSwachhtaTax", "GrandTotalTax"))
@@ -166,16 +148,13 @@ Public Class ReportTestsB
     Public Sub DemandRegisterPage2ByPropertyIdAddsTheUnpaidArrearsToTheBill()
         Dim main = TestData.MainForm()
         Dim id = TestData.AddProperty(main, "12", "B86/1", floors:={(2, 83, 12D, 0D)})
-        Report(Of frmAssessmentNakal)(main, 10, "12", "B86/1", "", "FormNumber")
-        Ui.Run(Sub() main.GenerateTaxToolStripMenuItem.PerformClick())
-        Dim gen = Ui.OpenForm(Of BillGeneration)()
-        gen.cmbPrabhagNo.SelectedItem = "12" : gen.cmbSession.SelectedItem = "2021-2022" : gen.txtPropNo.Text = "B86/1"
-        Ui.Run(Sub() gen.btnTaxGen.PerformClick())
+        TestData.OpenReport(Of frmAssessmentNakal)(main, "AssessmentNakal", "12", "B86/1", "", "FormNumber")
+        TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "12", "2021-2022", "B86/1")
         AddThakbaki(main, id, "100.6 20 10 0 5 7 30 172.6")
 
         ' The bill of 2021-2022 carries the stored taxes (see the AssessmentNakal test; the bill
         ' puts the 2.5% head under EducationCess) with the flat charge 180 in its total 608.
-        Dim r = Rows(Report(Of frmDemandRegisterBackPage)(main, 12, "12", id.ToString(), id.ToString()), "PropertyMaster").Single()
+        Dim r = Rows(TestData.OpenReport(Of frmDemandRegisterBackPage)(main, "DemandRegisterPage2", "12", id.ToString(), id.ToString()), "PropertyMaster").Single()
         Assert.Equal({286D, 31D, 50D, 12D, 19D, 30D, 608D}, Figures(r, "FinalNetTax", "FinalEduCess", "FinalVEduCess", "FinalTreeTax", "FinalFireTax", "FinalGhanKachra", "FinalGrossTax"))
         Assert.Equal({100.6D, 172.6D}, Figures(r, "ThakbakiPropertyTax", "ThakbakiTotalTax"))
         Assert.Equal({387D, 51D, 60D, 0D, 17D, 26D, 60D, 781D}, Figures(r, "GrandPropertyTax", "GrandEducationTax", "GrandVEducationTax", "GrandServiceTax", "GrandTreeTax", "GrandFireTax", "GrandSwachhtaTax", "GrandTotalTax"))

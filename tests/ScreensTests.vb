@@ -46,12 +46,8 @@ Public Class ScreensTests
             Assert.Equal(1, DB.ReturnDataTable("Select * From Settings").Rows.Count)
             ' The next report prints what was saved.
             TestData.AddProperty(main, "72", "72/1")
-            Ui.Run(Sub() main.ReportsToolStripMenuItem.PerformClick())
-            Dim filter As frmReportFilter = Ui.OpenForm(Of frmReportFilter)()
-            filter.ComboBox1.SelectedItem = "Calculation Sheet"
-            filter.txtWardNo.Text = "72"
-            Ui.Run(Sub() filter.btnViewReportByWard.PerformClick())
-            Assert.Equal("Nagar Parishad", Ui.ReportTable(Ui.OpenForm(Of PropertyViewer)().CrystalReportViewer1, "PropertyMaster").Rows(0)("CouncilName"))
+            Dim sheet As PropertyViewer = TestData.OpenReport(Of PropertyViewer)(main, "Calculation Sheet", "72")
+            Assert.Equal("Nagar Parishad", Ui.ReportTable(sheet.CrystalReportViewer1, "PropertyMaster").Rows(0)("CouncilName"))
         Finally
             DB.ExecDB("Update Settings Set CouncilName = 'Municipal Council'")
         End Try

@@ -81,4 +81,31 @@ Public Class TestData
         main.Show()
         Return main
     End Function
+    ''' <summary>Opens a generation form from its menu item and generates the bills of a ward (or one property) for a session.</summary>
+    Public Shared Sub GenerateBills(Of T As Form)(ByVal item As ToolStripMenuItem, ByVal ward As String, ByVal session As String, Optional ByVal propertyNo As String = "")
+        Ui.Run(Sub() item.PerformClick())
+        Dim f As Form = Ui.OpenForm(Of T)()
+        CType(f.Controls("cmbPrabhagNo"), ComboBox).SelectedItem = ward
+        CType(f.Controls("cmbSession"), ComboBox).SelectedItem = session
+        f.Controls("txtPropNo").Text = propertyNo
+        Ui.Run(Sub() CType(f.Controls("btnTaxGen"), Button).PerformClick())
+    End Sub
+
+    ''' <summary>
+    ''' Opens Report > Reports, picks the report and the ward, then prints by ward, or by number when
+    ''' fromNo is given; returns the report form of type T that opened.
+    ''' </summary>
+    Public Shared Function OpenReport(Of T As Form)(ByVal main As frmMain, ByVal report As String, ByVal ward As String, Optional ByVal fromNo As String = Nothing, Optional ByVal toNo As String = "", Optional ByVal type As String = "PropertyId") As T
+        Ui.Run(Sub() main.ReportsToolStripMenuItem.PerformClick())
+        Dim f As frmReportFilter = Ui.OpenForm(Of frmReportFilter)()
+        f.ComboBox1.SelectedItem = report
+        f.txtWardNo.Text = ward
+        If fromNo Is Nothing Then
+            Ui.Run(Sub() f.btnViewReportByWard.PerformClick())
+        Else
+            f.txtFormNo.Text = fromNo : f.txtForm2.Text = toNo : f.cmbReportType.SelectedItem = type
+            Ui.Run(Sub() f.btnViewReportByFormNo.PerformClick())
+        End If
+        Return Ui.OpenForm(Of T)()
+    End Function
 End Class
