@@ -67,12 +67,13 @@ Public Class frmReportFilter
         End If
 
         Dim strSql As String
-        ' The selected item text is used as the column name: ObjectionId is looked up in Objection,
-        ' the other items in Property_Master.
-        strSql = "SELECT * FROM " + If(cmbReportType.SelectedItem = "ObjectionId", "Objection", "Property_Master") + " WHERE " + cmbReportType.SelectedItem + "='" + txtFormNo.Text.Replace("'", "''") + "'"
+        ' The selected item text is used as the column name of Property_Master, but for ObjectionId,
+        ' which is looked up among the objections (the second-objection notice's in SecondObjection).
+        Dim strTable As String = "Property_Master WHERE " + cmbReportType.SelectedItem
+        If cmbReportType.SelectedItem = "ObjectionId" Then strTable = If(ComboBox1.SelectedIndex = 9, "SecondObjection WHERE SObjectionId", "Objection WHERE ObjectionId")
+        strSql = "SELECT * FROM " + strTable + "='" + txtFormNo.Text.Replace("'", "''") + "'"
         Dim dt As DataTable
-        ' The second-objection notice's ObjectionId is SecondObjection's SObjectionId.
-        dt = If(ComboBox1.SelectedIndex = 9 And cmbReportType.SelectedItem = "ObjectionId", DB.ReturnDataTable("SELECT * FROM SecondObjection WHERE SObjectionId=@Id", {New SqlClient.SqlParameter("@Id", txtFormNo.Text)}), DB.ReturnDataTable(strSql))
+        dt = DB.ReturnDataTable(strSql)
 
         If dt.Rows.Count > 0 Then
             Dim objReport As Object
