@@ -74,6 +74,7 @@ Public Class BillGeneration
                 If prop <> "" And dTable2.Rows.Count > 0 Then
                     MessageBox.Show("Bill for session " & Session & " already generated!", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Me.Close()
+                    Exit Sub
                 Else
                     PropertyId = DTable.Rows(j).Item("PropertyID").ToString
                     ZoneNo = Convert.ToDecimal(DTable.Rows(j).Item("ZoneNumber"))

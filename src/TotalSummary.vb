@@ -105,14 +105,14 @@ Public Class TotalSummary
                 Dim Tree As Decimal
                 Dim Total As Decimal
                 Dim Ptax As Decimal
-                Dim PtaxOld As Decimal
-                Dim EduCessOld As Decimal
-                Dim VEduCessOld As Decimal
-                Dim ServiceTaxOld As Decimal
-                Dim FireOld As Decimal
-                Dim TreeOld As Decimal
-                Dim SwachtaTaxOld As Decimal
-                Dim GrandTotalOld As Decimal
+                Dim PtaxOld As Decimal = 0
+                Dim EduCessOld As Decimal = 0
+                Dim VEduCessOld As Decimal = 0
+                Dim ServiceTaxOld As Decimal = 0
+                Dim FireOld As Decimal = 0
+                Dim TreeOld As Decimal = 0
+                Dim SwachtaTaxOld As Decimal = 0
+                Dim GrandTotalOld As Decimal = 0
 
                 Dim ASTable As DataTable
                 ' propId is placed in the SQL without quotes, so PropertyID must be numeric. Only

@@ -261,7 +261,7 @@ Public Class frmListProperty
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         Dim FromPath As String = "D:/.Net version/SampleProject/bin/Debug/Images/1.jpg"
         Dim url As String = System.Configuration.ConfigurationManager.AppSettings("IMAGE_STORE_URL") & "/v0/b/sample-bucket.appspot.com/o/uploads%2F2_5766_1_2_1.jpg?alt=media&token=YOUR_ACCESS_TOKEN"
-        My.Computer.Network.DownloadFile(url, FromPath)
+        My.Computer.Network.DownloadFile(url, FromPath, "", "", False, 100000, True)
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs)

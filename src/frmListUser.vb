@@ -12,8 +12,8 @@ Public Class frmListUser
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        If txtUserName.Text.Trim = "" Then
-            MessageBox.Show("Please enter the user name!", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        If txtUserName.Text.Trim = "" Or txtPassword.Text = "" Then
+            MessageBox.Show("Please enter the user name and the password!", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
         Dim sql As String = "Insert Into Login (UserName, Password, Role) Values (@UserName, @Password, @Role)"

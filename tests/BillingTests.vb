@@ -29,7 +29,7 @@ Public Class BillingTests
         Assert.Equal(2 * CDec(b.Rows(0)("TotalTax")), CDec(b.Rows(1)("TotalTax")))
 
         TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "17", "2021-2022", "1701")
-        Assert.Contains("Bill for session 2021-2022 already generated!", Ui.Messages)
+        Assert.Equal({"Bill for session 2021-2022 already generated!"}, Ui.Messages)
         Assert.Equal(2, Bills(id).Rows.Count)
     End Sub
 

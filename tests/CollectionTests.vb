@@ -9,10 +9,11 @@ Public Class CollectionTests
         Ui.CloseAll()
     End Sub
 
-    ''' <summary>A property of ward 20, its taxes worked out by Prarup Yadi and its bill for the Settings period (2021-2022) made by Generate Bill. Returns its bill.</summary>
-    Private Shared Function BilledProperty(ByVal main As frmMain, ByVal propertyNo As String) As DataRow
+    ''' <summary>A property of ward 20, its taxes worked out by Prarup Yadi and its bill for the Settings period (2021-2022) made by Generate Bill, after one of session arrearsOf when given. Returns its bill.</summary>
+    Private Shared Function BilledProperty(ByVal main As frmMain, ByVal propertyNo As String, Optional ByVal arrearsOf As String = Nothing) As DataRow
         Dim id As Integer = TestData.AddProperty(main, "20", propertyNo)
         TestData.OpenReport(Of frmDemandNotice)(main, "Prarup Yadi", "20")
+        If arrearsOf IsNot Nothing Then TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "20", arrearsOf, propertyNo)
         TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "20", "2021-2022", propertyNo)
         Return DB.ReturnDataTable("SELECT * FROM BillData WHERE BillYear = '2021-2022' AND PropertyId = " & id).Rows(0)
     End Function
@@ -97,7 +98,7 @@ Public Class CollectionTests
     <Fact>
     Public Sub ListCollectionSearchesShowsReceiptAndReportAndDeletes()
         Dim main As frmMain = TestData.MainForm()
-        Dim bill As DataRow = BilledProperty(main, "2002")
+        Dim bill As DataRow = BilledProperty(main, "2002", "2020-2021")
         Pay(main, "2002", "100")
         Pay(main, "2002", cheque:=True)
         Dim ids As Integer() = Payments(bill).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("PaymentId"))).ToArray()
@@ -129,6 +130,9 @@ Public Class CollectionTests
         Dim reported = report.Rows.Cast(Of DataRow).Where(Function(r) r("NewPropertyNumber").ToString() = "2002").ToList()
         Assert.Equal({ids(1).ToString()}, reported.Select(Function(r) r("BillId").ToString()))
         Assert.Equal(CInt(bill("TotalTax")) - 100, CInt(reported(0)("PaidAmount")))
+        ' The education cesses pair as on the bill (76 and 120 with last session's arrears): this
+        ' session's 38 and 60, the arrears' less their share of the first payment of 100.
+        Assert.Equal({"38", "60", "32", "51"}, {"FinalEduCess", "FinalVEduCess", "ThakbakiEducationTax", "ThakbakiVEducationTax"}.Select(Function(c) reported(0)(c).ToString()))
 
         Ui.Run(Sub() list.Button3.PerformClick())
         list.dgvPropertyList.CurrentCell = list.dgvPropertyList.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = ids(0)).Cells(0)

@@ -1,4 +1,3 @@
-Imports System.Diagnostics
 Imports System.IO
 
 <Collection("Database")>
@@ -18,6 +17,8 @@ Public Class DownloadImageTests
             main.Show()
             Ui.Run(Sub() main.ListPropertyToolStripMenuItem.PerformClick())
             Environment.CurrentDirectory = work
+            Ui.Run(Sub() Ui.OpenForm(Of frmListProperty)().Button6.PerformClick())
+            ' A second click downloads it again over the first file.
             Ui.Run(Sub() Ui.OpenForm(Of frmListProperty)().Button6.PerformClick())
             Assert.Equal(File.ReadAllBytes(Path.Combine(store, "v0/b/sample-bucket.appspot.com/o/uploads/2_5766_1_2_1.jpg")), File.ReadAllBytes(Path.Combine(work, "D:/.Net version/SampleProject/bin/Debug/Images/1.jpg")))
         Finally

@@ -14,7 +14,6 @@ Public Class ReportTestsA
         Ui.CloseAll()
     End Sub
 
-    ''' <summary>Picks the report in frmReportFilter; Print by ward, or by number when from is given.</summary>
     ''' <summary>Asserts the first row of a table in the report viewer; numbers without trailing zeros.</summary>
     Private Shared Sub Check(ByVal report As Form, ByVal table As String, ByVal columns As String, ByVal expected As String)
         Dim grid = CType(report.Controls.Find(table, True)(0), DataGridView)
@@ -87,14 +86,17 @@ Public Class ReportTestsA
     <Fact>
     Public Sub TotalSummarySumsTheWard()
         ' 428 (1242: 286, 50, 31, 19, 12, 30) and 600 (1500: 345, 120, 38, service 30, 22, 15, 30);
-        ' the bills of the period hold the same, so there are no arrears.
+        ' the bills of the period hold the same, so there are no arrears. 15/3, added after billing,
+        ' has no bill: its 428 stands against none, as arrears of -428.
         TestData.AddProperty(main, "15", "15/1", floors:=oneFloor)
         TestData.AddProperty(main, "15", "15/2", floors:={(2, 83, 12D, 0D), (3, 84, 2D, 0D)})
         TestData.OpenReport(Of frmDemandNotice)(main, "Prarup Yadi", "15")
         TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "15", "2021-2022")
+        TestData.AddProperty(main, "15", "15/3", floors:=oneFloor)
+        TestData.OpenReport(Of frmDemandNotice)(main, "Prarup Yadi", "15")
         Dim summary = TestData.OpenReport(Of TotalSummary)(main, "TotalSummary", "15")
-        Check(summary, "PropertyMaster", "FinalTaxableValue ThakbakiPropertyTax ThakbakiEducationTax ThakbakiVEducationTax ThakbakiServiceTax ThakbakiFireTax ThakbakiTreeTax ThakbakiSwachhtaTax ThakbakiTotalTax", "2742|631|69|170|30|41|27|60|1028")
-        Check(summary, "PropertyMaster", "GrandPropertyTax GrandEducationTax GrandTotalTax FinalGrossTax ResiProperty CommProperty OtherProperty", "0|0|0|1028|2|1|0")
+        Check(summary, "PropertyMaster", "FinalTaxableValue ThakbakiPropertyTax ThakbakiEducationTax ThakbakiVEducationTax ThakbakiServiceTax ThakbakiFireTax ThakbakiTreeTax ThakbakiSwachhtaTax ThakbakiTotalTax", "3984|917|100|220|30|60|39|90|1456")
+        Check(summary, "PropertyMaster", "GrandPropertyTax GrandEducationTax GrandTotalTax FinalGrossTax ResiProperty CommProperty OtherProperty", "-286|-31|-428|1028|3|1|0")
     End Sub
 
     <Fact>

@@ -15,12 +15,13 @@ Public Class ScreensTests
     End Sub
 
     <Fact>
-    Public Sub UsersListsAddsAndDeletesAUserAndRefusesAnEmptyName()
+    Public Sub UsersListsAddsAndDeletesAUserAndRefusesAnEmptyPassword()
         Ui.Run(Sub() main.UsersToolStripMenuItem.PerformClick())
         Dim users As frmListUser = Ui.OpenForm(Of frmListUser)()
-        Ui.Run(Sub() users.btnAdd.PerformClick())
-        Assert.Equal({"Please enter the user name!"}, Ui.Messages)
         users.txtUserName.Text = "operator7"
+        Ui.Run(Sub() users.btnAdd.PerformClick())
+        Assert.Equal({"Please enter the user name and the password!"}, Ui.Messages)
+        Assert.False(DB.RecordExists("Select * From Login Where UserName = 'operator7'"))
         users.txtPassword.Text = "pw7"
         users.cmbRole.SelectedIndex = 3
         Ui.Run(Sub() users.btnAdd.PerformClick())

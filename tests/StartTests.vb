@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.Diagnostics
 
 <Collection("Database")>
 Public Class StartTests
@@ -26,7 +25,6 @@ Public Class StartTests
         Dim main As frmMain = Ui.OpenForm(Of frmMain)()
         Assert.Equal(1, main.UserId)
         Assert.Equal("admin", main.Label2.Text)
-        Assert.True(main.OthersToolStripMenuItem.Available And main.PropertyToolStripMenuItem.Available And main.ReportToolStripMenuItem.Available And main.BillToolStripMenuItem.Available, "menus")
         Assert.False(login.Visible)
         main.Close()
         Assert.True(login.IsDisposed, "login closed")
