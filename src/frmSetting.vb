@@ -17,15 +17,9 @@ Public Class frmSetting
         End If
     End Sub
 
-    Private Function SettingParameters() As SqlParameter()
-        Return New SqlParameter() {New SqlParameter("@CouncilName", txtCouncilName.Text), New SqlParameter("@DistrictName", txtDistrictName.Text), New SqlParameter("@Session", txtSession.Text), New SqlParameter("@BillPeriod", txtBillPeriod.Text), New SqlParameter("@NoticeDate", txtNoticeDate.Text), New SqlParameter("@NoticeDate2", txtNoticeDate2.Text), New SqlParameter("@ImagePath", txtImagePath.Text)}
-    End Function
-
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Dim sql As String = "Update Settings Set CouncilName = @CouncilName, DistrictName = @DistrictName, Session = @Session, BillPeriod = @BillPeriod, NoticeDate = @NoticeDate, NoticeDate2 = @NoticeDate2, ImagePath = @ImagePath"
-        If Not DB.ExecDB(sql, SettingParameters()) Then
-            DB.ExecDB("Insert Into Settings (CouncilName, DistrictName, Session, BillPeriod, NoticeDate, NoticeDate2, ImagePath) Values (@CouncilName, @DistrictName, @Session, @BillPeriod, @NoticeDate, @NoticeDate2, @ImagePath)", SettingParameters())
-        End If
+        DB.ExecDB(sql, New SqlParameter() {New SqlParameter("@CouncilName", txtCouncilName.Text), New SqlParameter("@DistrictName", txtDistrictName.Text), New SqlParameter("@Session", txtSession.Text), New SqlParameter("@BillPeriod", txtBillPeriod.Text), New SqlParameter("@NoticeDate", txtNoticeDate.Text), New SqlParameter("@NoticeDate2", txtNoticeDate2.Text), New SqlParameter("@ImagePath", txtImagePath.Text)})
         MessageBox.Show("Settings saved successfully", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 End Class

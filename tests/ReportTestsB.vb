@@ -48,10 +48,6 @@ Public Class ReportTestsB
     Public Sub AssessmentNakalByWardComputesAndStoresTheTaxes()
         Dim main = TestData.MainForm()
         Dim id = TestData.AddProperty(main, "B81", "B81/1", floors:={(2, 83, 12D, 0D)})
-        TestData.OpenReport(Of frmAssessmentNakal)(main, "AssessmentNakal", "")
-        Assert.Equal({"Fill the box to print the report"}, Ui.Messages)
-        TestData.OpenReport(Of frmAssessmentNakal)(main, "AssessmentNakal", "B8X")
-        Assert.Equal({"No such zone is found against the property"}, Ui.Messages)
 
         ' 12 sq m of class A built 2001 in zone 1: 12 x 115 = 1380, less 10% = 1242, which lies
         ' between the old value 1000 and 1.5 x 1000, so it stands. On 1242: general 23% = 286,

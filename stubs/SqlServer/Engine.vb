@@ -2,8 +2,7 @@
 ' what SQLite takes differently from T-SQL:
 ' - N'...' literals lose their N; "--" comments are dropped; statements are split at ";" (and GO lines
 '   in the schema file);
-' - CREATE TABLE: INT IDENTITY(1,1) [PRIMARY KEY] becomes INTEGER PRIMARY KEY AUTOINCREMENT, (MAX) sizes
-'   are dropped, text columns compare as SQL Server's default collation does (case and trailing spaces
+' - CREATE TABLE: INT IDENTITY(1,1) PRIMARY KEY becomes INTEGER PRIMARY KEY AUTOINCREMENT, text columns compare as SQL Server's default collation does (case and trailing spaces
 '   ignored), datetime columns compare as dates; triggers then convert what is written to the table's
 '   typed columns as SQL Server converts it (e.g. '04-25-2026' into a datetime column is stored as
 '   '2026-04-25 00:00:00', '' into an int column as 0), or fail with SQL Server's message;
@@ -12,7 +11,7 @@
 ''' <summary>One column of a result set and the SQL Server type it is sent as.</summary>
 Public Class ResultColumn
     Public Name As String
-    ''' <summary>int, bigint, bit, float, decimal, datetime or nvarchar.</summary>
+    ''' <summary>int, decimal, datetime or nvarchar.</summary>
     Public Kind As String
     Public Scale As Integer
     ''' <summary>nvarchar(max): some value is longer than 4000 characters.</summary>
@@ -32,9 +31,7 @@ Public Module Engine
     Private ReadOnly gate As New Object
     Private ReadOnly Invariant As CultureInfo = CultureInfo.InvariantCulture
     Private ReadOnly DateFormats As String() =
-        (From d In {"M/d/yyyy", "M-d-yyyy", "M.d.yyyy", "yyyy-M-d", "yyyy/M/d", "yyyyMMdd"}
-         From t In {"", " H:m", " H:m:s", " H:m:s.FFFFFFF", " h:m tt", " h:m:s tt", " h:m:s.FFFFFFF tt"}
-         Select d & t).ToArray()
+        {"M-d-yyyy", "yyyy-M-d", "yyyy-M-d H:m:s", "yyyy-M-d H:m:s.FFFFFFF"}
 
     Public Sub Open(dbFile As String, schemaFile As String)
         SqliteFunction.RegisterFunction(GetType(ConvertFunction))
@@ -115,33 +112,23 @@ Public Module Engine
     ''' </summary>
     Private Sub SetClientValues(column As ResultColumn, rows As List(Of Object()), i As Integer)
         If column.Kind = "" Then
-            Dim anyText, anyReal, anyLong, anyFloat As Boolean
+            Dim anyText, anyReal As Boolean
             For Each row In rows
                 Dim v = row(i)
                 If TypeOf v Is Double Then
                     anyReal = True
-                    If Math.Abs(v) < 10000000000000.0 Then
-                        column.Scale = Math.Max(column.Scale, (Decimal.GetBits(CDec(v))(3) >> 16) And 255)
-                    Else
-                        anyFloat = True
-                    End If
-                ElseIf TypeOf v Is Long Then
-                    anyLong = anyLong OrElse v > Integer.MaxValue OrElse v < Integer.MinValue
-                ElseIf v IsNot DBNull.Value Then
+                    column.Scale = Math.Max(column.Scale, (Decimal.GetBits(CDec(v))(3) >> 16) And 255)
+                ElseIf v IsNot DBNull.Value AndAlso Not TypeOf v Is Long Then
                     anyText = True
                 End If
             Next
-            anyFloat = anyFloat OrElse column.Scale > 10
-            column.Kind = If(anyText, "nvarchar", If(anyFloat, "float", If(anyReal, "decimal", If(anyLong, "bigint", "int"))))
+            column.Kind = If(anyText, "nvarchar", If(anyReal, "decimal", "int"))
         End If
         For Each row In rows
             Dim v = row(i)
             If v Is DBNull.Value Then Continue For
             Select Case column.Kind
                 Case "int" : v = Convert.ToInt32(v, Invariant)
-                Case "bigint" : v = Convert.ToInt64(v, Invariant)
-                Case "bit" : v = If(TypeOf v Is Boolean, v, Convert.ToInt64(v, Invariant) <> 0)
-                Case "float" : v = Convert.ToDouble(v, Invariant)
                 Case "decimal" : v = Math.Round(Convert.ToDecimal(v, Invariant), column.Scale, MidpointRounding.AwayFromZero)
                 Case "datetime" : v = If(TypeOf v Is DateTime, v, ParseDate(Convert.ToString(v, Invariant)))
                 Case Else
@@ -156,21 +143,14 @@ Public Module Engine
     Public Function KindOf(declared As String, ByRef scale As Integer) As String
         Dim t As String = declared.ToLowerInvariant()
         scale = 0
-        If t.Contains("money") Then
-            scale = 4
-            Return "decimal"
-        End If
-        If t.Contains("dec") OrElse t.Contains("numeric") Then
+        If t.Contains("dec") Then
             Dim m As Match = Regex.Match(t, ",\s*(\d+)")
             If m.Success Then scale = CInt(m.Groups(1).Value)
             Return "decimal"
         End If
-        If t.Contains("bigint") Then Return "bigint"
         If t.Contains("int") Then Return "int"
-        If t = "bit" Then Return "bit"
-        If t.Contains("float") OrElse t.Contains("real") OrElse t.Contains("double") Then Return "float"
         If t.Contains("date") Then Return "datetime"
-        If t.Contains("char") OrElse t.Contains("text") Then Return "nvarchar"
+        If t.Contains("char") Then Return "nvarchar"
         Return ""
     End Function
 
@@ -215,15 +195,14 @@ Public Module Engine
     End Function
 
     Private Function CreateTable(sql As String) As String
-        sql = Regex.Replace(sql, "\b(BIG)?INT\s+(NOT\s+NULL\s+)?IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)(\s+NOT\s+NULL)?(\s+PRIMARY\s+KEY)?",
-                            "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
+        sql = Regex.Replace(sql, "\bINT\s+IDENTITY\s*\(1,1\)\s+PRIMARY\s+KEY", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
         ' Each column definition: its name, then its type with an optional size.
-        Return Regex.Replace(sql, "([(,]\s*)(\[[^\]]+\]|\w+)(\s+)(\w+)(\s*\(\s*(\d+|MAX)(\s*,\s*\d+)?\s*\))?",
+        Return Regex.Replace(sql, "([(,]\s*)(\[[^\]]+\]|\w+)(\s+)(\w+)(\s*\(\s*\d+(\s*,\s*\d+)?\s*\))?",
             Function(m As Match)
                 Dim type As String = m.Groups(4).Value.ToLowerInvariant()
-                Dim size As String = If(m.Groups(6).Value.ToUpperInvariant() = "MAX", "", m.Groups(5).Value)
+                Dim size As String = m.Groups(5).Value
                 Dim collate As String = ""
-                If type.Contains("char") OrElse type.Contains("text") Then collate = " COLLATE TSQL_TEXT"
+                If type.Contains("char") Then collate = " COLLATE TSQL_TEXT"
                 If type.Contains("date") Then collate = " COLLATE TSQL_DATE"
                 Return m.Groups(1).Value & m.Groups(2).Value & m.Groups(3).Value & m.Groups(4).Value & size & collate
             End Function, RegexOptions.IgnoreCase)
@@ -262,24 +241,16 @@ Public Module Engine
             Case "datetime"
                 If s Is Nothing Then Return value
                 Return DateText(If(s = "", New DateTime(1900, 1, 1), ParseDate(s)))
-            Case "int", "bigint", "bit"
+            Case "int"
                 Dim n As Long
                 If s Is Nothing Then
                     n = CLng(Math.Truncate(Convert.ToDecimal(value)))
                 ElseIf s = "" Then
                     n = 0
-                ElseIf kind = "bit" AndAlso (s.ToLowerInvariant() = "true" OrElse s.ToLowerInvariant() = "false") Then
-                    n = If(s.ToLowerInvariant() = "true", 1, 0)
                 ElseIf Not Long.TryParse(s, NumberStyles.AllowLeadingSign, Invariant, n) Then
-                    Throw New Exception("Conversion failed when converting the varchar value '" & s & "' to data type " & kind & ".")
+                    Throw New Exception("Conversion failed when converting the varchar value '" & s & "' to data type int.")
                 End If
-                Return If(kind = "bit", If(n <> 0, 1L, 0L), n)
-            Case "float"
-                If s Is Nothing Then Return value
-                If s = "" Then Return 0.0
-                Dim d As Double
-                If Not Double.TryParse(s, NumberStyles.Float, Invariant, d) Then Throw New Exception("Error converting data type varchar to float.")
-                Return d
+                Return n
             Case "decimal"
                 If TypeOf value Is Long Then Return value
                 Dim d As Decimal
@@ -343,7 +314,7 @@ Public Class TextCollation
     End Function
 End Class
 
-''' <summary>Datetime column values compared with date texts in any form SQL Server reads, as dates.</summary>
+''' <summary>Datetime column values compared with date texts in the forms the program writes, as dates.</summary>
 <SqliteFunction(Name:="TSQL_DATE", FuncType:=FunctionType.Collation)>
 Public Class DateCollation
     Inherits SqliteFunction

@@ -152,24 +152,18 @@ Public Class TdsSession
     Private Function ReadValue(r As BinaryReader) As Object
         Dim type As Byte = r.ReadByte()
         Select Case type
-            Case &H26, &H68, &H6D, &H6E, &H6F                  ' INTN, BITN, FLTN, MONEYN, DATETIMN
+            Case &H26, &H6D, &H6F                              ' INTN, FLTN (Val's Double), DATETIMN
                 r.ReadByte()
                 Dim n As Byte = r.ReadByte()
                 If n = 0 Then Return DBNull.Value
                 Select Case type
-                    Case &H26 : Return If(n = 1, CLng(r.ReadByte()), If(n = 2, CLng(r.ReadInt16()), If(n = 4, CLng(r.ReadInt32()), r.ReadInt64())))
-                    Case &H68 : Return CLng(r.ReadByte())
-                    Case &H6D : Return If(n = 4, CDbl(r.ReadSingle()), r.ReadDouble())
-                    Case &H6E
-                        If n = 4 Then Return r.ReadInt32() / 10000.0
-                        Dim high As Long = r.ReadInt32()
-                        Return ((high << 32) Or r.ReadUInt32()) / 10000.0
+                    Case &H26 : Return If(n = 4, CLng(r.ReadInt32()), r.ReadInt64())
+                    Case &H6D : Return r.ReadDouble()
                     Case Else
-                        If n = 4 Then Return Engine.DateText(SqlDateZero.AddDays(r.ReadUInt16()).AddMinutes(r.ReadUInt16()))
                         Dim days As Integer = r.ReadInt32()
                         Return Engine.DateText(SqlDateZero.AddDays(days).AddMilliseconds(Math.Round(r.ReadUInt32() / 0.3)))
                 End Select
-            Case &H6A, &H6C                                    ' DECIMALN, NUMERICN
+            Case &H6A                                          ' DECIMALN
                 r.ReadByte()
                 Dim precision As Byte = r.ReadByte(), scale As Byte = r.ReadByte()
                 Dim n As Byte = r.ReadByte()
@@ -180,9 +174,8 @@ Public Class TdsSession
                     parts(i) = r.ReadInt32()
                 Next
                 Return CDbl(New SqlDecimal(precision, scale, positive, parts).Value)
-            Case &HE7, &HEF, &HA7, &HAF, &H63, &H23            ' NVARCHAR, NCHAR, VARCHAR, CHAR, NTEXT, TEXT
-                Dim isLong As Boolean = type = &H63 OrElse type = &H23
-                Dim max As Integer = If(isLong, r.ReadInt32(), r.ReadUInt16())
+            Case &HE7                                          ' NVARCHAR
+                Dim max As Integer = r.ReadUInt16()
                 r.ReadBytes(5)
                 Dim data As Byte() = Nothing
                 If max = &HFFFF Then
@@ -197,11 +190,11 @@ Public Class TdsSession
                         data = chunks.ToArray()
                     End If
                 Else
-                    Dim n As Integer = If(isLong, r.ReadInt32(), r.ReadUInt16())
-                    If n <> -1 AndAlso n <> &HFFFF Then data = r.ReadBytes(n)
+                    Dim n As Integer = r.ReadUInt16()
+                    If n <> &HFFFF Then data = r.ReadBytes(n)
                 End If
                 If data Is Nothing Then Return DBNull.Value
-                Return If(type = &HE7 OrElse type = &HEF OrElse type = &H63, Encoding.Unicode, Encoding.GetEncoding(1252)).GetString(data)
+                Return Encoding.Unicode.GetString(data)
         End Select
         Throw New Exception("Parameter type 0x" & type.ToString("X2") & " is not supported.")
     End Function
@@ -257,9 +250,6 @@ Public Class TdsSession
     Private Sub WriteTypeInfo(w As BinaryWriter, column As ResultColumn)
         Select Case column.Kind
             Case "int" : w.Write(New Byte() {&H26, 4})
-            Case "bigint" : w.Write(New Byte() {&H26, 8})
-            Case "bit" : w.Write(New Byte() {&H68, 1})
-            Case "float" : w.Write(New Byte() {&H6D, 8})
             Case "decimal" : w.Write(New Byte() {&H6A, 17, 38, CByte(column.Scale)})
             Case "datetime" : w.Write(New Byte() {&H6F, 8})
             Case Else
@@ -297,15 +287,6 @@ Public Class TdsSession
             Case "int"
                 w.Write(CByte(4))
                 w.Write(CInt(v))
-            Case "bigint"
-                w.Write(CByte(8))
-                w.Write(CLng(v))
-            Case "bit"
-                w.Write(CByte(1))
-                w.Write(CByte(If(CBool(v), 1, 0)))
-            Case "float"
-                w.Write(CByte(8))
-                w.Write(CDbl(v))
             Case "decimal"
                 Dim d As SqlDecimal = SqlDecimal.ConvertToPrecScale(New SqlDecimal(CDec(v)), 38, column.Scale)
                 w.Write(CByte(17))
