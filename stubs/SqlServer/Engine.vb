@@ -2,10 +2,11 @@
 ' what SQLite takes differently from T-SQL:
 ' - N'...' literals lose their N; "--" comments are dropped; statements are split at ";" (and GO lines
 '   in the schema file);
-' - CREATE TABLE: INT IDENTITY(1,1) PRIMARY KEY becomes INTEGER PRIMARY KEY AUTOINCREMENT, text columns compare as SQL Server's default collation does (case and trailing spaces
-'   ignored), datetime columns compare as dates; triggers then convert what is written to the table's
-'   typed columns as SQL Server converts it (e.g. '04-25-2026' into a datetime column is stored as
-'   '2026-04-25 00:00:00', '' into an int column as 0), or fail with SQL Server's message;
+' - CREATE TABLE: INT IDENTITY(1,1) PRIMARY KEY becomes INTEGER PRIMARY KEY AUTOINCREMENT, text columns
+'   compare as SQL Server's default collation does (case and trailing spaces ignored), datetime columns
+'   compare as dates; triggers then convert what is written to the table's typed columns as SQL Server
+'   converts it (e.g. '04-25-2026' into a datetime column is stored as '2026-04-25 00:00:00', '' into an
+'   int column as 0), or fail with SQL Server's message;
 ' - result columns take SQL Server types from the declared column types, or from the values.
 
 ''' <summary>One column of a result set and the SQL Server type it is sent as.</summary>
