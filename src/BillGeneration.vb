@@ -89,7 +89,7 @@ Public Class BillGeneration
                     'Check afterobjection by PropertyId
                     strSql1 = "Select * From afterobjection Where PropertyId =" & PropertyId
                     dTable1 = DB.ReturnDataTable(strSql1)
-                    Dim TotRV, TotTax, TotESess, TotVEducation, TotServiceTax, TotFireTax, TotTreeTax, TotSwachta As Integer
+                    Dim TotRV, TotTax, TotESess, TotVEducation, TotServiceTax, TotFireTax, TotTreeTax, TotSwachta As Decimal
                     Dim TotGross As Decimal
                     Dim FinalRV, FinalTax1, FinalESess, FinalVEducation, FinalServiceTax, FinalFireTax, FinalTreeTax, FinalSwachta, FinalGross As Decimal
                     TotRV = 0
@@ -125,8 +125,8 @@ Public Class BillGeneration
                     Else
                         FinalRV = DTable.Rows(j).Item("FinalTaxableValue")
                         FinalTax1 = DTable.Rows(j).Item("FinalPropertyTax")
-                        FinalESess = DTable.Rows(j).Item("FinalVEducationCess")
-                        FinalVEducation = DTable.Rows(j).Item("FinalEducationCess")
+                        FinalESess = DTable.Rows(j).Item("FinalEducationCess")
+                        FinalVEducation = DTable.Rows(j).Item("FinalVEducationCess")
                         FinalServiceTax = DTable.Rows(j).Item("FinalServiceTax")
                         FinalTreeTax = DTable.Rows(j).Item("FinalTreeTax")
                         FinalFireTax = DTable.Rows(j).Item("FinalFireTax")
