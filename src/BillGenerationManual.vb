@@ -147,8 +147,8 @@ Public Class BillGenerationManual
                     ' run.
                     RateableValue = AllData.Rows(p)("FinalTaxableValue")
                     PropertyTax = AllData.Rows(p)("FinalPropertyTax")
-                    EducationCess = AllData.Rows(p)("FinalVEducationCess")
-                    VEducationCess = AllData.Rows(p)("FinalEducationCess")
+                    EducationCess = AllData.Rows(p)("FinalEducationCess")
+                    VEducationCess = AllData.Rows(p)("FinalVEducationCess")
                     ServiceTax = AllData.Rows(p)("FinalServiceTax")
                     TreeTax = AllData.Rows(p)("FinalTreeTax")
                     FireTax = AllData.Rows(p)("FinalFireTax")
