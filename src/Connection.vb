@@ -26,8 +26,8 @@ Public Class Connection
                 SqlCon.Open()
                 openConnection = True
             Catch exc As Exception
-                MsgBox("Could not connect to the selected Academic Session database" & vbNewLine & "Please check Database and Session settings", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Application.ProductName)
-                Application.Exit()
+                MsgBox("Could not connect to the selected Academic Session database" & vbNewLine & "Please check Database and Session settings", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, Application.ProductName)
+                Environment.Exit(1)
             End Try
         Else
             openConnection = False
