@@ -23,7 +23,7 @@ Public Class Form1
             ' In edit mode PropertyID holds the objection's id. The N prefix keeps Marathi text as
             ' Unicode in the query.
             query = "Update Objection Set ApplicationDate = N'" & Utility.SQLEscape(txtApplicationDate.Text) & "', ApplicationBy = N'" & Utility.SQLEscape(txtApplicationBy.Text) &
-                    "',ApplicantContactNo = N'" & Utility.SQLEscape(txtContactNo.Text) & "', ObjectionReason = N'" & Utility.SQLEscape(CType(cmbObjectionReason.SelectedItem, String)) &
+                    "',ApplicantContactNo = N'" & Utility.SQLEscape(txtContactNo.Text) & "', ObjectionReason = N'" & Utility.SQLEscape(cmbObjectionReason.Text) &
                     "', Remark = N'" & Utility.SQLEscape(txtRemark.Text) & "', HearingDate = N'" & Utility.SQLEscape(txtHearingDate.Text) & "', HearingTime = N'" & Utility.SQLEscape(txtHearingTime.Text) & "' Where ObjectionId =" & PropertyID
             DB.ExecDB(query)
 
@@ -33,7 +33,7 @@ Public Class Form1
             ' When adding, PropertyID is the property the new objection belongs to.
             query = "INSERT INTO Objection(PropertyID,ApplicationDate,ApplicationBy,ApplicantContactNo,ObjectionReason,Remark,HearingDate,HearingTime) VALUES(" & "" & PropertyID &
                                                                  ",N'" & Utility.SQLEscape(txtApplicationDate.Text) &
-                                                                 "',N'" & Utility.SQLEscape(txtApplicationBy.Text) & "',N'" & Utility.SQLEscape(txtContactNo.Text) & "',N'" & Utility.SQLEscape(CType(cmbObjectionReason.SelectedItem, String)) &
+                                                                 "',N'" & Utility.SQLEscape(txtApplicationBy.Text) & "',N'" & Utility.SQLEscape(txtContactNo.Text) & "',N'" & Utility.SQLEscape(cmbObjectionReason.Text) &
                                                                  "',N'" & Utility.SQLEscape(txtRemark.Text) & "',N'" & Utility.SQLEscape(txtHearingDate.Text) & "',N'" & Utility.SQLEscape(txtHearingTime.Text) & "')"
 
             DB.ExecDB(query)
@@ -57,14 +57,14 @@ Public Class Form1
                 txtApplicationDate.Text = dt.Rows(0)("ApplicationDate").ToString()
                 txtApplicationBy.Text = dt.Rows(0)("ApplicationBy").ToString()
                 txtContactNo.Text = dt.Rows(0)("ApplicantContactNo").ToString()
-                cmbObjectionReason.SelectedItem = dt.Rows(0)("ObjectionReason").ToString()
+                cmbObjectionReason.Text = dt.Rows(0)("ObjectionReason").ToString()
                 txtRemark.Text = dt.Rows(0)("Remark").ToString()
                 txtHearingDate.Text = dt.Rows(0)("HearingDate").ToString()
                 txtHearingTime.Text = dt.Rows(0)("HearingTime").ToString()
                 btnAddObjection.Text = "Update"
             End If
         Else
-            ' Selecting the first reason ensures the insert never reads an empty SelectedItem.
+            ' Selecting the first reason ensures the insert starts with a reason already filled in.
             cmbObjectionReason.SelectedIndex = 0
         End If
     End Sub
