@@ -12,6 +12,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
             _dataSource = dataSet
         End Sub
 
+        ' Unloads the report: the viewer shows no data from it after this.
+        Public Sub Close()
+            _dataSource = Nothing
+        End Sub
+
         ' The data set last given, or Nothing; read by the viewer.
         Friend ReadOnly Property DataSource() As DataSet
             Get
