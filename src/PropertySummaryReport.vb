@@ -105,6 +105,8 @@ Public Class PropertySummaryReport
                 WString = "-"
                 NewWardP = "-"
                 NewWardN = "-"
+                FinalET = 0
+                FinalST = 0
 
                 Dim propertyID As String = dataTableMaster.Rows(curRowMaster).Item("PropertyID").ToString()
                 Dim ZoneNo As Decimal = Convert.ToDecimal(dataTableMaster.Rows(curRowMaster).Item("ZoneNumber"))
@@ -586,7 +588,7 @@ Public Class PropertySummaryReport
                                     End If
                                 Else
                                     ' Six floors is the largest count handled. Larger properties
-                                    ' keep earlier values for cess and service tax.
+                                    ' get no cess or service tax.
                                     If dataTableFloor.Rows.Count <= 6 And dataTableFloor.Rows.Count > 5 Then
 
                                         Strtorar = UsageArray(0)
@@ -710,12 +712,12 @@ Public Class PropertySummaryReport
                 objRow("GrossTax") = GrossTax
                 objRow("TotalAreaSqMt") = TtlCarpetArea
                 objRow("FloorTotalValuation") = TtlPropertyValue
-                objRow("NonRentedFloorsValuation") = TtlPropertyValue
+                objRow("NonRentedFloorsValuation") = TtlRentBudget
                 objRow("TotalDepriciation") = TtlDepriciation
                 objRow("OldCarpetArea") = oldCarpetArea
                 objRow("TotalRent") = TtlRent
                 objRow("ThreeTimesRatableValue") = 1.5 * Ratable
-                objRow("FinalMalNisaran") = TtlExtensionRatableValue
+                objRow("FinalMalNisaran") = FinalMalNisaran
                 objRow("TotalAreaSqFt") = TtlBuiltArea
                 objRow("FinalTaxableValue") = FinalTaxableValue
                 ' Net tax is 23 percent of the final taxable value, so 2000 gives 460. This is
@@ -728,10 +730,10 @@ Public Class PropertySummaryReport
                 objRow("FinalFireTax") = FinalFT
                 ' This is a flat 30 per toilet, independent of the taxable value.
                 objRow("FinalGhanKachra") = NoOfToilets * 30
-                ' The gross is the 23 percent net tax plus cess, the 2.5 percent charge, fire tax,
-                ' tree tax and 30 per toilet. FinalST is not part of the sum. Example: 2000, all
-                ' class A, 3 toilets gives 460 + 80 + 50 + 30 + 20 + 90 = 730.
-                objRow("FinalGrossTax") = (Math.Round(FinalTaxableValue * 0.23, 0)) + FinalET + FinalGhanKachra + FinalFT + FinalTT + (NoOfToilets * 30)
+                ' The gross is the 23 percent net tax plus cess, service tax, the 2.5 percent charge,
+                ' fire tax, tree tax and 30 per toilet. Example: 2000, all
+                ' class A, 3 toilets gives 460 + 80 + 0 + 50 + 30 + 20 + 90 = 730.
+                objRow("FinalGrossTax") = (Math.Round(FinalTaxableValue * 0.23, 0)) + FinalET + FinalST + FinalGhanKachra + FinalFT + FinalTT + (NoOfToilets * 30)
                 objRow("OldTaxableValue") = Ratable
                 ' Each joined column has one line per floor, in the order Property_Floor returned
                 ' the floors. OpenPlot floors leave a Nothing entry in ConstructionYears, which
