@@ -219,6 +219,7 @@ Public Class PropertySummaryReportAfterHearing
                 ValuationRateSqMt = 0
                 TotalAreaSqMt = 0
                 TotalAreaSqFt = 0
+                floortype = ""
                 ' These arrays are sized to the floor count. With no floors they are empty, and
                 ' the joined columns come out empty.
                 ReDim ConstructionYear1(tblFloor.Rows.Count - 1)
@@ -305,11 +306,9 @@ Public Class PropertySummaryReportAfterHearing
 
                         ConstructionYear1(count) = CType(floorRow("ConstructionType"), FloorListViewItem.EConstructionType).ToString()
                         Usage1(count) = CType(floorRow("UsageType"), FloorListViewItem.EUsageType).ToString()
-                        ' Usage1(0) is read before the first floor's label is translated. So
-                        ' floortype holds the English usage name for a one-floor property, but the
-                        ' Marathi label once a second floor has run. The tests on FOldTrate accept
-                        ' both "निवासी" and "Residential".
-                        floortype = Usage1(0)
+                        ' Usage1(0) is read after the first floor's label is translated, so
+                        ' floortype holds the Marathi label whatever the floor count. The tests
+                        ' on FOldTrate accept both "निवासी" and "Residential".
                         ' Residential, PumpHouse and Temple share the residential label,
                         ' Industrial gets its own, and every other usage gets the non-residential
                         ' one.
@@ -320,6 +319,7 @@ Public Class PropertySummaryReportAfterHearing
                         Else
                             Usage1(count) = "बि. निवासी"
                         End If
+                        floortype = Usage1(0)
                         ' floortype1 holds each floor's construction year, and ConstructionYear1
                         ' holds its construction-type name. They fill the ConstructionYears and
                         ' ConstructionType columns respectively.
@@ -409,7 +409,7 @@ Public Class PropertySummaryReportAfterHearing
                 oRow("OldWardNo") = newpropertyno
                 oRow("NewPropertyNumber") = Value
                 ' An old property number of 0 is shown as "New".
-                If Value1 = 0 Then
+                If IsNumeric(Value1) AndAlso Value1 = 0 Then
                     oRow("OldPropertyNumber") = "New"
                 Else
                     oRow("OldPropertyNumber") = Value1
@@ -465,7 +465,7 @@ Public Class PropertySummaryReportAfterHearing
 
                 oRow("FloorTotalValuation") = PropertyValue
 
-                oRow("NonRentedFloorsValuation") = PropertyValue
+                oRow("NonRentedFloorsValuation") = NonRentedFloorsValuation
                 oRow("TotalDepriciation") = Depriciation
 
                 oRow("OldCarpetArea") = Taxable
@@ -576,7 +576,7 @@ Public Class PropertySummaryReportAfterHearing
                 ' what an earlier run stored. A positive value fills them from the same formulas
                 ' as the final figures. A value of 0 turns every hearing column into a single
                 ' space, so the report shows blanks.
-                If newrateablevalue > 0 Then
+                If Val(newrateablevalue) > 0 Then
 
 
                     OldPTH = Math.Round(FinalTaxablePropertyValue * 0.28, 0)
@@ -594,7 +594,7 @@ Public Class PropertySummaryReportAfterHearing
                         OldECH = Math.Round(FinalTaxablePropertyValue * 0.12, 0)
                     End If
                     OldGTH = Convert.ToDecimal(OldPTH) + Convert.ToDecimal(OldFTH) + Convert.ToDecimal(OldTTH) + Convert.ToDecimal(OldMNH) + Convert.ToDecimal(OldSTH) + Convert.ToDecimal(OldGKH) + Convert.ToDecimal(OldECH)
-                ElseIf newrateablevalue = 0 Then
+                ElseIf Val(newrateablevalue) = 0 Then
                     OldPTH = " "
                     OldFTH = " "
                     OldTTH = " "
