@@ -24,8 +24,8 @@ Public Class PropertyViewer
     Public ReportType As String
 
     Private Sub PropertyViewer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Any exception in this method ends the load with no report source set and no message to
-        ' the user.
+        ' Any exception in this method ends the load with no report source set and shows its
+        ' message to the user.
         Try
             Dim rptCalculation As New rptCalculationsheet
             Dim dtPropertyMaster As New ReportData.PropertyMasterDataTable
@@ -1091,12 +1091,12 @@ Public Class PropertyViewer
                 Dim intFinalGhanKachra As Integer
                 ' Rebates are whole percentages taken off each tax, with Math.Round rounding the
                 ' rebate to even. For example, 920 with 25% leaves 690, and 925 with 50% rebates
-                ' 462 and leaves 463. FinalEduCess applies RebVEducationCess to the cess.
-                ' FinalVEduCess applies RebEducationCess to the 2.5% intJalKar amount. Fire and
+                ' 462 and leaves 463. FinalEduCess applies RebEducationCess to the cess.
+                ' FinalVEduCess applies RebVEducationCess to the 2.5% intJalKar amount. Fire and
                 ' tree tax get no rebate.
                 intFinalNettTax = CInt(dblPropertyTax - Math.Round((dblPropertyTax * intRebatePropertyTax) / 100))
-                intFinalEduCess = CInt(dblEducationCess - Math.Round((dblEducationCess * intRebateVEducationCess) / 100))
-                intFinalVEduCess = CInt(intJalKar - Math.Round((intJalKar * intRebateEducationCess) / 100))
+                intFinalEduCess = CInt(dblEducationCess - Math.Round((dblEducationCess * intRebateEducationCess) / 100))
+                intFinalVEduCess = CInt(intJalKar - Math.Round((intJalKar * intRebateVEducationCess) / 100))
                 intFinalServiceTax = CInt(dblServiceTax - Math.Round((dblServiceTax * intRebateServiceTax) / 100))
                 intFinalGhanKachra = CInt(dblSwachtaTax - Math.Round((dblSwachtaTax * intRebateSwachtaTax) / 100))
                 strOwnerName = StripSpaces(strOwnerName)
@@ -1248,7 +1248,7 @@ Public Class PropertyViewer
                 Me.CrystalReportViewer1.ReportSource = rptCalculation
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
