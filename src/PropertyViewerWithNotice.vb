@@ -354,8 +354,10 @@ Public Class PropertyViewerWithNotice
                     PropertyTax1 = Math.Round(TaxableRent - (TaxableRent * 0.1), 0)
                 End If
                 ''For Rebecca
-                Dim PropertyTaxRebecca As String
-                Dim ServiceTaxRebecca As String
+                Dim PropertyTaxRebecca As String = " "
+                Dim ServiceTaxRebecca As String = " "
+                EducationCess1 = 0
+                ServiceTax1 = 0
 
                 ' Education cess and service tax slabs are applied only to properties with one to
                 ' six floors; other floor counts take no branch here. Each branch below sorts
@@ -1560,7 +1562,7 @@ Public Class PropertyViewerWithNotice
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
