@@ -175,7 +175,7 @@ Public Class frm120Notice
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
