@@ -127,11 +127,16 @@ Public Class frmAddFloor
             Dim SQL As String
             SQL = "Select * From Property_Floor Where FloorId = " & PropertyID
             dt = DB.ReturnDataTable(SQL)
+            FillFlore()
+            FillConstructionType()
+            FillUsage()
+            FillOccupantType()
+            FillAdditionalInfo()
             ' This assumes the query returned a row. An empty result throws here.
-            cmbFloorNo.ValueMember = dt.Rows(0).Item("FloorNumber").ToString
-            cmbFloorOccupantType.SelectedValue = dt.Rows(0).Item("OccupantTypes").ToString
-            cmbConstructionType.SelectedItem = dt.Rows(0).Item("ConstructionType").ToString
-            cmbFloorUsage.SelectedItem = dt.Rows(0).Item("UsageType").ToString
+            cmbFloorNo.SelectedValue = CInt(dt.Rows(0).Item("FloorNumber"))
+            cmbFloorOccupantType.SelectedValue = CInt(dt.Rows(0).Item("OccupantTypes"))
+            cmbConstructionType.SelectedValue = CInt(dt.Rows(0).Item("ConstructionType"))
+            cmbFloorUsage.SelectedValue = CInt(dt.Rows(0).Item("UsageType"))
             txtConstructionYear.Text = dt.Rows(0).Item("ConstructionYear").ToString
             txtOuterArea.Text = dt.Rows(0).Item("OuterArea").ToString
             txtRentAmount.Text = dt.Rows(0).Item("RentAmount").ToString
@@ -147,12 +152,16 @@ Public Class frmAddFloor
 
     Private Sub btnAddFloor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddFloor.Click
         Dim SQL As String
-        SQL = "INSERT INTO Property_Floor(PropertyID,FloorNumber,ConstructionYear,ConstructionType,UsageType,OccupantTypes,RentAmount,OuterArea,Wadhiv) VALUES("
         ' Val takes the leading number and gives 0 for non-numeric text ("12.5 sq" gives 12.5).
         ' Invariant formatting keeps "." as the decimal mark under any Windows locale, so the SQL
         ' number literal stays valid. Usage and occupant values are integers and go in unquoted.
         ' Wadhiv is stored as its caption, "Normal" or "Wadhiv".
-        SQL = SQL & "" & PropertyID & ",'" & Utility.SQLEscape(cmbFloorNo.SelectedValue) & "','" & Utility.SQLEscape(txtConstructionYear.Text) & "','" & Utility.SQLEscape(cmbConstructionType.SelectedValue) & "'," & cmbFloorUsage.SelectedValue & "," & cmbFloorOccupantType.SelectedValue & "," & Val(txtRentAmount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Val(txtOuterArea.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & Utility.SQLEscape(cmbWadhiv.SelectedItem) & "')"
+        If (Me.Text = "Edit Floor Details") Then
+            SQL = "UPDATE Property_Floor SET FloorNumber='" & Utility.SQLEscape(cmbFloorNo.SelectedValue) & "',ConstructionYear='" & Utility.SQLEscape(txtConstructionYear.Text) & "',ConstructionType='" & Utility.SQLEscape(cmbConstructionType.SelectedValue) & "',UsageType=" & cmbFloorUsage.SelectedValue & ",OccupantTypes=" & cmbFloorOccupantType.SelectedValue & ",RentAmount=" & Val(txtRentAmount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",OuterArea=" & Val(txtOuterArea.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",Wadhiv='" & Utility.SQLEscape(cmbWadhiv.SelectedItem) & "' WHERE FloorId = " & PropertyID
+        Else
+            SQL = "INSERT INTO Property_Floor(PropertyID,FloorNumber,ConstructionYear,ConstructionType,UsageType,OccupantTypes,RentAmount,OuterArea,Wadhiv) VALUES("
+            SQL = SQL & "" & PropertyID & ",'" & Utility.SQLEscape(cmbFloorNo.SelectedValue) & "','" & Utility.SQLEscape(txtConstructionYear.Text) & "','" & Utility.SQLEscape(cmbConstructionType.SelectedValue) & "'," & cmbFloorUsage.SelectedValue & "," & cmbFloorOccupantType.SelectedValue & "," & Val(txtRentAmount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Val(txtOuterArea.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & Utility.SQLEscape(cmbWadhiv.SelectedItem) & "')"
+        End If
         DB.ExecDB(SQL)
         MessageBox.Show("All the property and floor information saved successfully", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Me.Close()
