@@ -76,20 +76,28 @@ Public Class frmAddThakbaki
     ''' </summary>
     Private Sub txtFireTax_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFireTax.LostFocus
         ' sum up all taxes.
-        Dim PropertyTax As Decimal = txtPropertyTax.Text
-        Dim VEduCess As Decimal = txtVEduCess.Text
-        Dim ServiceTax As Decimal = txtServiceTax.Text
-        Dim EduCess As Decimal = txtEduCess.Text
-        Dim TreeTax As Decimal = txtTreeTax.Text
-        Dim FireTax As Decimal = txtFireTax.Text
-        Dim SwachhtaTax As Decimal = txtSwachta.Text
+        Dim PropertyTax As Decimal = ToAmount(txtPropertyTax.Text)
+        Dim VEduCess As Decimal = ToAmount(txtVEduCess.Text)
+        Dim ServiceTax As Decimal = ToAmount(txtServiceTax.Text)
+        Dim EduCess As Decimal = ToAmount(txtEduCess.Text)
+        Dim TreeTax As Decimal = ToAmount(txtTreeTax.Text)
+        Dim FireTax As Decimal = ToAmount(txtFireTax.Text)
+        Dim SwachhtaTax As Decimal = ToAmount(txtSwachta.Text)
         ' Set grand total value.
         txtGrandTotal.Text = PropertyTax + VEduCess + ServiceTax + EduCess + FireTax + TreeTax + SwachhtaTax
     End Sub
 
+    ' Empty or non-numeric text counts as zero.
+    Private Function ToAmount(ByVal text As String) As Decimal
+        Dim amount As Decimal
+        Decimal.TryParse(text, amount)
+        Return amount
+    End Function
+
 
     Private Sub btnSave_Click(sender As System.Object, e As EventArgs) Handles btnSave.Click
-        ' The stored GrandTotal is the box's text, not a fresh sum of the heads.
+        ' The stored GrandTotal is a fresh sum of the heads.
+        txtFireTax_LostFocus(txtFireTax, EventArgs.Empty)
         If btnSave.Text = "Update" Then
             ' The update matches on property and the selected period, so every row for that pair
             ' is overwritten.
