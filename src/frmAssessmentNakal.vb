@@ -217,8 +217,8 @@ Public Class frmAssessmentNakal
                 SQL = "SELECT * FROM Property_Master where NewWardNo= '" & Replace(PrabhagNo, "'", "''") & "' ORDER BY FormNumber ASC"
                 dt = DB.ReturnDataTable(SQL)
             End If
-            ' Per-property sums and the floor-area labels are reset at the top of each pass. The
-            ' slab results, strUsage1 and the class letters are not reset and can carry over.
+            ' Per-property sums, the floor-area labels, the slab taxes and strUsage1 are reset at
+            ' the top of each pass. The rate labels and class letters are not reset and can carry over.
             For z = 0 To dt.Rows.Count - 1
                 strOA1 = "-"
                 strOA2 = "-"
@@ -226,6 +226,9 @@ Public Class frmAssessmentNakal
                 strConstruction = "-"
                 strUsage = "-"
                 strOuterArea = "-"
+                strUsage1 = ""
+                PropertyTax = 0
+                EducationCessTax = 0
                 SecondPK = dt.Rows(z)("PropertyID").ToString
                 ZoneNumber = Convert.ToDecimal(dt.Rows(z)("ZoneNumber"))
                 ' Convert.ToInt32 on a Decimal rounds halves to even, so a stored 2.5 toilets
@@ -429,8 +432,8 @@ Public Class frmAssessmentNakal
                 End If
                 ' The slab rates are chosen by the number of floor rows, from one to six. With no
                 ' floors, more than six floors, or a FinalTaxableValue of 75 or less, no branch
-                ' runs. PropertyTax, EducationCessTax, strRatel and strPTax are not reset per
-                ' property, so they keep the previous property's values.
+                ' runs. PropertyTax and EducationCessTax then stay 0; strRatel and strPTax are not
+                ' reset per property, so they keep the previous property's values.
                 If dtfloor.Rows.Count <= 1 And dtfloor.Rows.Count > 0 Then
                     strUsage1 = strUsageTypename(0)
                     ' A floor is class A when its usage name is one of these seven, and class B
@@ -1355,8 +1358,8 @@ Public Class frmAssessmentNakal
                 ' rounded. For example, a levy of 230 with a rebate of 10 gives 230 - 23 = 207. A
                 ' rebate of 100 zeroes the levy, and 0 leaves it unchanged.
                 intFinalPropertyTax = GeneralTaxAmount - Math.Round(GeneralTaxAmount * intRebPropertyTax / 100)
-                intFinalEducationCess = PropertyTax - Math.Round(PropertyTax * intRebVEducationCess / 100)
-                intFinalVEducationCess = VEducationCessAmount - Math.Round(VEducationCessAmount * intRebEducationCess / 100)
+                intFinalEducationCess = PropertyTax - Math.Round(PropertyTax * intRebEducationCess / 100)
+                intFinalVEducationCess = VEducationCessAmount - Math.Round(VEducationCessAmount * intRebVEducationCess / 100)
                 intFinalServiceTax = EducationCessTax - Math.Round(EducationCessTax * intRebServiceTax / 100)
                 intFinalSwachtaTax = SwachtaTaxAmount - Math.Round(SwachtaTaxAmount * intRebSwachtaTax / 100)
                 row.Item("NewPropertyNumber") = strname
