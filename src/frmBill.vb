@@ -310,6 +310,7 @@ Public Class frmBill
 
                     MessageBox.Show("Bill for session " & BillPeriod & " not generated!", "INFO", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
                     Me.Close()
+                    Return
 
                 End If
 
