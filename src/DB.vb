@@ -225,8 +225,9 @@ Public Class DB
         objCmd.Connection = ObjCon.SqlCon
         Try
             ObjCon.openConnection()
-            If Not IsDBNull(objCmd.ExecuteScalar()) = True Then
-                objScalar = objCmd.ExecuteScalar()
+            Dim result As Object = objCmd.ExecuteScalar()
+            If Not IsDBNull(result) = True Then
+                objScalar = result
             End If
         Catch ex As Exception
             Throw New Exception(ex.Message)

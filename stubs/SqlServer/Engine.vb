@@ -1,7 +1,7 @@
 ' The SQL side of the SQL Server stand-in (see Program.vb): runs T-SQL on one SQLite database, changing only
 ' what SQLite takes differently from T-SQL:
 ' - N'...' literals lose their N; "--" comments are dropped; statements are split at ";" (and GO lines
-'   in the schema file);
+'   in the schema file); SCOPE_IDENTITY() is SQLite's last_insert_rowid();
 ' - CREATE TABLE: INT IDENTITY(1,1) PRIMARY KEY becomes INTEGER PRIMARY KEY AUTOINCREMENT, text columns
 '   compare as SQL Server's default collation does (case and trailing spaces ignored), datetime columns
 '   compare as dates; triggers then convert what is written to the table's typed columns as SQL Server
@@ -77,6 +77,7 @@ Public Module Engine
         Dim result As New StatementResult
         Dim create As Match = Regex.Match(statement, "^\s*CREATE\s+TABLE\s+(\[[^\]]+\]|\w+)", RegexOptions.IgnoreCase)
         If create.Success Then statement = CreateTable(statement)
+        statement = Regex.Replace(statement, "\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", RegexOptions.IgnoreCase)
         Using cmd As New SqliteCommand(statement, conn)
             If parameters IsNot Nothing Then
                 For Each p In parameters
