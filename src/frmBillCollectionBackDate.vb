@@ -78,9 +78,15 @@ Public Class frmBillCollectionBackDate
             MessageBox.Show("Please enter amount being paid !")
             Exit Sub
         End If
-        ' The balance is for display only and is recomputed at payment. Empty input shows a prompt
-        ' and leaves the old balance. Non-numeric text throws here, outside any handler.
-        txtBalanceAmount.Text = CType(txtAmountPayable.Text, Double) - CType(txtAmountBeingPaid.Text, Double)
+        ' The balance is for display only and is recomputed at payment. Empty or non-numeric input
+        ' shows a prompt and leaves the old balance.
+        Dim PayableValue As Double
+        Dim PayingValue As Double
+        If Not Double.TryParse(txtAmountPayable.Text, PayableValue) OrElse Not Double.TryParse(txtAmountBeingPaid.Text, PayingValue) Then
+            MessageBox.Show("Please enter amount being paid !")
+            Exit Sub
+        End If
+        txtBalanceAmount.Text = PayableValue - PayingValue
     End Sub
 
 
@@ -133,6 +139,10 @@ Public Class frmBillCollectionBackDate
             End If
 
             Dim PropertyId As Integer = CType(dtPropertyData.Rows(0)("PropertyId"), Integer)
+            If PropertyId.ToString() <> txtPropertyId.Text Then
+                MessageBox.Show("Please search the property again !", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
             Dim dtPaymentData As New DataTable
             Dim Sql1 As String = "SELECT * From PaymentData Where PropertyId = " & PropertyId
             dtPaymentData = DB.ReturnDataTable(Sql1)
@@ -184,6 +194,10 @@ Public Class frmBillCollectionBackDate
             ' the split ratio depends on the last search.
             Dim Amount As Decimal = CType(txtAmountPayable.Text, Decimal)
             Dim AmountPaidNow As Decimal = CType(txtAmountBeingPaid.Text, Decimal)
+            If AmountPaidNow > Amount Then
+                MessageBox.Show("Amount being paid is more than amount payable !", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
             Dim PropertyTaxPaidNow As Decimal
             Dim EducationCessPaidNow As Decimal
             Dim VEducationCessPaidNow As Decimal
@@ -246,11 +260,10 @@ Public Class frmBillCollectionBackDate
                 myDate1 & "', '" & ComboBox1.SelectedItem & "', '" & ComboBox2.SelectedItem & "', '" & SqlText(txtChequeNo.Text) & "', '" & SqlText(txtChequeDate.Text) & "', '" & SqlText(txtBankName.Text) & _
                 "', '" & UserId & "', 'Desktop', '" & SqlText(txtPaidBy.Text) & "', '" & SqlText(txtMobileNo.Text) & "', '" & SqlText(txtIdProof.Text) & "', '" & SqlText(txtManualReceiptNo.Text) & "')"
 
-                DB.ExecDB(Sql2)
+                Dim ReceiptId As Integer = CType(DB.ReturnScaler(Sql2 & "; SELECT SCOPE_IDENTITY()"), Integer)
                 MessageBox.Show("Bill Paid Sucessfully !", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                ' The highest PaymentId is taken as this receipt's id and passed to the receipt
-                ' form.
-                Dim ReceiptId As Integer = CType(DB.ReturnScaler("SELECT MAX(PaymentId) FROM PaymentData"), Integer)
+                ' The PaymentId of the row just inserted is taken as this receipt's id and passed to
+                ' the receipt form.
                 Dim frmBillReceipt As New frmBillReceipt
                 frmBillReceipt.Text = "BillReceipt"
                 frmBillReceipt.PrabhagNo = ReceiptId
