@@ -488,7 +488,7 @@ Partial Class frmBillCollectionManual
         Me.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.Name = "frmBillCollectionManual"
         Me.Text = "Bill Collection"
-        Me.TransparencyKey = System.Drawing.Color.White
+        Me.TransparencyKey = System.Drawing.Color.Empty
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
