@@ -63,7 +63,10 @@ Public Class frmBillCollectionManual
         If txtAmountBeingPaid.Text = "" Then
             MessageBox.Show("Please enter amount being paid !")
         Else
-            txtBalanceAmount.Text = txtAmountPayable.Text - txtAmountBeingPaid.Text
+            Dim Payable, BeingPaid As Double
+            If Double.TryParse(txtAmountPayable.Text, Payable) AndAlso Double.TryParse(txtAmountBeingPaid.Text, BeingPaid) Then
+                txtBalanceAmount.Text = (Payable - BeingPaid).ToString
+            End If
         End If
     End Sub
 
@@ -195,14 +198,16 @@ Public Class frmBillCollectionManual
 
             Dim xDate As DateTime = DateTime.Now
             Dim CurrentDate As String = xDate.ToString("MM-dd-yyyy")
+            Dim AmountPaid As Decimal = CDec(txtAmountBeingPaid.Text)
+            Dim PaidShare As Decimal = AmountPaid / BGTotal
 
             Dim StrPayment As String = ("Insert Into PaymentData (PropertyId, NewWardNo, PropertyTax, EducationCess, VEducationCess, ServiceTax, TreeTax, FireTax, SwachtaTax," _
                                         & "TotalAmount, PaidAmount, PaidDate, PaymentMode, PaymentOption, ChequeNo, ChequeDate, ChequeBank, UserId, Mode, PaidBy, MobileNo, IdProof) Values ('" _
-                                        & txtPropertyId.Text & "','" & NewWardNo & "','" & BPTax & "','" & BECess & "','" & BVECess & "','" & BSTax & "','" & BTTax & "','" & BFTax & "','" & BSTaxx & "','" & BGTotal & "','" _
-                                        & txtAmountBeingPaid.Text & "', '" & CurrentDate & "', '" & ComboBox1.SelectedItem & "', '" & ComboBox2.SelectedItem & "', '" & txtChequeNo.Text.Replace("'", "''") & "', '" & txtChequeDate.Text.Replace("'", "''") & "', '" & txtBankName.Text.Replace("'", "''") & "', '" & UserId & "', 'Desktop', '" & txtPaidBy.Text.Replace("'", "''") & "', '" & txtMobileNo.Text.Replace("'", "''") & "', '" & txtIdProof.Text.Replace("'", "''") & "')")
+                                        & txtPropertyId.Text & "','" & NewWardNo & "','" & Math.Round(BPTax * PaidShare, 2) & "','" & Math.Round(BECess * PaidShare, 2) & "','" & Math.Round(BVECess * PaidShare, 2) & "','" & Math.Round(BSTax * PaidShare, 2) & "','" & Math.Round(BTTax * PaidShare, 2) & "','" & Math.Round(BFTax * PaidShare, 2) & "','" & Math.Round(BSTaxx * PaidShare, 2) & "','" & AmountPaid & "','" _
+                                        & AmountPaid & "', '" & CurrentDate & "', '" & ComboBox1.SelectedItem & "', '" & ComboBox2.SelectedItem & "', '" & txtChequeNo.Text.Replace("'", "''") & "', '" & txtChequeDate.Text.Replace("'", "''") & "', '" & txtBankName.Text.Replace("'", "''") & "', '" & UserId & "', 'Desktop', '" & txtPaidBy.Text.Replace("'", "''") & "', '" & txtMobileNo.Text.Replace("'", "''") & "', '" & txtIdProof.Text.Replace("'", "''") & "')")
             DB.ExecDB(StrPayment)
             MessageBox.Show("Bill Paid Sucessfully !", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Dim PaymentId As Integer = CType(DB.ReturnScaler("SELECT MAX(PaymentId) FROM PaymentData"), Integer)
+            Dim PaymentId As Integer = CType(DB.ReturnScaler("SELECT MAX(PaymentId) FROM PaymentData Where PropertyId = " & txtPropertyId.Text & " And UserId = " & UserId), Integer)
             Dim FrmPayment As New frmBillReceiptManual()
             FrmPayment.Text = "BillReceipt"
             FrmPayment.PrabhagNo = PaymentId
