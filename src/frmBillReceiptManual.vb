@@ -102,8 +102,8 @@ Public Class frmBillReceiptManual
                     decGrossTax = dtObjectionData.Rows(0)("GrossTax").ToString
                 Else
                     decNetTax = dtProperty.Rows(i)("FinalPropertyTax")
-                    decEduTax = dtProperty.Rows(i)("FinalVEducationCess")
-                    decVEduTax = dtProperty.Rows(i)("FinalEducationCess")
+                    decEduTax = dtProperty.Rows(i)("FinalEducationCess")
+                    decVEduTax = dtProperty.Rows(i)("FinalVEducationCess")
                     decServiceTax = dtProperty.Rows(i)("FinalServiceTax")
                     decTreeTax = dtProperty.Rows(i)("FinalTreeTax")
                     decFireTax = dtProperty.Rows(i)("FinalFireTax")
@@ -155,8 +155,8 @@ Public Class frmBillReceiptManual
                 drPropertyMaster("PaidDate") = PaidDate
                 drPropertyMaster("PaidAmount") = PaidAmount
                 drPropertyMaster("ChequeNo") = ChequeNo
-                drPropertyMaster("BankName") = ChequeDate
-                drPropertyMaster("ChequeDate") = ChequeBank
+                drPropertyMaster("BankName") = ChequeBank
+                drPropertyMaster("ChequeDate") = ChequeDate
                 drPropertyMaster("PaymentMd") = PaymentMode
                 ' "-" marks a payment with no login user, and the TransactionId is printed in the
                 ' UserName column instead. A login whose name is literally "-" takes this path
