@@ -39,7 +39,8 @@ Public Class frmCollectionRegister
             ' An empty FormNumber lists the whole ward; otherwise FormNumber is the lower and
             ' FormNumberFrom the upper bound, both inclusive and compared as text.
             If FormNumber <> "" Then
-                sql = "SELECT * FROM Property_Master where " & ReportType & ">='" & Replace(FormNumber, "'", "''") & "'And " & ReportType & "<= '" & Replace(FormNumberFrom, "'", "''") & "' And NewWardNo= '" & Replace(PrabhagNo, "'", "''") & "'  ORDER BY FormNumber ASC"
+                Dim ColumnName As String = If(String.IsNullOrEmpty(ReportType), "FormNumber", ReportType)
+                sql = "SELECT * FROM Property_Master where " & ColumnName & ">='" & Replace(FormNumber, "'", "''") & "'And " & ColumnName & "<= '" & Replace(FormNumberFrom, "'", "''") & "' And NewWardNo= '" & Replace(PrabhagNo, "'", "''") & "'  ORDER BY FormNumber ASC"
                 dt1 = DB.ReturnDataTable(sql)
             Else
                 sql = "SELECT * FROM Property_Master where NewWardNo= '" & Replace(PrabhagNo, "'", "''") & "'  ORDER BY FormNumber ASC"
@@ -143,7 +144,7 @@ Public Class frmCollectionRegister
                 row("OldPropertyNumber") = OldPropertyNumber
                 ' OldRatableValue takes the stored column value, while OldTaxableValue below
                 ' receives the flat charge just worked out; the two can differ.
-                row("OldRatableValue") = dt1(X)("OldTaxableValue")
+                row("OldRatableValue") = dt1.Rows(X)("OldTaxableValue")
                 row("OwnerName") = OwnerName
                 row("TenantName") = TenantName
 
