@@ -554,6 +554,26 @@ Public Class frmCollectionReport
 
                 Dim dtBillDetails As DataTable
 
+                PaymentThakbakiPropertyTax = 0
+                PaymentThakbakiEducationTax = 0
+                PaymentThakbakiVEducationTax = 0
+                PaymentThakbakiServiceTax = 0
+                PaymentThakbakiTreeTax = 0
+                PaymentThakbakiFireTax = 0
+                PaymentThakbakiSwachtaTax = 0
+                PaymentThakbakiTotalTax = 0
+                PaymentThakbakiGhanKachra = 0
+                FinalNetTax = 0
+                FinalEducationCess = 0
+                FinalVEducationCess = 0
+                FinalServiceTax = 0
+                FinalTreeTax = 0
+                FinalFireTax = 0
+                FinalSwachtaTax = 0
+                FinalShasti = 0
+                FinalPaidAmount = 0
+                FinalGhanKachraVTax = 0
+
                 If TotalAmount > "0" Then
 
                     Dim sqlBill As String = "Select * From BillData Where BillYear = '" & BillPeriod & "' And PropertyId =" & PropertyId
@@ -581,6 +601,18 @@ Public Class frmCollectionReport
                         GShareGhanKachra = CDec(dtBillDetails.Rows(0)("GhankachraTax"))
 
                         GShareTotal = CDec(dtBillDetails.Rows(0)("TotalTax"))
+
+                    Else
+
+                        GSharePropertyTax = 0
+                        GShareEducationCess = 0
+                        GShareVEducationCess = 0
+                        GShareServiceTax = 0
+                        GShareTreeTax = 0
+                        GShareFireTax = 0
+                        GShareSwachtaTax = 0
+                        GShareGhanKachra = 0
+                        GShareTotal = 0
 
                     End If
 
@@ -655,7 +687,7 @@ Public Class frmCollectionReport
                             FinalSwachtaTax = CInt(MRSwachtaTax)
                             FinalShasti = CInt(MRShasti)
                             FinalPaidAmount = CInt(TotalAmount)
-                            FinalGhanKachraVTax = CInt(MRSixHundred)
+                            FinalGhanKachraVTax = CInt(MRGhanKachra)
 
                         End If
 
