@@ -210,6 +210,7 @@ Public Class frmDemandNotice
                 TaxableRentNew = 0
                 ValuationNew = 0
                 CarpetAreaNew = 0
+                UsageTypeNew = ""
 
                 ' Arrays are sized to the floor count. With no floors the upper bound is -1, each
                 ' array is empty, and the joins into the report row give empty strings.
@@ -380,8 +381,8 @@ Public Class frmDemandNotice
                 ' Taxation on rent replaces whatever the previous steps produced, including the
                 ' open-plot ceiling. The value is the summed floor rent less 10 percent, rounded
                 ' half to even. So 12000 gives 10800, and 125 gives 112 because 112.5 rounds to
-                ' the even neighbour. The report columns for rent-taxed properties repeat this
-                ' arithmetic, so both places must change together.
+                ' the even neighbour. The report columns for rent-taxed properties show this same
+                ' value.
                 If Taxonrent = 1 Then
 
                     FinalTaxableValueNew = Math.Round(TaxableRentNew - (TaxableRentNew * 0.1), 0)
@@ -396,6 +397,8 @@ Public Class frmDemandNotice
                 ' NoUses, Toilet, OpenPlot, OpenTerrace, Educational and Gotha. These names are
                 ' matched against the enum names built in the floor loop, so renaming an
                 ' EUsageType member moves it into class B.
+                NettTax = 0
+                SwachtaNettTax = 0
                 If dt.Rows.Count <= 1 And dt.Rows.Count > 0 Then
 
                     UsageTypeNew = strUsagetypes(0)
@@ -1488,9 +1491,9 @@ Public Class frmDemandNotice
                 ' 10800.
                 If Taxonrent = 1 Then
                     drowNewRow("ValueAfterDepriciation") = TaxableRentNew
-                    drowNewRow("MaintenanceExpanse") = Math.Round(TaxableRentNew * 0.1, 0)
-                    drowNewRow("FinalTaxableValue") = TaxableRentNew - Math.Round(TaxableRentNew * 0.1, 0)
-                    drowNewRow("TaxablePropertyValue") = TaxableRentNew - Math.Round(TaxableRentNew * 0.1, 0)
+                    drowNewRow("MaintenanceExpanse") = TaxableRentNew - FinalTaxableValueNew
+                    drowNewRow("FinalTaxableValue") = FinalTaxableValueNew
+                    drowNewRow("TaxablePropertyValue") = FinalTaxableValueNew
                 Else
                     drowNewRow("ValueAfterDepriciation") = FloorTotalValuationNew
                     drowNewRow("MaintenanceExpanse") = TotalMaintenanceExpanseNew
