@@ -175,8 +175,8 @@ Public Class frmDemandNotice2
                 row.Item("ZoneNo") = zoneNo
                 row.Item("WardNo") = wardNo
                 row.Item("NewPropertyNumber") = NewPropertyNo
-                row.Item("OldPropertyNumber") = tbl(i).Item("OldPropertyNumber")
-                row.Item("OldRatableValue") = tbl(i).Item("OldRatableValue")
+                row.Item("OldPropertyNumber") = tbl.Rows(i).Item("OldPropertyNumber")
+                row.Item("OldRatableValue") = tbl.Rows(i).Item("OldRatableValue")
 
                 row.Item("oldPropertyTax") = OldPropertyTax
                 ' ConstrYear holds only the last floor's year, and 0 for an open plot.
