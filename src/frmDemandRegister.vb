@@ -234,11 +234,25 @@ Public Class frmDemandRegister
             ds.Tables.Add(dtFloorDetails)
 
             If ds.Tables.Count > 0 Then
+                DisposeReportSource()
                 rptDoc.SetDataSource(ds)
                 Me.CrystalReportViewer1.ReportSource = rptDoc
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+    End Sub
+
+    Private Sub frmDemandRegister_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        DisposeReportSource()
+    End Sub
+
+    Private Sub DisposeReportSource()
+        Dim oldReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        Me.CrystalReportViewer1.ReportSource = Nothing
+        If oldReport IsNot Nothing Then
+            oldReport.Close()
+            oldReport.Dispose()
+        End If
     End Sub
 End Class
