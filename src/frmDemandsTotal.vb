@@ -194,28 +194,27 @@ Public Class frmDemandsTotal
 
                         ValuationRateSqMt = ValuationRateSqMt + oTax.ValuationRateSqMt
 
-                        ' The Res values are overwritten, not added. After the loop they hold the
-                        ' last floor with usage 83, 85 or 78. A property with no such floor keeps
-                        ' zeros and adds nothing to the grand totals.
+                        ' The Res values are added up over every floor with usage 83, 85 or 78.
+                        ' A property with no such floor keeps zeros for them.
                         If uType = 83 Or uType = 85 Or uType = 78 Then
                             pTax2 = CalculatePropertyTax(CType(uType, Short), CType([cType], FloorListViewItem.EConstructionType).ToString, _
                             cYear, AreaInSqMt, ZoneNo, CType(occupType, FloorListViewItem.EOccupantType), Rent, TaxVal)
-                            ResNettTax = CInt(pTax2.NettTax)
-                            ResEduCess = CInt(pTax2.EducationCess)
-                            ResServiceTax = CInt(pTax2.ServiceTax)
-                            ResTreeTax = CInt(pTax2.TreeTax)
-                            ResFireTax = CInt(pTax2.FireTax)
-                            ResGrossTax = CInt(pTax2.GrossTax)
+                            ResNettTax = CInt(ResNettTax + pTax2.NettTax)
+                            ResEduCess = CInt(ResEduCess + pTax2.EducationCess)
+                            ResServiceTax = CInt(ResServiceTax + pTax2.ServiceTax)
+                            ResTreeTax = CInt(ResTreeTax + pTax2.TreeTax)
+                            ResFireTax = CInt(ResFireTax + pTax2.FireTax)
+                            ResGrossTax = CInt(ResGrossTax + pTax2.GrossTax)
                         Else
                             pTax = CalculatePropertyTax(CType(uType, Short), CType([cType], FloorListViewItem.EConstructionType).ToString, _
                                 cYear, AreaInSqMt, ZoneNo, CType(occupType, FloorListViewItem.EOccupantType), Rent, TaxVal)
-                            PT = CInt(pTax.NettTax)
+                            PT = CInt(PT + pTax.NettTax)
 
-                            ET = CInt(pTax.EducationCess)
-                            ST = CInt(pTax.ServiceTax)
-                            TT = CInt(pTax.TreeTax)
-                            FT = CInt(pTax.FireTax)
-                            GT = CInt(pTax.GrossTax)
+                            ET = CInt(ET + pTax.EducationCess)
+                            ST = CInt(ST + pTax.ServiceTax)
+                            TT = CInt(TT + pTax.TreeTax)
+                            FT = CInt(FT + pTax.FireTax)
+                            GT = CInt(GT + pTax.GrossTax)
                         End If
                         ' Monthly rent is annualised, so 500 becomes 6000. A floor with rent under
                         ' 1 adds its computed value to PropFloorCount instead.
@@ -249,6 +248,7 @@ Public Class frmDemandsTotal
                     MaintenanceExpanse = CInt(oTax.MaintenanceExpanse)
                     NettTax = CInt(oTax.NettTax)
                     PropertyValue = CInt(oTax.PropertyValue)
+                    PropFloorCount = PropertyValue
                     ServiceTax = CInt(oTax.ServiceTax)
 
                     TaxablePropertyValue = CInt(oTax.TaxablePropertyValue)
@@ -308,33 +308,32 @@ Public Class frmDemandsTotal
                 frow.Item("OpenLandArea") = OpenPlotArea
                 frow.Item("OpenLandAreaSqMt") = OpenPlotAreaInSqFt
                 frow.Item("FloorTotalValuation") = PropertyValue
-                ' Both valuation columns receive the same floor total.
-                frow.Item("NonRentedFloorsValuation") = PropertyValue
+                ' The non-rented column receives only the value of floors without rent.
+                frow.Item("NonRentedFloorsValuation") = PropFloorCount
                 frow.Item("TotalDepriciation") = Depreciation
                 frow.Item("TotalRent") = TotalPropRent
 
 
                 'grand total on the bottom of the pdfreport
-                GrandTotal = GrandTotal + ResGrossTax
+                GrandTotal = GrandTotal + ResGrossTax + GT
 
-                ' The grand totals are built only from the Res values, not from the summed
-                ' per-property taxes written to the row.
-                PTotal = PTotal + ResNettTax
-                STotal = STotal + ResServiceTax
-                ETotal = ETotal + ResEduCess
-                FTotal = FTotal + ResFireTax
+                ' The grand totals are built from the Res values and the other floors' taxes.
+                PTotal = PTotal + ResNettTax + PT
+                STotal = STotal + ResServiceTax + ST
+                ETotal = ETotal + ResEduCess + ET
+                FTotal = FTotal + ResFireTax + FT
 
-                TTotal = TTotal + ResTreeTax
+                TTotal = TTotal + ResTreeTax + TT
 
 
-                ' All six Res report columns carry the yearly rent total, not the Res taxes.
-                frow.Item("ResGross") = TotalPropRent
-                frow.Item("ResProp") = TotalPropRent
-                frow.Item("ResService") = TotalPropRent
-                frow.Item("ResEdu") = TotalPropRent
+                ' The six Res report columns carry the Res taxes.
+                frow.Item("ResGross") = ResGrossTax
+                frow.Item("ResProp") = ResNettTax
+                frow.Item("ResService") = ResServiceTax
+                frow.Item("ResEdu") = ResEduCess
 
-                frow.Item("ResTree") = TotalPropRent
-                frow.Item("ResFire") = TotalPropRent
+                frow.Item("ResTree") = ResTreeTax
+                frow.Item("ResFire") = ResFireTax
 
                 If PropType = "Open Plot" Then
 
@@ -399,8 +398,8 @@ Public Class frmDemandsTotal
                 pSql = "SELECT OuterArea From Property_Floor Where PropertyID=" & pID
                 fdt2 = DB.ReturnDataTable(pSql)
                 frow = FloorDetails.NewRow
-                ' Only one to three floors fill the area columns. With no floors (Count - 1 = -1)
-                ' or with four or more, no case matches and all three columns stay "-". Each value
+                ' The first three floors fill the area columns. With no floors (Count - 1 = -1)
+                ' no case matches and all three columns stay "-". Each value
                 ' is OuterArea times 10.76, rounded to whole units; for example, 50 becomes 538.
                 Select Case fdt2.Rows.Count - 1
                     Case 0
@@ -408,7 +407,7 @@ Public Class frmDemandsTotal
                     Case 1
                         OpenArea = Math.Round(Convert.ToDecimal(fdt2.Rows(0).Item("OuterArea")) * 10.76, 0).ToString
                         StrDiffFloorOuterArea = Math.Round(Convert.ToDecimal(fdt2.Rows(1).Item("OuterArea")) * 10.76, 0).ToString
-                    Case 2
+                    Case Is >= 2
                         OpenArea = Math.Round(Convert.ToDecimal(fdt2.Rows(0).Item("OuterArea")) * 10.76, 0).ToString
 
                         StrDiffFloorOuterArea = Math.Round(Convert.ToDecimal(fdt2.Rows(1).Item("OuterArea")) * 10.76, 0).ToString
