@@ -114,10 +114,18 @@ Public Class frmListBillData
         ' Column 0 holds BillId, which is used to find the bill's property and then its ward.
         str_proumber = "Select PropertyId From BillData Where BillId =" & PropertyID
         Dim dt_proNumber As DataTable = DB.ReturnDataTable(str_proumber)
+        If dt_proNumber.Rows.Count = 0 Then
+            MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
         Dim str_prabhagid As String
         Dim dt2_prabhagid As DataTable
         str_prabhagid = "Select NewWardNo From Property_Master Where PropertyId =" & dt_proNumber.Rows(0)("PropertyID")
         dt2_prabhagid = DB.ReturnDataTable(str_prabhagid)
+        If dt2_prabhagid.Rows.Count = 0 Then
+            MessageBox.Show("No property found for this bill", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
 
         Dim reportform As New frmBill
         reportform.StartPosition = FormStartPosition.CenterScreen
