@@ -84,9 +84,9 @@ Public Class frmListProperty
                 DB.ExecDB(sqlQuery2)
                 MessageBox.Show("Property Deleted Successfully", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Dim now As Date = Date.Now
-                Dim timeStamp As String = now.ToString("dd-MM-yyyy HH:mm")
+                Dim timeStamp As String = now.ToString("dd-MM-yyyy HH:mm", System.Globalization.CultureInfo.InvariantCulture)
                 Dim Action As String = "PropertyDelete"
-                Dim sql = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & PropertyID & ",'" & Action & "', " & UserId & ", '" & now & "' )"
+                Dim sql = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & PropertyID & ",'" & Action & "', " & UserId & ", '" & timeStamp & "' )"
                 DB.ExecDB(sql)
                 FillPropertyNo()
             Else
@@ -121,9 +121,9 @@ Public Class frmListProperty
                     Dim sql As String = "Update Property_Master Set TaxonRent = 1 Where PropertyId =" & PropertyID
                     DB.ExecDB(sql)
                     Dim now As Date = Date.Now
-                    Dim timeStamp As String = now.ToString("dd-MM-yyyy HH:mm")
+                    Dim timeStamp As String = now.ToString("dd-MM-yyyy HH:mm", System.Globalization.CultureInfo.InvariantCulture)
                     Dim Action As String = "TaxOnRent"
-                    Dim sql1 = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & PropertyID & ",'" & Action & "', " & UserId & ", '" & now & "' )"
+                    Dim sql1 = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & PropertyID & ",'" & Action & "', " & UserId & ", '" & timeStamp & "' )"
                     DB.ExecDB(sql1)
                     MessageBox.Show("Tax on rent is applied Successfully", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
@@ -134,9 +134,9 @@ Public Class frmListProperty
                     Dim sql As String = "Update Property_Master Set TaxonRent = 0 Where PropertyId =" & PropertyID
                     DB.ExecDB(sql)
                     Dim now As Date = Date.Now
-                    Dim timeStamp As String = now.ToString("dd-MM-yyyy HH:mm")
+                    Dim timeStamp As String = now.ToString("dd-MM-yyyy HH:mm", System.Globalization.CultureInfo.InvariantCulture)
                     Dim Action As String = "TaxOnRent"
-                    Dim sql1 = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & PropertyID & ",'" & Action & "', " & UserId & ", '" & now & "' )"
+                    Dim sql1 = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & PropertyID & ",'" & Action & "', " & UserId & ", '" & timeStamp & "' )"
                     DB.ExecDB(sql1)
                     MessageBox.Show("Tax on rent removed Successfully", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
@@ -161,9 +161,9 @@ Public Class frmListProperty
                     Dim sql As String = "Update Property_Master Set TotalTaxRebate = 1 Where PropertyId =" & PropertyID
                     DB.ExecDB(sql)
                     Dim now As Date = Date.Now
-                    Dim timeStamp As String = now.ToString("dd-MM-yyyy HH:mm")
+                    Dim timeStamp As String = now.ToString("dd-MM-yyyy HH:mm", System.Globalization.CultureInfo.InvariantCulture)
                     Dim Action As String = "TotalRebateApplied"
-                    Dim sql1 = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & PropertyID & ",'" & Action & "', " & UserId & ", '" & now & "' )"
+                    Dim sql1 = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & PropertyID & ",'" & Action & "', " & UserId & ", '" & timeStamp & "' )"
                     DB.ExecDB(sql1)
                     MessageBox.Show("Rebate applied Successfully", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
@@ -174,9 +174,9 @@ Public Class frmListProperty
                     Dim sql As String = "Update Property_Master Set TotalTaxRebate = 0 Where PropertyId =" & PropertyID
                     DB.ExecDB(sql)
                     Dim now As Date = Date.Now
-                    Dim timeStamp As String = now.ToString("dd-MM-yyyy HH:mm")
+                    Dim timeStamp As String = now.ToString("dd-MM-yyyy HH:mm", System.Globalization.CultureInfo.InvariantCulture)
                     Dim Action As String = "TotalRebateRemoved"
-                    Dim sql1 = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & PropertyID & ",'" & Action & "', " & UserId & ", '" & now & "' )"
+                    Dim sql1 = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & PropertyID & ",'" & Action & "', " & UserId & ", '" & timeStamp & "' )"
                     DB.ExecDB(sql1)
                     MessageBox.Show("Rebate removed Successfully", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
