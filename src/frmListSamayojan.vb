@@ -70,7 +70,7 @@ Public Class frmListSamayojan
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Column 0 is read as the SamayojanId; 0 means no row was chosen.
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
 
         If PropertyID = 0 Then
 
@@ -112,7 +112,7 @@ Public Class frmListSamayojan
             ' penalty 350 gives 1350.
             totalTax = cc_TotalTax_2 - cc_Penalty_2 + cc_UpdateTax
 
-            Dim sql9 As String = "Update BillData Set Penalty =" & cc_UpdateTax & ", TotalTax =" & totalTax & " Where BillId =" & cc_BillId
+            Dim sql9 As String = "Update BillData Set Penalty =" & cc_UpdateTax.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", TotalTax =" & totalTax.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where BillId =" & cc_BillId
             DB.ExecDB(sql9)
                   
             MessageBox.Show("BillData Updated Successfully", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
