@@ -327,10 +327,20 @@ Public Class frmMain
     End Sub
 
     Private Sub UpdateTaxesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateTaxesToolStripMenuItem.Click
-        Dim frmUpdateTax As New frmUpdateTaxes
-        frmUpdateTax.MdiParent = Me
-        frmUpdateTax.StartPosition = FormStartPosition.CenterScreen
-        frmUpdateTax.Show()
+        Dim strSelect As String
+        Dim dtTabLogin As DataTable
+        Dim role As String
+        strSelect = "Select * From Login Where UserId = " & UserId
+        dtTabLogin = DB.ReturnDataTable(strSelect)
+        role = dtTabLogin.Rows(0).Item("role")
+        If role = "0" Then
+            Dim frmUpdateTax As New frmUpdateTaxes
+            frmUpdateTax.MdiParent = Me
+            frmUpdateTax.StartPosition = FormStartPosition.CenterScreen
+            frmUpdateTax.Show()
+        Else
+            MessageBox.Show("Only Master Admin can can use this module!", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
     End Sub
 
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
