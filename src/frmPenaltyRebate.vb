@@ -18,9 +18,9 @@ Public Class frmPenaltyRebate
         Dim Penalty As Decimal = Convert.ToDecimal(txtPenalty.Text)
         Dim AfterSamayojanAmount As Decimal
         Dim SamayojanAmount As Decimal = CDec(txtSamayojanAmount.Text)
-        ' Empty or non-numeric input makes the conversion throw. Example: penalty 120.50 plus
-        ' rebate 30 shows 150.50.
-        AfterSamayojanAmount = Penalty + SamayojanAmount
+        ' Empty or non-numeric input makes the conversion throw. Example: penalty 120.50 minus
+        ' rebate 30 shows 90.50.
+        AfterSamayojanAmount = Penalty - SamayojanAmount
         txtAfterSamayojanAmount.Text = CStr(AfterSamayojanAmount)
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -37,7 +37,7 @@ Public Class frmPenaltyRebate
 
         Else
             Dim sql As String
-            sql = "Insert into Samayojan (PropertyId, BillId, ActualAmount, SamayojanAmount, UserId, ActionDate) Values (" & txtPropertyId.Text & ",'" & txtBillId.Text & "', " & txtPenalty.Text & ", '" & txtSamayojanAmount.Text.Replace("'", "''") & "', '" & UserId & "','" & currentdate & "'  )"
+            sql = "Insert into Samayojan (PropertyId, BillId, ActualAmount, SamayojanAmount, UserId, ActionDate) Values (" & CLng(txtPropertyId.Text) & ",'" & txtBillId.Text.Replace("'", "''") & "', " & CDec(txtPenalty.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & txtSamayojanAmount.Text.Replace("'", "''") & "', '" & UserId & "','" & currentdate & "'  )"
             DB.ExecDB(sql)
             MessageBox.Show("Rebate applied Successfully", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
