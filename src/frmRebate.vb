@@ -15,12 +15,14 @@ Public Class frmRebate
         ' queries PropertyId 0.
         sql = "select * from  Property_Master Where PropertyId=" & PropertyID
         dt = DB.ReturnDataTable(sql)
-        ' Rows(0) throws when no row matches, and a NULL column cannot convert to Text.
-        txtRebPropertyTax.Text = dt.Rows(0)!RebPropertyTax
-        txtRebEducationCess.Text = dt.Rows(0)!RebEducationCess
-        txtRebVEducationCess.Text = dt.Rows(0)!RebVEducationCess
-        txtRebServiceTax.Text = dt.Rows(0)!RebServiceTax
-        txtRebSwachhtaTax.Text = dt.Rows(0)!RebSwachtaTax
+        ' With no matching row the boxes stay empty, and a NULL column shows as empty Text.
+        If dt.Rows.Count > 0 Then
+            txtRebPropertyTax.Text = dt.Rows(0)!RebPropertyTax.ToString()
+            txtRebEducationCess.Text = dt.Rows(0)!RebEducationCess.ToString()
+            txtRebVEducationCess.Text = dt.Rows(0)!RebVEducationCess.ToString()
+            txtRebServiceTax.Text = dt.Rows(0)!RebServiceTax.ToString()
+            txtRebSwachhtaTax.Text = dt.Rows(0)!RebSwachtaTax.ToString()
+        End If
 
     End Sub
 
