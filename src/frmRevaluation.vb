@@ -38,6 +38,7 @@ Public Class frmRevaluation
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' A grid row must be selected, and the first column must hold PropertyID.
+        If dgvPropertyList.CurrentRow Is Nothing Then Return
         PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
 
         ' These strings must match the designer's combo items exactly.
