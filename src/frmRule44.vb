@@ -48,9 +48,9 @@ Public Class frmRule44
             If FormNumber <> "" Then
 
                 ' Range mode: only form numbers from FormNumber up to FormNumberFrom, compared as
-                ' text, so "10" sorts before "9". This branch has no ORDER BY, so row order is
-                ' whatever the database returns.
-                strSql = "SELECT Property_Master.*, Objection.* FROM Property_Master Inner Join Objection On Property_Master.PropertyId = Objection.PropertyId where NewWardNo= '" & Replace(PrabhagNo, "'", "''") & "' And Property_Master.FormNumber >='" & Replace(FormNumber, "'", "''") & "' And  Property_Master.FormNumber <='" & Replace(FormNumberFrom, "'", "''") & "'"
+                ' text, so "10" sorts before "9", as in the other reports; the rows are sorted by
+                ' form number.
+                strSql = "SELECT Property_Master.*, Objection.* FROM Property_Master Inner Join Objection On Property_Master.PropertyId = Objection.PropertyId where NewWardNo= '" & Replace(PrabhagNo, "'", "''") & "' And Property_Master.FormNumber >='" & Replace(FormNumber, "'", "''") & "' And  Property_Master.FormNumber <='" & Replace(FormNumberFrom, "'", "''") & "' ORDER BY Property_Master.FormNumber ASC"
                 dtProperty = DB.ReturnDataTable(strSql)
             Else
                 strSql = "SELECT Property_Master.*, Objection.* FROM Property_Master Inner Join Objection On Property_Master.PropertyId = Objection.PropertyId where NewWardNo= '" & Replace(PrabhagNo, "'", "''") & "' ORDER BY Property_Master.FormNumber ASC"
@@ -73,9 +73,8 @@ Public Class frmRule44
                 Remark = "-"
 
                 PropertyID = dtProperty.Rows(index)("PropertyID").ToString
-                ' A null ZoneNumber throws here; the outer Catch then shows the message and the
-                ' viewer stays empty.
-                ZoneNo = Convert.ToDecimal((dtProperty.Rows(index)("ZoneNumber")))
+                ' A null ZoneNumber leaves the report's zone number empty.
+                If Not IsDBNull(dtProperty.Rows(index)("ZoneNumber")) Then ZoneNo = Convert.ToDecimal((dtProperty.Rows(index)("ZoneNumber")))
                 NewWardNo = dtProperty.Rows(index)("NewWardNo").ToString
                 NewPropertyNumber = dtProperty.Rows(index)("NewPropertyNumber").ToString
                 OwnerName = dtProperty.Rows(index)("OwnerName").ToString
@@ -95,7 +94,7 @@ Public Class frmRule44
 
                 dr = dt.NewRow
                 dr("PropertyID") = PropertyID
-                dr("ZoneNo") = ZoneNo
+                If Not IsDBNull(dtProperty.Rows(index)("ZoneNumber")) Then dr("ZoneNo") = ZoneNo
                 dr("NewWardNo") = NewWardNo
                 dr("NewPropertyNumber") = NewPropertyNumber
                 dr("OwnerName") = OwnerName
