@@ -108,7 +108,7 @@ Public Class frmSecondObjectionNotice
 
                 ' Settings is read once per notice, and every notice gets the same council,
                 ' district, notice date and session from its first row. An empty Settings table
-                ' makes Rows(0) throw, which ends the load with nothing shown.
+                ' makes Rows(0) throw, which ends the load with an error message and no report.
                 sql = "Select * From Settings"
                 dt = DB.ReturnDataTable(sql)
 
@@ -140,9 +140,15 @@ Public Class frmSecondObjectionNotice
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
+    End Sub
+
+    Private Sub frmSecondObjectionNotice_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim objReport As IDisposable = TryCast(Me.CrystalReportViewer1.ReportSource, IDisposable)
+        Me.CrystalReportViewer1.ReportSource = Nothing
+        If objReport IsNot Nothing Then objReport.Dispose()
     End Sub
 End Class
