@@ -148,7 +148,7 @@ Public Class frmSuchnaNotice
                 Me.CrystalReportViewer1.ReportSource = rptDocument
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
