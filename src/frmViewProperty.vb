@@ -47,13 +47,28 @@ Public Class frmViewProperty
     Private Sub btnView_Click(sender As Object, e As EventArgs) Handles btnView.Click
         ' Both inputs are required because the folder path is built from them.
         If txtPropertyNo.Text IsNot String.Empty AndAlso cmbWardNo.SelectedItem IsNot Nothing Then
-            LoadPropertyImages(txtPropertyNo.Text)
-            LoadPropertyMaps(txtPropertyNo.Text)
+            ClearPanel(pnlPropertyImages)
+            ClearPanel(pnlPropertyMaps)
+            Try
+                LoadPropertyImages(txtPropertyNo.Text)
+            Catch ex As DirectoryNotFoundException
+                MessageBox.Show("No property images folder was found for this property", "INFORMATION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End Try
+            Try
+                LoadPropertyMaps(txtPropertyNo.Text)
+            Catch ex As DirectoryNotFoundException
+                MessageBox.Show("No property maps folder was found for this property", "INFORMATION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End Try
         Else
             MessageBox.Show("Please put valid property no", "INFORMATION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End If
 
+    End Sub
+    Private Sub ClearPanel(ByVal pnl As Control)
+        While pnl.Controls.Count > 0
+            pnl.Controls(0).Dispose()
+        End While
     End Sub
     Private Sub LoadPropertyMaps(ByVal folderName As String)
         Dim allfiles() As String = Directory.GetFiles(Application.StartupPath & "\Images\" + Me.cmbWardNo.SelectedItem.ToString + "\" + folderName + "\PropertyMaps", "*.jpg")
