@@ -135,8 +135,8 @@ Public Class TotalSummary
                 Else
                     TaxableValue = WardData.Rows(Index)("FinalTaxableValue")
                     Ptax = WardData.Rows(Index)("FinalPropertyTax")
-                    EduCess = WardData.Rows(Index)("FinalVEducationCess")
-                    VEduCess = WardData.Rows(Index)("FinalEducationCess")
+                    EduCess = WardData.Rows(Index)("FinalEducationCess")
+                    VEduCess = WardData.Rows(Index)("FinalVEducationCess")
                     ServiceTax = WardData.Rows(Index)("FinalServiceTax")
                     Tree = WardData.Rows(Index)("FinalTreeTax")
                     Fire = WardData.Rows(Index)("FinalFireTax")

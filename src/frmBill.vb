@@ -191,8 +191,7 @@ Public Class frmBill
                 Next
 
                 ' Objection rows replace the Property_Master final figures. With no objection
-                ' rows, the Final* columns of the property row are used instead, the two education
-                ' cesses paired as BillGeneration pairs them in BillData.
+                ' rows, the Final* columns of the property row are used instead.
                 If dtafterobjection.Rows.Count > 0 Then
                     '-------fianl tax after objection begin-------
                     FinalTaxableValueAfterObjection = GrandRateableValueAfterObjection
@@ -212,8 +211,8 @@ Public Class frmBill
                 Else
                     FinalTaxableValueAfterObjection = CDec(table.Rows(i)("FinalTaxableValue"))
                     FinalpropertyTaxAfterObjection = CDec(table.Rows(i)("FinalPropertyTax"))
-                    FinaleducationtaxAfterObjection = CDec(table.Rows(i)("FinalVEducationCess"))
-                    FinalveducationtaxAfterObjection = CDec(table.Rows(i)("FinalEducationCess"))
+                    FinaleducationtaxAfterObjection = CDec(table.Rows(i)("FinalEducationCess"))
+                    FinalveducationtaxAfterObjection = CDec(table.Rows(i)("FinalVEducationCess"))
                     FinalservicetaxAfterObjection = CDec(table.Rows(i)("FinalServiceTax"))
                     FinaltreetaxAfterObjection = CDec(table.Rows(i)("FinalTreeTax"))
                     FinalfiretaxAfterObjection = CDec(table.Rows(i)("FinalFireTax"))

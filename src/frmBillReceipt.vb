@@ -188,9 +188,9 @@ Public Class frmBillReceipt
 
                     FinalNetTax = dt1.Rows(Row)("FinalPropertyTax")
 
-                    FinalEduCess = dt1.Rows(Row)("FinalVEducationCess")
+                    FinalEduCess = dt1.Rows(Row)("FinalEducationCess")
 
-                    FinalVEduCess = dt1.Rows(Row)("FinalEducationCess")
+                    FinalVEduCess = dt1.Rows(Row)("FinalVEducationCess")
 
                     FinalServiceTax = dt1.Rows(Row)("FinalServiceTax")
 

@@ -534,9 +534,9 @@ Public Class frmCollectionReport
 
                     MRVPropertyTax = CDec(dtPaymentData.Rows(0)("FinalPropertyTax"))
 
-                    MRVEduCess = CDec(dtPaymentData.Rows(0)("FinalVEducationCess"))
+                    MRVEduCess = CDec(dtPaymentData.Rows(0)("FinalEducationCess"))
 
-                    MRVVEduCess = CDec(dtPaymentData.Rows(0)("FinalEducationCess"))
+                    MRVVEduCess = CDec(dtPaymentData.Rows(0)("FinalVEducationCess"))
 
                     MRVServiceTax = CDec(dtPaymentData.Rows(0)("FinalServiceTax"))
 

@@ -46,8 +46,8 @@ Public Class frmUpdateTaxes
             Else
                 c_TV = _DT.Rows(i)("FinalTaxableValue")
                 c_PTax = _DT.Rows(i)("FinalPropertyTax")
-                c_EC = _DT.Rows(i)("FinalVEducationCess")
-                c_VEC = _DT.Rows(i)("FinalEducationCess")
+                c_EC = _DT.Rows(i)("FinalEducationCess")
+                c_VEC = _DT.Rows(i)("FinalVEducationCess")
                 c_HT = _DT.Rows(i)("FinalServiceTax")
                 c_TT = _DT.Rows(i)("FinalTreeTax")
                 c_FT = _DT.Rows(i)("FinalFireTax")

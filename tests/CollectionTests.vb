@@ -130,9 +130,9 @@ Public Class CollectionTests
         Dim reported = report.Rows.Cast(Of DataRow).Where(Function(r) r("NewPropertyNumber").ToString() = "2002").ToList()
         Assert.Equal({ids(1).ToString()}, reported.Select(Function(r) r("BillId").ToString()))
         Assert.Equal(CInt(bill("TotalTax")) - 100, CInt(reported(0)("PaidAmount")))
-        ' The education cesses pair as on the bill (76 and 120 with last session's arrears): this
-        ' session's 38 and 60, the arrears' less their share of the first payment of 100.
-        Assert.Equal({"38", "60", "32", "51"}, {"FinalEduCess", "FinalVEduCess", "ThakbakiEducationTax", "ThakbakiVEducationTax"}.Select(Function(c) reported(0)(c).ToString()))
+        ' The education cesses as on the bill (120 and 76 with last session's arrears): this
+        ' session's 60 and 38, the arrears' less their share of the first payment of 100.
+        Assert.Equal({"60", "38", "51", "32"}, {"FinalEduCess", "FinalVEduCess", "ThakbakiEducationTax", "ThakbakiVEducationTax"}.Select(Function(c) reported(0)(c).ToString()))
 
         Ui.Run(Sub() list.Button3.PerformClick())
         list.dgvPropertyList.CurrentCell = list.dgvPropertyList.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = ids(0)).Cells(0)

@@ -71,15 +71,15 @@ Public Class ReportTestsA
 
     <Fact>
     Public Sub BillShowsTheBillOfTheSessionWithItsArrears()
-        ' The 2020-2021 bill: 286, 31 (its EducationCess holds the 2.5% part), 50, fire 19, tree 12,
+        ' The 2020-2021 bill: 286, 50, 31 (the 2.5% part), fire 19, tree 12,
         ' 30 and the 180 charge = 608, unpaid, so the 2021-2022 bill is twice that: 1216.
         TestData.AddProperty(main, "14", "14/1", floors:=oneFloor)
         TestData.OpenReport(Of frmDemandNotice)(main, "Prarup Yadi", "14")
         TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "14", "2020-2021")
         TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "14", "2021-2022")
         Dim bill = TestData.OpenReport(Of frmBill)(main, "150 Notice / Bill", "14")
-        Check(bill, "PropertyMaster", "GrandPropertyTax GrandEducationTax GrandVEducationTax GrandFireTax GrandTreeTax GrandSwachhtaTax GrandGhankachraTax GrandTotalTax", "572|62|100|38|24|60|360|1216")
-        Check(bill, "PropertyMaster", "ThakbakiPropertyTax ThakbakiEducationTax ThakbakiVEducationTax ThakbakiFireTax ThakbakiTreeTax ThakbakiSwachhtaTax ThakbakiGhankachraTax ThakbakiTotalTax", "286|31|50|19|12|30|180|608")
+        Check(bill, "PropertyMaster", "GrandPropertyTax GrandEducationTax GrandVEducationTax GrandFireTax GrandTreeTax GrandSwachhtaTax GrandGhankachraTax GrandTotalTax", "572|100|62|38|24|60|360|1216")
+        Check(bill, "PropertyMaster", "ThakbakiPropertyTax ThakbakiEducationTax ThakbakiVEducationTax ThakbakiFireTax ThakbakiTreeTax ThakbakiSwachhtaTax ThakbakiGhankachraTax ThakbakiTotalTax", "286|50|31|19|12|30|180|608")
         Check(bill, "PropertyMaster", "InWords BillDate", "Rupees One Thousand Two Hundreds Sixteen Only|" & Date.Today.ToString("dd-MM-yyyy"))
     End Sub
 
@@ -95,8 +95,8 @@ Public Class ReportTestsA
         TestData.AddProperty(main, "15", "15/3", floors:=oneFloor)
         TestData.OpenReport(Of frmDemandNotice)(main, "Prarup Yadi", "15")
         Dim summary = TestData.OpenReport(Of TotalSummary)(main, "TotalSummary", "15")
-        Check(summary, "PropertyMaster", "FinalTaxableValue ThakbakiPropertyTax ThakbakiEducationTax ThakbakiVEducationTax ThakbakiServiceTax ThakbakiFireTax ThakbakiTreeTax ThakbakiSwachhtaTax ThakbakiTotalTax", "3984|917|100|220|30|60|39|90|1456")
-        Check(summary, "PropertyMaster", "GrandPropertyTax GrandEducationTax GrandTotalTax FinalGrossTax ResiProperty CommProperty OtherProperty", "-286|-31|-428|1028|3|1|0")
+        Check(summary, "PropertyMaster", "FinalTaxableValue ThakbakiPropertyTax ThakbakiEducationTax ThakbakiVEducationTax ThakbakiServiceTax ThakbakiFireTax ThakbakiTreeTax ThakbakiSwachhtaTax ThakbakiTotalTax", "3984|917|220|100|30|60|39|90|1456")
+        Check(summary, "PropertyMaster", "GrandPropertyTax GrandEducationTax GrandTotalTax FinalGrossTax ResiProperty CommProperty OtherProperty", "-286|-50|-428|1028|3|1|0")
     End Sub
 
     <Fact>

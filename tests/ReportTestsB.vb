@@ -148,11 +148,11 @@ Public Class ReportTestsB
         TestData.GenerateBills(Of BillGeneration)(main.GenerateTaxToolStripMenuItem, "12", "2021-2022", "B86/1")
         AddThakbaki(main, id, "100.6 20 10 0 5 7 30 172.6")
 
-        ' The bill of 2021-2022 carries the stored taxes (see the AssessmentNakal test; the bill
-        ' puts the 2.5% head under EducationCess) with the flat charge 180 in its total 608.
+        ' The bill of 2021-2022 carries the stored taxes (see the AssessmentNakal test) with the
+        ' flat charge 180 in its total 608.
         Dim r = Rows(TestData.OpenReport(Of frmDemandRegisterBackPage)(main, "DemandRegisterPage2", "12", id.ToString(), id.ToString()), "PropertyMaster").Single()
-        Assert.Equal({286D, 31D, 50D, 12D, 19D, 30D, 608D}, Figures(r, "FinalNetTax", "FinalEduCess", "FinalVEduCess", "FinalTreeTax", "FinalFireTax", "FinalGhanKachra", "FinalGrossTax"))
+        Assert.Equal({286D, 50D, 31D, 12D, 19D, 30D, 608D}, Figures(r, "FinalNetTax", "FinalEduCess", "FinalVEduCess", "FinalTreeTax", "FinalFireTax", "FinalGhanKachra", "FinalGrossTax"))
         Assert.Equal({100.6D, 172.6D}, Figures(r, "ThakbakiPropertyTax", "ThakbakiTotalTax"))
-        Assert.Equal({387D, 51D, 60D, 0D, 17D, 26D, 60D, 781D}, Figures(r, "GrandPropertyTax", "GrandEducationTax", "GrandVEducationTax", "GrandServiceTax", "GrandTreeTax", "GrandFireTax", "GrandSwachhtaTax", "GrandTotalTax"))
+        Assert.Equal({387D, 70D, 41D, 0D, 17D, 26D, 60D, 781D}, Figures(r, "GrandPropertyTax", "GrandEducationTax", "GrandVEducationTax", "GrandServiceTax", "GrandTreeTax", "GrandFireTax", "GrandSwachhtaTax", "GrandTotalTax"))
     End Sub
 End Class
