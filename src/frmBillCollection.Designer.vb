@@ -510,7 +510,7 @@ Partial Class frmBillCollection
         Me.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
         Me.Name = "frmBillCollection"
         Me.Text = "Bill Collection"
-        Me.TransparencyKey = System.Drawing.Color.White
+        Me.TransparencyKey = System.Drawing.Color.Empty
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -555,7 +555,7 @@ Partial Class frmBillCollectionBackDate
         Me.Margin = New System.Windows.Forms.Padding(2)
         Me.Name = "frmBillCollectionBackDate"
         Me.Text = "Bill Collection"
-        Me.TransparencyKey = System.Drawing.Color.White
+        Me.TransparencyKey = System.Drawing.Color.Empty
         Me.GroupBox2.ResumeLayout(False)
         Me.GroupBox2.PerformLayout()
         Me.ResumeLayout(False)
