@@ -286,6 +286,10 @@ Public Class frmBillCollection
             ' branch depends on that value still matching the current bill.
             Dim AmountPayable As Decimal = CDec(txtAmountPayable.Text)
             Dim AmountBeingPaid As Decimal = CDec(txtAmountBeingPaid.Text)
+            If AmountBeingPaid > AmountPayable Then
+                MessageBox.Show("Amount being paid is more than amount payable !", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
 
 
             Dim PTaxReceived As Decimal

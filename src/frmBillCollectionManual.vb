@@ -199,6 +199,10 @@ Public Class frmBillCollectionManual
             Dim xDate As DateTime = DateTime.Now
             Dim CurrentDate As String = xDate.ToString("MM-dd-yyyy")
             Dim AmountPaid As Decimal = CDec(txtAmountBeingPaid.Text)
+            If AmountPaid > BGTotal Then
+                MessageBox.Show("Amount being paid is more than amount payable !", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
             Dim PaidShare As Decimal = AmountPaid / BGTotal
 
             Dim StrPayment As String = ("Insert Into PaymentData (PropertyId, NewWardNo, PropertyTax, EducationCess, VEducationCess, ServiceTax, TreeTax, FireTax, SwachtaTax," _
