@@ -1165,13 +1165,7 @@ Public Class PropertyViewer
                 ' A fixed 120, which is also added into GrossTax on the next line.
                 rwData("MalNisaran") = CInt(120)
                 rwData("GrossTax") = CInt(intGrossTax + 120 + intJalKar)
-                If intTaxOnRent = 1 Then
-                    ' This rounds the 10% part before subtracting, so it can differ by one from
-                    ' dblsasu at 274. For a rent of 15 this gives 13, while dblsasu holds 14.
-                    rwData("FinalTaxableValue") = intTaxableRent - Math.Round(intTaxableRent * 0.1, 0)
-                Else
-                    rwData("FinalTaxableValue") = dblsasu
-                End If
+                rwData("FinalTaxableValue") = dblsasu
                 Dim dtSetting As New DataTable
                 Dim strSettingsQuery As String
                 strSettingsQuery = "Select * From Settings"

@@ -1464,12 +1464,7 @@ Public Class PropertyViewerWithNotice
                 ' Gross tax on the sheet is the summed floor gross tax plus the fixed 120 plus the
                 ' Ghan Kachra figure; for example, 5000 + 120 + 300 gives 5420.
                 row("GrossTax") = GrossTax + 120 + GhanKachra
-                If RentTax = 1 Then
-                    ' This matches the rent-tax figure at 337: 90% of taxable rent, rounded.
-                    row("FinalTaxableValue") = TaxableRent - Math.Round(TaxableRent * 0.1, 0)
-                Else
-                    row("FinalTaxableValue") = PropertyTax1
-                End If
+                row("FinalTaxableValue") = PropertyTax1
 
                 Dim dt5 As New System.Data.DataTable
                 Dim sqlstr5 As String = "Select * From Settings"

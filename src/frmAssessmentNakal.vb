@@ -1372,9 +1372,9 @@ Public Class frmAssessmentNakal
                 ' remainder. For example, 12000 shows as 12000, 1200 and 10800.
                 If intTaxonRent = CheckState.Checked Then
                     row.Item("ValueAfterDepriciation") = TaxableRent
-                    row.Item("MaintenanceExpanse") = Math.Round(TaxableRent * 0.1, 0)
-                    row.Item("FinalTaxableValue") = TaxableRent - Math.Round(TaxableRent * 0.1, 0)
-                    row.Item("TaxablePropertyValue") = TaxableRent - Math.Round(TaxableRent * 0.1, 0)
+                    row.Item("MaintenanceExpanse") = TaxableRent - FinalTaxableValue
+                    row.Item("FinalTaxableValue") = FinalTaxableValue
+                    row.Item("TaxablePropertyValue") = FinalTaxableValue
                 Else
                     row.Item("ValueAfterDepriciation") = FloorTotalValuation
                     row.Item("MaintenanceExpanse") = MaintenanceExpanse
