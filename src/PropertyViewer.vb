@@ -217,8 +217,8 @@ Public Class PropertyViewer
                 Dim strOccupany6 As String
 
                 Dim dblsasu As Decimal
-                Dim dblEducationCess As Decimal
-                Dim dblServiceTax As Decimal
+                Dim dblEducationCess As Decimal = 0
+                Dim dblServiceTax As Decimal = 0
 
                 ' Old RV of 0 or 1, or any of the three change flags, means the floor-sum taxable
                 ' value is used unchanged. Otherwise the floor-sum RV is held between the old RV
@@ -278,8 +278,8 @@ Public Class PropertyViewer
                 End If
 
                 'eduction cess % and service tax%
-                Dim dblEducationCessPC As String
-                Dim dblServiceTaxPC As String
+                Dim dblEducationCessPC As String = Nothing
+                Dim dblServiceTaxPC As String = Nothing
                 ' One branch per floor count from 1 to 6. A floor is class A when its usage name
                 ' is in the fixed list, otherwise B. If any floor is B, the B rates apply, because
                 ' the all-B and any-B blocks use identical rates. With no floors or more than six,
