@@ -131,7 +131,7 @@ Public Class frmAppealForm
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
 
