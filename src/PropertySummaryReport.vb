@@ -826,4 +826,10 @@ Public Class PropertySummaryReport
     Private Sub CrystalReportViewer1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CrystalReportViewer1.Load
 
     End Sub
+
+    Private Sub PropertySummaryReport_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim objReport As IDisposable = TryCast(Me.CrystalReportViewer1.ReportSource, IDisposable)
+        Me.CrystalReportViewer1.ReportSource = Nothing
+        If objReport IsNot Nothing Then objReport.Dispose()
+    End Sub
 End Class

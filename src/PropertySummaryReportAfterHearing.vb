@@ -794,4 +794,10 @@ Public Class PropertySummaryReportAfterHearing
     Private Sub txtTreeTax_TextChanged(sender As Object, e As EventArgs) Handles txtTreeTax.TextChanged
 
     End Sub
+
+    Private Sub PropertySummaryReportAfterHearing_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim objReport As IDisposable = TryCast(Me.CrystalReportViewer1.ReportSource, IDisposable)
+        Me.CrystalReportViewer1.ReportSource = Nothing
+        If objReport IsNot Nothing Then objReport.Dispose()
+    End Sub
 End Class

@@ -1561,4 +1561,10 @@ Public Class PropertyViewerWithNotice
         End Try
 
     End Sub
+
+    Private Sub PropertyViewerWithNotice_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim objReport As IDisposable = TryCast(Me.CrystalReportViewer1.ReportSource, IDisposable)
+        Me.CrystalReportViewer1.ReportSource = Nothing
+        If objReport IsNot Nothing Then objReport.Dispose()
+    End Sub
 End Class

@@ -273,4 +273,10 @@ Public Class frmDemandNotice2
     Private Sub CrystalReportViewer1_Load(sender As System.Object, e As System.EventArgs) Handles CrystalReportViewer1.Load
 
     End Sub
+
+    Private Sub frmDemandNotice2_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim objReport As IDisposable = TryCast(Me.CrystalReportViewer1.ReportSource, IDisposable)
+        Me.CrystalReportViewer1.ReportSource = Nothing
+        If objReport IsNot Nothing Then objReport.Dispose()
+    End Sub
 End Class

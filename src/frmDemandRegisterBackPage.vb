@@ -230,4 +230,10 @@ Public Class frmDemandRegisterBackPage
             MsgBox(ex.Message)
         End Try
     End Sub
+
+    Private Sub frmDemandRegisterBackPage_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim objReport As IDisposable = TryCast(Me.CrystalReportViewer1.ReportSource, IDisposable)
+        Me.CrystalReportViewer1.ReportSource = Nothing
+        If objReport IsNot Nothing Then objReport.Dispose()
+    End Sub
 End Class
