@@ -69,7 +69,7 @@ Public Class frmListBillData
         ' throws.
         Dim role As String = CStr(dt1.Rows(0).Item("role"))
         If role = "0" Then
-            PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+            PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
 
             ' The grid's blank new row has no cell value, which converts to 0, so selecting it
             ' stops here.

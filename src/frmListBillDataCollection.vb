@@ -115,7 +115,7 @@ Public Class frmListBillDataCollection
         Dim ShowUserInfo As DataTable = DB.ReturnDataTable(ShowUserSql)
         getRole = ShowUserInfo.Rows(0)("role")
         If getRole = "0" Then
-            PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+            PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
 
             If (PropertyID = 0) Then
                 MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -148,7 +148,7 @@ Public Class frmListBillDataCollection
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
 
         If (PropertyID = 0) Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)

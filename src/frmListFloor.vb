@@ -44,7 +44,7 @@ Public Class frmListFloor
     Private Sub btndel_Click(sender As System.Object, e As System.EventArgs) Handles btndel.Click
         ' Only the first grid column is read as the floor id; a cell holding Nothing converts to 0
         ' and is treated as no selection.
-        Dim floorId As Integer = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        Dim floorId As Integer = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If floorId = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else

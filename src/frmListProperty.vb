@@ -60,7 +60,7 @@ Public Class frmListProperty
     End Sub
 
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -73,7 +73,7 @@ Public Class frmListProperty
     End Sub
 
     Private Sub btndel_Click(sender As Object, e As EventArgs) Handles btndel.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -96,7 +96,7 @@ Public Class frmListProperty
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -108,7 +108,7 @@ Public Class frmListProperty
     End Sub
 
     Private Sub btnTaxonRent_Click(sender As Object, e As EventArgs) Handles btnTaxonRent.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -148,7 +148,7 @@ Public Class frmListProperty
     End Sub
 
     Private Sub btnTaxRebate_Click(sender As Object, e As EventArgs) Handles btnTaxRebate.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -188,7 +188,7 @@ Public Class frmListProperty
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -200,7 +200,7 @@ Public Class frmListProperty
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -212,7 +212,7 @@ Public Class frmListProperty
     End Sub
 
     Private Sub btnEditFloor_Click(sender As Object, e As EventArgs) Handles btnEditFloor.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -226,7 +226,7 @@ Public Class frmListProperty
 
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -238,7 +238,7 @@ Public Class frmListProperty
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else

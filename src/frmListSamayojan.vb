@@ -124,7 +124,7 @@ Public Class frmListSamayojan
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs)
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If PropertyID = 0 Then
 
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)

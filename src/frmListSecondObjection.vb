@@ -72,7 +72,7 @@ Public Class frmListSecondObjection
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
         ' The grid's blank new row has no cell value, which converts to 0 and triggers the prompt
         ' below.
-        ObjectionId = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        ObjectionId = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If ObjectionId = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -92,7 +92,7 @@ Public Class frmListSecondObjection
     End Sub
 
     Private Sub btndel_Click(sender As Object, e As EventArgs) Handles btndel.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value))
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -114,7 +114,7 @@ Public Class frmListSecondObjection
     End Sub
 
     Private Sub btnafterobjRV_Click(sender As Object, e As EventArgs) Handles btnafterobjRV.Click
-        PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells("PropertyId").Value)
+        PropertyID = If(dgvPropertyList.CurrentRow Is Nothing, 0, Convert.ToInt32(dgvPropertyList.CurrentRow.Cells("PropertyId").Value))
         If PropertyID = 0 Then
             MessageBox.Show("Please select a row to proceed", "PropertyManager", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
