@@ -1388,8 +1388,8 @@ Public Class PropertyViewerWithNotice
                 End If
 
                 Dim PropertyTaxReb As Integer = JalNisaranTax1 - Math.Round(JalNisaranTax1 * PropertyTax / 100)
-                Dim EducationCessReb As Integer = EducationCess1 - Math.Round(EducationCess1 * VEducationCess / 100)
-                Dim ServiceTaxReb As Integer = GhanKachra1 - Math.Round(GhanKachra1 * EducationCess / 100)
+                Dim EducationCessReb As Integer = EducationCess1 - Math.Round(EducationCess1 * EducationCess / 100)
+                Dim ServiceTaxReb As Integer = GhanKachra1 - Math.Round(GhanKachra1 * VEducationCess / 100)
                 Dim FireTaxReb As Integer = ServiceTax1 - Math.Round(ServiceTax1 * ServiceTax / 100)
 
                 Dim TreeTaxReb As Integer = ToiletTax1 - Math.Round(ToiletTax1 * SawachataTax / 100)

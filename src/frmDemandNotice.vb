@@ -1420,15 +1420,15 @@ Public Class frmDemandNotice
                 ' Each final component is a base amount less a rounded percentage taken from one
                 ' rebate column. The pairing goes by position, not by name: FinalNetTax comes from
                 ' ServiceTax with RebPropertyTax, FinalEduCess from NettTax with
-                ' RebVEducationCess, FinalOldPropertyTax from FinalGhanKachra with
-                ' RebEducationCess, FinalServiceTax from SwachtaNettTax with RebServiceTax, and
+                ' RebEducationCess, FinalOldPropertyTax from FinalGhanKachra with
+                ' RebVEducationCess, FinalServiceTax from SwachtaNettTax with RebServiceTax, and
                 ' FinalSwachtaTax from EducationCessAmt with RebSwachtaTax. For example,
                 ' ServiceTax 920 with RebPropertyTax 25 gives 920 - 230 = 690. A rebate of 100
                 ' gives zero and one above 100 gives a negative amount. Fire and tree tax take no
                 ' rebate.
                 FinalNetTax = CInt(ServiceTax - Math.Round(ServiceTax * RebPropertyTax / 100))
-                FinalEduCess = CInt(NettTax - Math.Round(NettTax * RebVEducationCess / 100))
-                FinalOldPropertyTax = CInt(FinalGhanKachra - Math.Round(FinalGhanKachra * RebEducationCess / 100))
+                FinalEduCess = CInt(NettTax - Math.Round(NettTax * RebEducationCess / 100))
+                FinalOldPropertyTax = CInt(FinalGhanKachra - Math.Round(FinalGhanKachra * RebVEducationCess / 100))
                 FinalServiceTax = CInt(SwachtaNettTax - Math.Round(SwachtaNettTax * RebServiceTax / 100))
                 FinalSwachtaTax = CInt(EducationCessAmt - Math.Round(EducationCessAmt * RebSwachtaTax / 100))
 
