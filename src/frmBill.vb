@@ -161,8 +161,8 @@ Public Class frmBill
                 ' PropertyID is placed in the SQL without quotes, so it must hold a numeric id.
                 Dim Aftrobjectionsqr As String = "Select * From afterobjection Where PropertyId =" & PropertyID
                 dtafterobjection = DB.ReturnDataTable(Aftrobjectionsqr)
-                Dim GrandRateableValueAfterObjection, GrandPropertyTaxAfterObjection, GrandEduTaxAfterObjection, GrandVEduTaxAfterObjection, GrandServiceTaxAfterObjection As Integer
-                Dim GrandTreeTaxAfterObjection, grandfiretaxAfterobjection, GrandSwachtaTaxAfterObjection As Integer
+                Dim GrandRateableValueAfterObjection, GrandPropertyTaxAfterObjection, GrandEduTaxAfterObjection, GrandVEduTaxAfterObjection, GrandServiceTaxAfterObjection As Decimal
+                Dim GrandTreeTaxAfterObjection, grandfiretaxAfterobjection, GrandSwachtaTaxAfterObjection As Decimal
                 Dim GrandTotalafterobjectonTax As Decimal
                 GrandRateableValueAfterObjection = 0
                 GrandPropertyTaxAfterObjection = 0
@@ -173,10 +173,9 @@ Public Class frmBill
                 GrandTreeTaxAfterObjection = 0
                 GrandSwachtaTaxAfterObjection = 0
                 GrandTotalafterobjectonTax = 0
-                ' Each column is read as text and added to an Integer, so every after-objection
+                ' Each column is read as text and added to a Decimal, so every after-objection
                 ' value must be numeric. A NULL becomes an empty string, which fails conversion
-                ' and ends the load through the outer Catch. Fractions are rounded to even on each
-                ' addition.
+                ' and ends the load through the outer Catch.
                 For j As Integer = 0 To dtafterobjection.Rows.Count - 1
                     GrandRateableValueAfterObjection += dtafterobjection.Rows(j)("RateableValue").ToString()
                     GrandPropertyTaxAfterObjection += dtafterobjection.Rows(j)("PropertyTax").ToString()
