@@ -64,6 +64,17 @@ Public Class CollectionTests
         Assert.Equal("Test Owner", search.txtOwnerName.Text)
         search.Close()
 
+        ' More than the payable amount is refused, and so is a payment for a property number
+        ' changed after the search; nothing is written.
+        Pay(main, "2001", (total + 1).ToString())
+        Assert.Equal({"Amount being paid is more than amount payable !"}, Ui.Messages)
+        BilledProperty(main, "2003")
+        Dim changed As frmBillCollection = Collect(main, "2001")
+        changed.txtPropertyNo.Text = "2003"
+        Ui.Run(Sub() changed.Button2.PerformClick())
+        Assert.Equal({"Please search the property again !"}, Ui.Messages)
+        Assert.Equal(0, Payments(bill).Rows.Count)
+
         ' A part payment above the bill's arrears-free Ghankachra gives every head its share of the
         ' bill; property tax takes what the rounding leaves.
         Dim receipt As DataRow = Pay(main, "2001", "300", cheque:=True)

@@ -57,6 +57,15 @@ Public Class ReportTestsA
         Check(yadi, "FloorDetails", "OuterArea1 OuterArea2 OuterArea3", "12|2|-")
         Dim stored = DB.ReturnDataTable("SELECT FinalTaxableValue, FinalPropertyTax, FinalEducationCess, FinalVEducationCess, FinalServiceTax, FinalSwachtaTax, FinalGrossTax FROM Property_Master WHERE PropertyID = " & id).Rows(0)
         Assert.Equal("1500|345|120|38|30|30|600".Split("|"c), stored.ItemArray.Select(Function(v) CDec(v).ToString("0.##")))
+
+        ' An education cess rebate of 50% (as Add Rebate stores it) comes off that cess, and a
+        ' property of seven floors after it, which no slab takes, gets no cess or service tax of 132/1.
+        DB.ExecDB("Update Property_Master Set RebEducationCess = 50 Where PropertyID = " & id)
+        Dim tall = TestData.AddProperty(main, "132", "132/2", floors:=Enumerable.Range(1, 7).Select(Function(n) (n, 83, 1D, 0D)).ToArray())
+        TestData.OpenReport(Of frmDemandNotice)(main, "Prarup Yadi", "132")
+        Dim cesses = Function(p As Integer) TestData.Rows("SELECT FinalEducationCess, FinalServiceTax FROM Property_Master WHERE PropertyID = " & p)(0).ItemArray.Select(Function(v) CDec(v).ToString("0.##"))
+        Assert.Equal({"60", "30"}, cesses(id))
+        Assert.Equal({"0", "0"}, cesses(tall))
     End Sub
 
     <Fact>

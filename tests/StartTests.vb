@@ -38,6 +38,9 @@ Public Class StartTests
         Ui.Run(Sub() main.UsersToolStripMenuItem.PerformClick())
         Assert.Equal({"Only Master Admin can can use this module!"}, Ui.Messages)
         Assert.Null(Ui.OpenForm(Of frmListUser)())
+        Ui.Run(Sub() main.UpdateTaxesToolStripMenuItem.PerformClick())
+        Assert.Equal({"Only Master Admin can can use this module!"}, Ui.Messages)
+        Assert.Null(Ui.OpenForm(Of frmUpdateTaxes)())
     End Sub
 End Class
 
