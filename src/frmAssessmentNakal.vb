@@ -146,8 +146,8 @@ Public Class frmAssessmentNakal
             Dim Motakainak4 As String
             Dim Motakainak5 As String
             Dim Motakainak6 As String
-            Dim PropertyTax As Decimal
-            Dim EducationCessTax As Decimal
+            Dim EducationCessAmount As Decimal
+            Dim ServiceTaxAmount As Decimal
             Dim strRatel As String
             Dim strPTax As String
             Dim FireTaxAmount As Decimal
@@ -227,8 +227,8 @@ Public Class frmAssessmentNakal
                 strUsage = "-"
                 strOuterArea = "-"
                 strUsage1 = ""
-                PropertyTax = 0
-                EducationCessTax = 0
+                EducationCessAmount = 0
+                ServiceTaxAmount = 0
                 SecondPK = dt.Rows(z)("PropertyID").ToString
                 ZoneNumber = Convert.ToDecimal(dt.Rows(z)("ZoneNumber"))
                 ' Convert.ToInt32 on a Decimal rounds halves to even, so a stored 2.5 toilets
@@ -432,7 +432,7 @@ Public Class frmAssessmentNakal
                 End If
                 ' The slab rates are chosen by the number of floor rows, from one to six. With no
                 ' floors, more than six floors, or a FinalTaxableValue of 75 or less, no branch
-                ' runs. PropertyTax and EducationCessTax then stay 0; strRatel and strPTax are not
+                ' runs. EducationCessAmount and ServiceTaxAmount then stay 0; strRatel and strPTax are not
                 ' reset per property, so they keep the previous property's values.
                 If dtfloor.Rows.Count <= 1 And dtfloor.Rows.Count > 0 Then
                     strUsage1 = strUsageTypename(0)
@@ -450,55 +450,55 @@ Public Class frmAssessmentNakal
                         ' Double, and Math.Round rounds halves to even: 2% of 125 is 2.5 and gives
                         ' 2.
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.02), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.02), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "2%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.03), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.03), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "3%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "4%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.05), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.05), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "5%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "6%"
                             strPTax = "0%"
                         End If
                     ElseIf Motakainak = "B" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.01), 0)
                             strRatel = "4%"
                             strPTax = "1%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.015), 0)
                             strRatel = "6%"
                             strPTax = "1.5%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.08), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.02), 0)
                             strRatel = "8%"
                             strPTax = "2%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.1), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.025), 0)
                             strRatel = "10%"
                             strPTax = "2.5%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.12), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.03), 0)
                             strRatel = "12%"
                             strPTax = "3%"
                         End If
@@ -522,109 +522,109 @@ Public Class frmAssessmentNakal
                     ' with no cess under A, or 8% = 160 plus a 2% cess of 40 under B.
                     If Motakainak1 = "A" And Motakainak2 = "A" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.02), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.02), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "2%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.03), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.03), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "3%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "4%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.05), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.05), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "5%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "6%"
                             strPTax = "0%"
                         End If
                     ElseIf Motakainak1 = "B" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.01), 0)
                             strRatel = "4%"
                             strPTax = "1%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.015), 0)
                             strRatel = "6%"
                             strPTax = "1.5%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.08), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.02), 0)
                             strRatel = "8%"
                             strPTax = "2%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.1), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.025), 0)
                             strRatel = "10%"
                             strPTax = "2.5%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.12), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.03), 0)
                             strRatel = "12%"
                             strPTax = "3%"
                         End If
                     ElseIf Motakainak1 = "B" Or Motakainak2 = "B" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.01), 0)
                             strRatel = "4%"
                             strPTax = "1%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.015), 0)
                             strRatel = "6%"
                             strPTax = "1.5%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.08), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.02), 0)
                             strRatel = "8%"
                             strPTax = "2%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.1), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.025), 0)
                             strRatel = "10%"
                             strPTax = "2.5%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.12), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.03), 0)
                             strRatel = "12%"
                             strPTax = "3%"
                         End If
                     Else
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.02), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.02), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "2%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.03), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.03), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "3%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "4%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.05), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.05), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "5%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "6%"
                             strPTax = "0%"
                         End If
@@ -650,109 +650,109 @@ Public Class frmAssessmentNakal
                     End If
                     If Motakainak1 = "A" And Motakainak2 = "A" And Motakainak3 = "A" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.02), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.02), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "2%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.03), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.03), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "3%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "4%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.05), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.05), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "5%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "6%"
                             strPTax = "0%"
                         End If
                     ElseIf Motakainak1 = "B" And Motakainak2 = "B" And Motakainak3 = "B" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.01), 0)
                             strRatel = "4%"
                             strPTax = "1%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.015), 0)
                             strRatel = "6%"
                             strPTax = "1.5%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.08), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.02), 0)
                             strRatel = "8%"
                             strPTax = "2%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.1), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.025), 0)
                             strRatel = "10%"
                             strPTax = "2.5%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.12), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.03), 0)
                             strRatel = "12%"
                             strPTax = "3%"
                         End If
                     ElseIf Motakainak1 = "B" Or Motakainak2 = "B" Or Motakainak3 = "B" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.01), 0)
                             strRatel = "4%"
                             strPTax = "1%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.015), 0)
                             strRatel = "6%"
                             strPTax = "1.5%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.08), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.02), 0)
                             strRatel = "8%"
                             strPTax = "2%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.1), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.025), 0)
                             strRatel = "10%"
                             strPTax = "2.5%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.12), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.03), 0)
                             strRatel = "12%"
                             strPTax = "3%"
                         End If
                     Else
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.02), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.02), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "2%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.03), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.03), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "3%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "4%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.05), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.05), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "5%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "6%"
                             strPTax = "0%"
                         End If
@@ -784,109 +784,109 @@ Public Class frmAssessmentNakal
                     End If
                     If Motakainak1 = "A" And Motakainak2 = "A" And Motakainak3 = "A" And Motakainak4 = "A" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.02), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.02), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "2%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.03), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.03), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "3%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "4%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.05), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.05), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "5%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "6%"
                             strPTax = "0%"
                         End If
                     ElseIf Motakainak1 = "B" And Motakainak2 = "B" And Motakainak3 = "B" And Motakainak4 = "B" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.01), 0)
                             strRatel = "4%"
                             strPTax = "1%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.015), 0)
                             strRatel = "6%"
                             strPTax = "1.5%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.08), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.02), 0)
                             strRatel = "8%"
                             strPTax = "2%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.1), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.025), 0)
                             strRatel = "10%"
                             strPTax = "2.5%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.12), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.03), 0)
                             strRatel = "12%"
                             strPTax = "3%"
                         End If
                     ElseIf Motakainak1 = "B" Or Motakainak2 = "B" Or Motakainak3 = "B" Or Motakainak4 = "B" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.01), 0)
                             strRatel = "4%"
                             strPTax = "1%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.015), 0)
                             strRatel = "6%"
                             strPTax = "1.5%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.08), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.02), 0)
                             strRatel = "8%"
                             strPTax = "2%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.1), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.025), 0)
                             strRatel = "10%"
                             strPTax = "2.5%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.12), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.03), 0)
                             strRatel = "12%"
                             strPTax = "3%"
                         End If
                     Else
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.02), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.02), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "2%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.03), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.03), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "3%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "4%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.05), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.05), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "5%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "6%"
                             strPTax = "0%"
                         End If
@@ -924,109 +924,109 @@ Public Class frmAssessmentNakal
                     End If
                     If Motakainak1 = "A" And Motakainak2 = "A" And Motakainak3 = "A" And Motakainak4 = "A" And Motakainak5 = "A" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.02), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.02), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "2%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.03), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.03), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "3%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "4%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.05), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.05), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "5%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "6%"
                             strPTax = "0%"
                         End If
                     ElseIf Motakainak1 = "B" And Motakainak2 = "B" And Motakainak3 = "B" And Motakainak4 = "B" And Motakainak5 = "B" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.01), 0)
                             strRatel = "4%"
                             strPTax = "1%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.015), 0)
                             strRatel = "6%"
                             strPTax = "1.5%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.08), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.02), 0)
                             strRatel = "8%"
                             strPTax = "2%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.1), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.025), 0)
                             strRatel = "10%"
                             strPTax = "2.5%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.12), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.03), 0)
                             strRatel = "12%"
                             strPTax = "3%"
                         End If
                     ElseIf Motakainak1 = "B" Or Motakainak2 = "B" Or Motakainak3 = "B" Or Motakainak4 = "B" Or Motakainak5 = "B" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.01), 0)
                             strRatel = "4%"
                             strPTax = "1%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.015), 0)
                             strRatel = "6%"
                             strPTax = "1.5%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.08), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.02), 0)
                             strRatel = "8%"
                             strPTax = "2%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.1), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.025), 0)
                             strRatel = "10%"
                             strPTax = "2.5%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.12), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.03), 0)
                             strRatel = "12%"
                             strPTax = "3%"
                         End If
                     Else
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.02), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.02), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "2%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.03), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.03), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "3%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "4%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.05), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.05), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "5%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "6%"
                             strPTax = "0%"
                         End If
@@ -1070,117 +1070,117 @@ Public Class frmAssessmentNakal
                     End If
                     If Motakainak1 = "A" And Motakainak2 = "A" And Motakainak3 = "A" And Motakainak4 = "A" And Motakainak5 = "A" And Motakainak6 = "A" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.02), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.02), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "2%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.03), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.03), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "3%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "4%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.05), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.05), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "5%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "6%"
                             strPTax = "0%"
                         End If
                     ElseIf Motakainak1 = "B" And Motakainak2 = "B" And Motakainak3 = "B" And Motakainak4 = "B" And Motakainak5 = "B" And Motakainak6 = "B" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.01), 0)
                             strRatel = "4%"
                             strPTax = "1%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.015), 0)
                             strRatel = "6%"
                             strPTax = "1.5%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.08), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.02), 0)
                             strRatel = "8%"
                             strPTax = "2%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.1), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.025), 0)
                             strRatel = "10%"
                             strPTax = "2.5%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.12), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.03), 0)
                             strRatel = "12%"
                             strPTax = "3%"
                         End If
                     ElseIf Motakainak1 = "B" Or Motakainak2 = "B" Or Motakainak3 = "B" Or Motakainak4 = "B" Or Motakainak5 = "B" Or Motakainak6 = "B" Then
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.01), 0)
                             strRatel = "4%"
                             strPTax = "1%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.015), 0)
                             strRatel = "6%"
                             strPTax = "1.5%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.08), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.02), 0)
                             strRatel = "8%"
                             strPTax = "2%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.1), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.025), 0)
                             strRatel = "10%"
                             strPTax = "2.5%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.12), 0)
-                            EducationCessTax = Math.Round((FinalTaxableValue * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValue * 0.03), 0)
                             strRatel = "12%"
                             strPTax = "3%"
                         End If
                     Else
                         If FinalTaxableValue > 75 And FinalTaxableValue <= 150 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.02), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.02), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "2%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 150 And FinalTaxableValue <= 300 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.03), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.03), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "3%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 300 And FinalTaxableValue <= 3000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.04), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.04), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "4%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 3000 And FinalTaxableValue <= 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.05), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.05), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "5%"
                             strPTax = "0%"
                         ElseIf FinalTaxableValue > 6000 Then
-                            PropertyTax = Math.Round((FinalTaxableValue * 0.06), 0)
-                            EducationCessTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValue * 0.06), 0)
+                            ServiceTaxAmount = 0
                             strRatel = "6%"
                             strPTax = "0%"
                         End If
                     End If
                 End If
                 ' For properties not taxed on rent, not open plots, and meeting the new-assessment
-                ' test, the slab results are discarded. PropertyTax takes the floor-summed
-                ' EducationCess, EducationCessTax takes the floor-summed ServiceTax from the
+                ' test, the slab results are discarded. EducationCessAmount takes the floor-summed
+                ' EducationCess, ServiceTaxAmount takes the floor-summed ServiceTax from the
                 ' per-floor calculation, and the rate labels are blanked. This step has to stay
                 ' after the slab block.
                 If intTaxonRent = CheckState.Unchecked Then
@@ -1190,8 +1190,8 @@ Public Class frmAssessmentNakal
                         If OldTaxableValue = Decimal.Zero Or OldTaxableValue = Decimal.One Or intNewAssessment = CheckState.Checked Or intConstChange = CheckState.Checked Or intUsageChange = CheckState.Checked Then
                             strRatel = " "
                             strPTax = " "
-                            PropertyTax = EducationCess
-                            EducationCessTax = ServiceTax
+                            EducationCessAmount = EducationCess
+                            ServiceTaxAmount = ServiceTax
                         End If
                     End If
                 End If
@@ -1202,8 +1202,8 @@ Public Class frmAssessmentNakal
                     FireTaxAmount = "0"
                     TreeTaxAmount = "0"
                     VEducationCessAmount = "0"
-                    PropertyTax = "0"
-                    EducationCessTax = "0"
+                    EducationCessAmount = "0"
+                    ServiceTaxAmount = "0"
                     GeneralTaxAmount = "0"
                     SwachtaTaxAmount = "0"
                 Else
@@ -1358,9 +1358,9 @@ Public Class frmAssessmentNakal
                 ' rounded. For example, a levy of 230 with a rebate of 10 gives 230 - 23 = 207. A
                 ' rebate of 100 zeroes the levy, and 0 leaves it unchanged.
                 intFinalPropertyTax = GeneralTaxAmount - Math.Round(GeneralTaxAmount * intRebPropertyTax / 100)
-                intFinalEducationCess = PropertyTax - Math.Round(PropertyTax * intRebEducationCess / 100)
+                intFinalEducationCess = EducationCessAmount - Math.Round(EducationCessAmount * intRebEducationCess / 100)
                 intFinalVEducationCess = VEducationCessAmount - Math.Round(VEducationCessAmount * intRebVEducationCess / 100)
-                intFinalServiceTax = EducationCessTax - Math.Round(EducationCessTax * intRebServiceTax / 100)
+                intFinalServiceTax = ServiceTaxAmount - Math.Round(ServiceTaxAmount * intRebServiceTax / 100)
                 intFinalSwachtaTax = SwachtaTaxAmount - Math.Round(SwachtaTaxAmount * intRebSwachtaTax / 100)
                 row.Item("NewPropertyNumber") = strname
                 row.Item("OldPropertyNumber") = Nagar_Parishad

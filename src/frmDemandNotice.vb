@@ -88,13 +88,13 @@ Public Class frmDemandNotice
             Dim IDPayProperty As Integer
             Dim ReqWadhiv As Integer
             Dim FinalNetTax, FinalEduCess, FinalOldPropertyTax, FinalServiceTax, FinalSwachtaTax As Integer
-            Dim NettTax As Decimal
-            Dim SwachtaNettTax As Decimal
-            Dim EducationCessAmt As Decimal
-            Dim ServiceTax As Decimal
+            Dim EducationCessAmount As Decimal
+            Dim ServiceTaxAmount As Decimal
+            Dim SwachtaTaxAmount As Decimal
+            Dim GeneralTaxAmount As Decimal
             Dim FireTax As Decimal
             Dim TreeTax As Decimal
-            Dim FinalGhanKachra As Decimal
+            Dim VEducationCessAmount As Decimal
             Dim UsageTypeNew, UsageType2, UsageType3, UsageType4, UsageType5, UsageType6 As String
             Dim UsageClass1, UsageClass2, UsageClass3, UsageClass4, UsageClass5, UsageClass6 As String
             Dim ResidentialGross As Integer
@@ -270,7 +270,7 @@ Public Class frmDemandNotice
                     TotalOldAreaRV = TotalOldAreaRV + Taxes.OldAreaRV
                     TaxableRentNew = CInt(TaxableRentNew + Taxes.TaxableRent)
                     ' ServiceTaxRate and EducationCessRate collect floor amounts, not rates. They
-                    ' later take the place of SwachtaNettTax and NettTax in the override after the
+                    ' later take the place of ServiceTaxAmount and EducationCessAmount in the override after the
                     ' slab step, and are printed as the ServiceTax and EducationCess columns.
                     ServiceTaxRate = CInt(ServiceTaxRate + Taxes.ServiceTax)
                     EducationCessRate = CInt(EducationCessRate + Taxes.EducationCess)
@@ -397,8 +397,8 @@ Public Class frmDemandNotice
                 ' NoUses, Toilet, OpenPlot, OpenTerrace, Educational and Gotha. These names are
                 ' matched against the enum names built in the floor loop, so renaming an
                 ' EUsageType member moves it into class B.
-                NettTax = 0
-                SwachtaNettTax = 0
+                EducationCessAmount = 0
+                ServiceTaxAmount = 0
                 If dt.Rows.Count <= 1 And dt.Rows.Count > 0 Then
 
                     UsageTypeNew = strUsagetypes(0)
@@ -412,41 +412,41 @@ Public Class frmDemandNotice
 
                     ' Slab bounds exclude the lower limit and include the upper. Class A charges 2
                     ' percent over 75 up to 150, then 3 up to 300, 4 up to 3000, 5 up to 6000 and
-                    ' 6 above that, with no SwachtaNettTax. Class B charges 4, 6, 8, 10 and 12
-                    ' percent, and adds SwachtaNettTax at 1, 1.5, 2, 2.5 and 3 percent. A value of
+                    ' 6 above that, with no ServiceTaxAmount. Class B charges 4, 6, 8, 10 and 12
+                    ' percent, and adds ServiceTaxAmount at 1, 1.5, 2, 2.5 and 3 percent. A value of
                     ' 75 or less matches no slab, so nothing is assigned here for it. In class B a
-                    ' value of 4000 gives NettTax 400 and SwachtaNettTax 100.
+                    ' value of 4000 gives EducationCessAmount 400 and ServiceTaxAmount 100.
                     If UsageClass1 = "A" Then
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
 
                             ' Math.Round without a mode rounds half to even, so 2 percent of 125
                             ' is 2.5 and becomes 2.
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "2%"
                             EducationCessPer = "0%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "3%"
                             EducationCessPer = "0%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "4%"
                             EducationCessPer = "0%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.05), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.05), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "5%"
                             EducationCessPer = "0%"
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "6%"
                             EducationCessPer = "0%"
 
@@ -458,33 +458,33 @@ Public Class frmDemandNotice
                         ' blocks, and the A table likewise. A rate change has to be made in each
                         ' copy.
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.01), 0)
                             EducationCess = "4%"
                             EducationCessPer = "1%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.015), 0)
                             EducationCess = "6%"
                             EducationCessPer = "1.5%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.08), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
                             EducationCess = "8%"
                             EducationCessPer = "2%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.1), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
                             EducationCess = "10%"
                             EducationCessPer = "2.5%"
 
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.12), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
                             EducationCess = "12%"
                             EducationCessPer = "3%"
 
@@ -514,32 +514,32 @@ Public Class frmDemandNotice
                     If UsageClass1 = "A" And UsageClass2 = "A" Then
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
 
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "2%"
                             EducationCessPer = "0%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "3%"
                             EducationCessPer = "0%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "4%"
                             EducationCessPer = "0%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.05), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.05), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "5%"
                             EducationCessPer = "0%"
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "6%"
                             EducationCessPer = "0%"
 
@@ -548,33 +548,33 @@ Public Class frmDemandNotice
                     ElseIf UsageClass1 = "B" Then
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.01), 0)
                             EducationCess = "4%"
                             EducationCessPer = "1%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.015), 0)
                             EducationCess = "6%"
                             EducationCessPer = "1.5%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.08), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
                             EducationCess = "8%"
                             EducationCessPer = "2%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.1), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
                             EducationCess = "10%"
                             EducationCessPer = "2.5%"
 
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.12), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
                             EducationCess = "12%"
                             EducationCessPer = "3%"
 
@@ -583,33 +583,33 @@ Public Class frmDemandNotice
                     ElseIf UsageClass1 = "B" Or UsageClass2 = "B" Then
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.01), 0)
                             EducationCess = "4%"
                             EducationCessPer = "1%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.015), 0)
                             EducationCess = "6%"
                             EducationCessPer = "1.5%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.08), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
                             EducationCess = "8%"
                             EducationCessPer = "2%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.1), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
                             EducationCess = "10%"
                             EducationCessPer = "2.5%"
 
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.12), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
                             EducationCess = "12%"
                             EducationCessPer = "3%"
 
@@ -618,32 +618,32 @@ Public Class frmDemandNotice
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
 
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "2%"
                             EducationCessPer = "0%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "3%"
                             EducationCessPer = "0%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "4%"
                             EducationCessPer = "0%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.05), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.05), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "5%"
                             EducationCessPer = "0%"
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "6%"
                             EducationCessPer = "0%"
 
@@ -678,32 +678,32 @@ Public Class frmDemandNotice
                     If UsageClass1 = "A" And UsageClass2 = "A" And UsageClass3 = "A" Then
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
 
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "2%"
                             EducationCessPer = "0%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "3%"
                             EducationCessPer = "0%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "4%"
                             EducationCessPer = "0%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.05), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.05), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "5%"
                             EducationCessPer = "0%"
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "6%"
                             EducationCessPer = "0%"
 
@@ -712,33 +712,33 @@ Public Class frmDemandNotice
                     ElseIf UsageClass1 = "B" And UsageClass2 = "B" And UsageClass3 = "B" Then
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.01), 0)
                             EducationCess = "4%"
                             EducationCessPer = "1%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.015), 0)
                             EducationCess = "6%"
                             EducationCessPer = "1.5%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.08), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
                             EducationCess = "8%"
                             EducationCessPer = "2%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.1), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
                             EducationCess = "10%"
                             EducationCessPer = "2.5%"
 
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.12), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
                             EducationCess = "12%"
                             EducationCessPer = "3%"
 
@@ -747,33 +747,33 @@ Public Class frmDemandNotice
                     ElseIf UsageClass1 = "B" Or UsageClass2 = "B" Or UsageClass3 = "B" Then
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.01), 0)
                             EducationCess = "4%"
                             EducationCessPer = "1%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.015), 0)
                             EducationCess = "6%"
                             EducationCessPer = "1.5%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.08), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
                             EducationCess = "8%"
                             EducationCessPer = "2%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.1), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
                             EducationCess = "10%"
                             EducationCessPer = "2.5%"
 
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.12), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
                             EducationCess = "12%"
                             EducationCessPer = "3%"
 
@@ -782,32 +782,32 @@ Public Class frmDemandNotice
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
 
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "2%"
                             EducationCessPer = "0%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "3%"
                             EducationCessPer = "0%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "4%"
                             EducationCessPer = "0%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.05), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.05), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "5%"
                             EducationCessPer = "0%"
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "6%"
                             EducationCessPer = "0%"
 
@@ -849,32 +849,32 @@ Public Class frmDemandNotice
                     If UsageClass1 = "A" And UsageClass2 = "A" And UsageClass3 = "A" And UsageClass4 = "A" Then
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
 
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "2%"
                             EducationCessPer = "0%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "3%"
                             EducationCessPer = "0%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "4%"
                             EducationCessPer = "0%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.05), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.05), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "5%"
                             EducationCessPer = "0%"
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "6%"
                             EducationCessPer = "0%"
 
@@ -884,33 +884,33 @@ Public Class frmDemandNotice
                     ElseIf UsageClass1 = "B" And UsageClass2 = "B" And UsageClass3 = "B" And UsageClass4 = "B" Then
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.01), 0)
                             EducationCess = "4%"
                             EducationCessPer = "1%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.015), 0)
                             EducationCess = "6%"
                             EducationCessPer = "1.5%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.08), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
                             EducationCess = "8%"
                             EducationCessPer = "2%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.1), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
                             EducationCess = "10%"
                             EducationCessPer = "2.5%"
 
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.12), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
                             EducationCess = "12%"
                             EducationCessPer = "3%"
 
@@ -920,33 +920,33 @@ Public Class frmDemandNotice
                     ElseIf UsageClass1 = "B" Or UsageClass2 = "B" Or UsageClass3 = "B" Or UsageClass4 = "B" Then
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.01), 0)
                             EducationCess = "4%"
                             EducationCessPer = "1%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.015), 0)
                             EducationCess = "6%"
                             EducationCessPer = "1.5%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.08), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
                             EducationCess = "8%"
                             EducationCessPer = "2%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.1), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
                             EducationCess = "10%"
                             EducationCessPer = "2.5%"
 
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.12), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
                             EducationCess = "12%"
                             EducationCessPer = "3%"
 
@@ -955,32 +955,32 @@ Public Class frmDemandNotice
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
 
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "2%"
                             EducationCessPer = "0%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "3%"
                             EducationCessPer = "0%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "4%"
                             EducationCessPer = "0%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.05), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.05), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "5%"
                             EducationCessPer = "0%"
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "6%"
                             EducationCessPer = "0%"
 
@@ -1030,32 +1030,32 @@ Public Class frmDemandNotice
                     If UsageClass1 = "A" And UsageClass2 = "A" And UsageClass3 = "A" And UsageClass4 = "A" And UsageClass5 = "A" Then
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
 
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "2%"
                             EducationCessPer = "0%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "3%"
                             EducationCessPer = "0%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "4%"
                             EducationCessPer = "0%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.05), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.05), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "5%"
                             EducationCessPer = "0%"
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "6%"
                             EducationCessPer = "0%"
 
@@ -1064,33 +1064,33 @@ Public Class frmDemandNotice
                     ElseIf UsageClass1 = "B" And UsageClass2 = "B" And UsageClass3 = "B" And UsageClass4 = "B" And UsageClass5 = "B" Then
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.01), 0)
                             EducationCess = "4%"
                             EducationCessPer = "1%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.015), 0)
                             EducationCess = "6%"
                             EducationCessPer = "1.5%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.08), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
                             EducationCess = "8%"
                             EducationCessPer = "2%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.1), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
                             EducationCess = "10%"
                             EducationCessPer = "2.5%"
 
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.12), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
                             EducationCess = "12%"
                             EducationCessPer = "3%"
 
@@ -1099,33 +1099,33 @@ Public Class frmDemandNotice
                     ElseIf UsageClass1 = "B" Or UsageClass2 = "B" Or UsageClass3 = "B" Or UsageClass4 = "B" Or UsageClass5 = "B" Then
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.01), 0)
                             EducationCess = "4%"
                             EducationCessPer = "1%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.015), 0)
                             EducationCess = "6%"
                             EducationCessPer = "1.5%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.08), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
                             EducationCess = "8%"
                             EducationCessPer = "2%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.1), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
                             EducationCess = "10%"
                             EducationCessPer = "2.5%"
 
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.12), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
                             EducationCess = "12%"
                             EducationCessPer = "3%"
 
@@ -1134,32 +1134,32 @@ Public Class frmDemandNotice
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
 
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "2%"
                             EducationCessPer = "0%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "3%"
                             EducationCessPer = "0%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "4%"
                             EducationCessPer = "0%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.05), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.05), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "5%"
                             EducationCessPer = "0%"
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "6%"
                             EducationCessPer = "0%"
 
@@ -1215,32 +1215,32 @@ Public Class frmDemandNotice
                     If UsageClass1 = "A" And UsageClass2 = "A" And UsageClass3 = "A" And UsageClass4 = "A" And UsageClass5 = "A" And UsageClass6 = "A" Then
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
 
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "2%"
                             EducationCessPer = "0%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "3%"
                             EducationCessPer = "0%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "4%"
                             EducationCessPer = "0%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.05), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.05), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "5%"
                             EducationCessPer = "0%"
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "6%"
                             EducationCessPer = "0%"
 
@@ -1249,33 +1249,33 @@ Public Class frmDemandNotice
                     ElseIf UsageClass1 = "B" And UsageClass2 = "B" And UsageClass3 = "B" And UsageClass4 = "B" And UsageClass5 = "B" And UsageClass6 = "B" Then
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.01), 0)
                             EducationCess = "4%"
                             EducationCessPer = "1%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.015), 0)
                             EducationCess = "6%"
                             EducationCessPer = "1.5%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.08), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
                             EducationCess = "8%"
                             EducationCessPer = "2%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.1), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
                             EducationCess = "10%"
                             EducationCessPer = "2.5%"
 
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.12), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
                             EducationCess = "12%"
                             EducationCessPer = "3%"
 
@@ -1284,33 +1284,33 @@ Public Class frmDemandNotice
                     ElseIf UsageClass1 = "B" Or UsageClass2 = "B" Or UsageClass3 = "B" Or UsageClass4 = "B" Or UsageClass5 = "B" Or UsageClass6 = "B" Then
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.01), 0)
                             EducationCess = "4%"
                             EducationCessPer = "1%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.015), 0)
                             EducationCess = "6%"
                             EducationCessPer = "1.5%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.08), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.08), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
                             EducationCess = "8%"
                             EducationCessPer = "2%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.1), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.025), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.1), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
                             EducationCess = "10%"
                             EducationCessPer = "2.5%"
 
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.12), 0)
-                            SwachtaNettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.12), 0)
+                            ServiceTaxAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
                             EducationCess = "12%"
                             EducationCessPer = "3%"
 
@@ -1319,32 +1319,32 @@ Public Class frmDemandNotice
 
                         If 75 < FinalTaxableValueNew And FinalTaxableValueNew <= 150 Then
 
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.02), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.02), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "2%"
                             EducationCessPer = "0%"
 
                         ElseIf 150 < FinalTaxableValueNew And FinalTaxableValueNew <= 300 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.03), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.03), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "3%"
                             EducationCessPer = "0%"
 
                         ElseIf 300 < FinalTaxableValueNew And FinalTaxableValueNew <= 3000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.04), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.04), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "4%"
                             EducationCessPer = "0%"
 
                         ElseIf 3000 < FinalTaxableValueNew And FinalTaxableValueNew <= 6000 Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.05), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.05), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "5%"
                             EducationCessPer = "0%"
 
                         ElseIf 6000 < FinalTaxableValueNew Then
-                            NettTax = Math.Round((FinalTaxableValueNew * 0.06), 0)
-                            SwachtaNettTax = 0
+                            EducationCessAmount = Math.Round((FinalTaxableValueNew * 0.06), 0)
+                            ServiceTaxAmount = 0
                             EducationCess = "6%"
                             EducationCessPer = "0%"
 
@@ -1357,8 +1357,8 @@ Public Class frmDemandNotice
                 ' This override runs only when the property is not taxed on rent and not flagged
                 ' OpenPlot, and it took the newly assessed branch of the ratable value step (old
                 ' value 0 or 1, or NewAssessment, ConstChange or UsageChange equal to 1). For such
-                ' a property the slab results just computed are replaced: NettTax becomes the sum
-                ' of the floors' EducationCess amounts and SwachtaNettTax the sum of their
+                ' a property the slab results just computed are replaced: EducationCessAmount becomes the sum
+                ' of the floors' EducationCess amounts and ServiceTaxAmount the sum of their
                 ' ServiceTax amounts. The slab rates therefore reach the notice only for
                 ' properties valued from their old ratable value, open plots and rent-taxed
                 ' properties.
@@ -1370,8 +1370,8 @@ Public Class frmDemandNotice
 
                             EducationCess = " "
                             EducationCessPer = " "
-                            NettTax = EducationCessRate
-                            SwachtaNettTax = ServiceTaxRate
+                            EducationCessAmount = EducationCessRate
+                            ServiceTaxAmount = ServiceTaxRate
 
                         End If
                     End If
@@ -1386,23 +1386,23 @@ Public Class frmDemandNotice
 
                     FireTax = "0"
                     TreeTax = "0"
-                    FinalGhanKachra = "0"
-                    NettTax = "0"
-                    SwachtaNettTax = "0"
-                    ServiceTax = "0"
-                    EducationCessAmt = "0"
+                    VEducationCessAmount = "0"
+                    EducationCessAmount = "0"
+                    ServiceTaxAmount = "0"
+                    GeneralTaxAmount = "0"
+                    SwachtaTaxAmount = "0"
 
                 Else
 
                     ' These components are flat shares of the final taxable value: fire 1.5
-                    ' percent, tree 1 percent, FinalGhanKachra 2.5 percent and ServiceTax 23
-                    ' percent. EducationCessAmt is 30 per toilet instead. A value of 4000 with 3
+                    ' percent, tree 1 percent, VEducationCessAmount 2.5 percent and GeneralTaxAmount 23
+                    ' percent. SwachtaTaxAmount is 30 per toilet instead. A value of 4000 with 3
                     ' toilets gives 60, 40, 100, 920 and 90.
                     FireTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
                     TreeTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
-                    FinalGhanKachra = Math.Round((FinalTaxableValueNew * 0.025), 0)
-                    ServiceTax = Math.Round((FinalTaxableValueNew * 0.23), 0)
-                    EducationCessAmt = NoOfToilets * 30
+                    VEducationCessAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
+                    GeneralTaxAmount = Math.Round((FinalTaxableValueNew * 0.23), 0)
+                    SwachtaTaxAmount = NoOfToilets * 30
 
                 End If
 
@@ -1418,19 +1418,19 @@ Public Class frmDemandNotice
                     drowNewRow("Legal") = "N"
                 End If
                 ' Each final component is a base amount less a rounded percentage taken from one
-                ' rebate column. The pairing goes by position, not by name: FinalNetTax comes from
-                ' ServiceTax with RebPropertyTax, FinalEduCess from NettTax with
-                ' RebEducationCess, FinalOldPropertyTax from FinalGhanKachra with
-                ' RebVEducationCess, FinalServiceTax from SwachtaNettTax with RebServiceTax, and
-                ' FinalSwachtaTax from EducationCessAmt with RebSwachtaTax. For example,
-                ' ServiceTax 920 with RebPropertyTax 25 gives 920 - 230 = 690. A rebate of 100
+                ' rebate column: FinalNetTax comes from
+                ' GeneralTaxAmount with RebPropertyTax, FinalEduCess from EducationCessAmount with
+                ' RebEducationCess, FinalOldPropertyTax from VEducationCessAmount with
+                ' RebVEducationCess, FinalServiceTax from ServiceTaxAmount with RebServiceTax, and
+                ' FinalSwachtaTax from SwachtaTaxAmount with RebSwachtaTax. For example,
+                ' GeneralTaxAmount 920 with RebPropertyTax 25 gives 920 - 230 = 690. A rebate of 100
                 ' gives zero and one above 100 gives a negative amount. Fire and tree tax take no
                 ' rebate.
-                FinalNetTax = CInt(ServiceTax - Math.Round(ServiceTax * RebPropertyTax / 100))
-                FinalEduCess = CInt(NettTax - Math.Round(NettTax * RebEducationCess / 100))
-                FinalOldPropertyTax = CInt(FinalGhanKachra - Math.Round(FinalGhanKachra * RebVEducationCess / 100))
-                FinalServiceTax = CInt(SwachtaNettTax - Math.Round(SwachtaNettTax * RebServiceTax / 100))
-                FinalSwachtaTax = CInt(EducationCessAmt - Math.Round(EducationCessAmt * RebSwachtaTax / 100))
+                FinalNetTax = CInt(GeneralTaxAmount - Math.Round(GeneralTaxAmount * RebPropertyTax / 100))
+                FinalEduCess = CInt(EducationCessAmount - Math.Round(EducationCessAmount * RebEducationCess / 100))
+                FinalOldPropertyTax = CInt(VEducationCessAmount - Math.Round(VEducationCessAmount * RebVEducationCess / 100))
+                FinalServiceTax = CInt(ServiceTaxAmount - Math.Round(ServiceTaxAmount * RebServiceTax / 100))
+                FinalSwachtaTax = CInt(SwachtaTaxAmount - Math.Round(SwachtaTaxAmount * RebSwachtaTax / 100))
 
 
                 ' Reset for each property, so a PropertyType not listed below, or a start year
