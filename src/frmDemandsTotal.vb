@@ -61,7 +61,7 @@ Public Class frmDemandsTotal
             Dim OpenPlotArea As Decimal
             Dim OpenPlotAreaInSqFt As Decimal
             Dim PropType As String
-            Dim PropFloorCount As Integer
+            Dim NonRentedValuation As Integer
             Dim TotalPropRent As Integer
             Dim EducationCess, FireTax, GrossTax, MaintenanceExpanse, NettTax As Integer
             Dim PropertyValue, ServiceTax, TaxablePropertyValue, TreeTax, ValuationRateSqFt As Integer
@@ -133,7 +133,7 @@ Public Class frmDemandsTotal
                 TaxablePropertyValue = 0
                 TreeTax = 0
                 ValuationRateSqFt = 0
-                PropFloorCount = 0
+                NonRentedValuation = 0
                 TotalPropRent = 0
                 ResNettTax = 0
                 ResEduCess = 0
@@ -217,11 +217,11 @@ Public Class frmDemandsTotal
                             GT = CInt(GT + pTax.GrossTax)
                         End If
                         ' Monthly rent is annualised, so 500 becomes 6000. A floor with rent under
-                        ' 1 adds its computed value to PropFloorCount instead.
+                        ' 1 adds its computed value to NonRentedValuation instead.
                         If Rent >= 1 Then
                             TotalPropRent = CInt(TotalPropRent + Rent * 12)
                         Else
-                            PropFloorCount = CInt(PropFloorCount + oTax.PropertyValue)
+                            NonRentedValuation = CInt(NonRentedValuation + oTax.PropertyValue)
                         End If
                         ' The counter advances once per floor row, so it never passes the array
                         ' bounds.
@@ -248,7 +248,7 @@ Public Class frmDemandsTotal
                     MaintenanceExpanse = CInt(oTax.MaintenanceExpanse)
                     NettTax = CInt(oTax.NettTax)
                     PropertyValue = CInt(oTax.PropertyValue)
-                    PropFloorCount = PropertyValue
+                    NonRentedValuation = PropertyValue
                     ServiceTax = CInt(oTax.ServiceTax)
 
                     TaxablePropertyValue = CInt(oTax.TaxablePropertyValue)
@@ -309,7 +309,7 @@ Public Class frmDemandsTotal
                 frow.Item("OpenLandAreaSqMt") = OpenPlotAreaInSqFt
                 frow.Item("FloorTotalValuation") = PropertyValue
                 ' The non-rented column receives only the value of floors without rent.
-                frow.Item("NonRentedFloorsValuation") = PropFloorCount
+                frow.Item("NonRentedFloorsValuation") = NonRentedValuation
                 frow.Item("TotalDepriciation") = Depreciation
                 frow.Item("TotalRent") = TotalPropRent
 

@@ -83,10 +83,10 @@ Public Class frmListSamayojan
 
             Dim cc_SamayojanId As Integer = dt.Rows(0)("SamayojanId")
             Dim cc_BillId As Integer = dt.Rows(0)("BillId")
-            Dim cc_TotalTax As Decimal = dt.Rows(0)("ActualAmount")
-            Dim cc_Penalty As Decimal = dt.Rows(0)("SamayojanAmount")
+            Dim cc_ActualAmount As Decimal = dt.Rows(0)("ActualAmount")
+            Dim cc_SamayojanAmount As Decimal = dt.Rows(0)("SamayojanAmount")
             ' The bill's new penalty is ActualAmount less the SamayojanAmount rebate, e.g. 300 - 50 = 250.
-            Dim cc_UpdateTax As Decimal = cc_TotalTax - cc_Penalty
+            Dim cc_UpdateTax As Decimal = cc_ActualAmount - cc_SamayojanAmount
 
 
             Dim cc_Now As Date = DateTime.Now
