@@ -1,4 +1,4 @@
-''' <summary>Property Manager jobs on a listed property (JOBS.md 10, 11 and 13) through frmMain's menus and the forms' buttons.</summary>
+''' <summary>Property Manager's actions on a listed property (tax on rent, rebate, objections, thakbaki, revaluation) through frmMain's menus and the forms' buttons.</summary>
 <Collection("Database")>
 Public Class PropertyActionTests
     Implements IDisposable

@@ -1,4 +1,4 @@
-''' <summary>Property Manager jobs (JOBS.md 5 to 9) through frmMain's menus and the forms' buttons.</summary>
+''' <summary>Property Manager's add, list, edit, delete and floor screens through frmMain's menus and the forms' buttons.</summary>
 <Collection("Database")>
 Public Class PropertyTests
     Implements IDisposable

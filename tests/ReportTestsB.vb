@@ -1,5 +1,5 @@
 ''' <summary>
-''' Report > Reports (frmReportFilter) jobs 29 to 34: each report picked as a user picks it, by ward
+''' Report > Reports (frmReportFilter), YadiBackPage to DemandRegisterPage2: each report picked as a user picks it, by ward
 ''' or by number, and read from the report viewer's grids.
 ''' </summary>
 <Collection("Database")>
