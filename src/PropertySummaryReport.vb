@@ -722,7 +722,7 @@ Public Class PropertySummaryReport
                 objRow("FinalTaxableValue") = FinalTaxableValue
                 ' Net tax is 23 percent of the final taxable value, so 2000 gives 460. This is
                 ' recomputed in the gross below and must match it.
-                objRow("FinalNetTax") = Math.Round(FinalTaxableValue * 0.23, 0)
+                objRow("FinalNetTax") = Math.Round(FinalTaxableValue * (TAX_RATE / 100), 0)
                 objRow("FinalEduCess") = FinalET
                 objRow("OldPropertyTax") = FinalGhanKachra
                 objRow("FinalServiceTax") = FinalST
@@ -733,7 +733,7 @@ Public Class PropertySummaryReport
                 ' The gross is the 23 percent net tax plus cess, service tax, the 2.5 percent charge,
                 ' fire tax, tree tax and 30 per toilet. Example: 2000, all
                 ' class A, 3 toilets gives 460 + 80 + 0 + 50 + 30 + 20 + 90 = 730.
-                objRow("FinalGrossTax") = (Math.Round(FinalTaxableValue * 0.23, 0)) + FinalET + FinalST + FinalGhanKachra + FinalFT + FinalTT + (NoOfToilets * 30)
+                objRow("FinalGrossTax") = (Math.Round(FinalTaxableValue * (TAX_RATE / 100), 0)) + FinalET + FinalST + FinalGhanKachra + FinalFT + FinalTT + (NoOfToilets * 30)
                 objRow("OldTaxableValue") = Ratable
                 ' Each joined column has one line per floor, in the order Property_Floor returned
                 ' the floors. OpenPlot floors leave a Nothing entry in ConstructionYears, which

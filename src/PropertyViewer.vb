@@ -1079,7 +1079,7 @@ Public Class PropertyViewer
                     intFireTax = CInt(dblsasu * 0.015)
                     intTreeTax = CInt(dblsasu * 0.01)
                     intJalKar = CInt(dblsasu * 0.025)
-                    dblPropertyTax = CInt(dblsasu * 0.23)
+                    dblPropertyTax = CInt(dblsasu * (TAX_RATE / 100))
                     dblSwachtaTax = intToilets * 30
                 End If
                 Dim intFinalNettTax As Integer
@@ -1117,7 +1117,7 @@ Public Class PropertyViewer
                 rwData("TaxablePropertyValue") = intTaxableArea
                 ' This is 23% of the floor-sum taxable value, so it ignores the caps, rent
                 ' override and exemptions that shape dblPropertyTax. For example, 5000 gives 1150.
-                rwData("NettTax") = intTaxableArea * 0.23
+                rwData("NettTax") = intTaxableArea * (TAX_RATE / 100)
                 rwData("EducationCess") = dblEducationCess
                 rwData("ServiceTax") = dblServiceTax
                 rwData("FireTax") = intFireTax

@@ -1213,7 +1213,7 @@ Public Class frmAssessmentNakal
                     FireTaxAmount = Math.Round((FinalTaxableValue * 0.015), 0)
                     TreeTaxAmount = Math.Round((FinalTaxableValue * 0.01), 0)
                     VEducationCessAmount = Math.Round((FinalTaxableValue * 0.025), 0)
-                    GeneralTaxAmount = Math.Round((FinalTaxableValue * 0.23), 0)
+                    GeneralTaxAmount = Math.Round((FinalTaxableValue * (TAX_RATE / 100)), 0)
                     SwachtaTaxAmount = NoOfToilets * 30
                 End If
 

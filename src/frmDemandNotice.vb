@@ -1401,7 +1401,7 @@ Public Class frmDemandNotice
                     FireTax = Math.Round((FinalTaxableValueNew * 0.015), 0)
                     TreeTax = Math.Round((FinalTaxableValueNew * 0.01), 0)
                     VEducationCessAmount = Math.Round((FinalTaxableValueNew * 0.025), 0)
-                    GeneralTaxAmount = Math.Round((FinalTaxableValueNew * 0.23), 0)
+                    GeneralTaxAmount = Math.Round((FinalTaxableValueNew * (TAX_RATE / 100)), 0)
                     SwachtaTaxAmount = NoOfToilets * 30
 
                 End If
