@@ -8,7 +8,6 @@ Public Class OpenPlotViewer
     ''' </summary>
     Public FormNumber As String
     Public WardNo As String
-    Private loadedReport As ReportDocument
 
     Private Sub OpenPlotViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim report As New rptOpenPlot
@@ -150,15 +149,9 @@ Public Class OpenPlotViewer
             report.SetDataSource(ds)
             CrystalReportViewer1.ReportSource = report
         End If
-        loadedReport = report
     End Sub
 
     Private Sub OpenPlotViewer_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        If loadedReport IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            loadedReport.Close()
-            loadedReport.Dispose()
-            loadedReport = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1)
     End Sub
 End Class

@@ -234,7 +234,7 @@ Public Class frmDemandRegister
             ds.Tables.Add(dtFloorDetails)
 
             If ds.Tables.Count > 0 Then
-                DisposeReportSource()
+                ReleaseReport(Me.CrystalReportViewer1)
                 rptDoc.SetDataSource(ds)
                 Me.CrystalReportViewer1.ReportSource = rptDoc
             End If
@@ -244,15 +244,6 @@ Public Class frmDemandRegister
     End Sub
 
     Private Sub frmDemandRegister_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        DisposeReportSource()
-    End Sub
-
-    Private Sub DisposeReportSource()
-        Dim oldReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        Me.CrystalReportViewer1.ReportSource = Nothing
-        If oldReport IsNot Nothing Then
-            oldReport.Close()
-            oldReport.Dispose()
-        End If
+        ReleaseReport(Me.CrystalReportViewer1)
     End Sub
 End Class

@@ -440,8 +440,6 @@ Public Class frmDemandsTotal
 
 
     Private Sub frmDemandsTotal_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
-        Dim objReport As IDisposable = TryCast(Me.CrystalReportViewer1.ReportSource, IDisposable)
-        Me.CrystalReportViewer1.ReportSource = Nothing
-        If objReport IsNot Nothing Then objReport.Dispose()
+        ReleaseReport(Me.CrystalReportViewer1)
     End Sub
 End Class

@@ -1505,4 +1505,13 @@ Module mdlGlobal
     End Function
 #End Region
 
+    ''' <summary>Closes and disposes the report a viewer shows, and leaves the viewer empty.</summary>
+    Public Sub ReleaseReport(ByVal viewer As CrystalDecisions.Windows.Forms.CrystalReportViewer)
+        Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        viewer.ReportSource = Nothing
+        If report IsNot Nothing Then
+            report.Close()
+            report.Dispose()
+        End If
+    End Sub
 End Module
