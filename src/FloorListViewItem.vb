@@ -15,7 +15,7 @@ Public Class FloorListViewItem
         Residential = Asc("S")
         Shop = Asc("T")
         OpenPlot = Asc("Z")
-        Office = Asc("h")
+        Office = Asc("O")
         Temple = Asc("U")
         Hotel = Asc("H")
         GovtInst = Asc("G")

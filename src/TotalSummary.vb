@@ -209,7 +209,7 @@ Public Class TotalSummary
 
 
             Dim CommDataTable As DataTable
-            Dim CommCommand As String = "SELECT DISTINCT Property_Master.PropertyId, Property_Floor.UsageType FROM Property_Master Inner Join Property_Floor On Property_Master.PropertyId = Property_Floor.PropertyId where (Property_Floor.UsageType = 84 Or Property_Floor.UsageType = 104 Or Property_Floor.UsageType = 72 Or Property_Floor.UsageType = 71 Or Property_Floor.UsageType = 69 Or Property_Floor.UsageType = 68 Or Property_Floor.UsageType = 77 Or Property_Floor.UsageType = 73 Or Property_Floor.UsageType = 66 Or Property_Floor.UsageType = 89 Or Property_Floor.UsageType = 92 Or Property_Floor.UsageType = 93 Or Property_Floor.UsageType = 94 Or Property_Floor.UsageType = 95) " & " And NewWardNo ='" & SafePrabhagNo & "'"
+            Dim CommCommand As String = "SELECT DISTINCT Property_Master.PropertyId, Property_Floor.UsageType FROM Property_Master Inner Join Property_Floor On Property_Master.PropertyId = Property_Floor.PropertyId where (Property_Floor.UsageType = 84 Or Property_Floor.UsageType = 79 Or Property_Floor.UsageType = 72 Or Property_Floor.UsageType = 71 Or Property_Floor.UsageType = 69 Or Property_Floor.UsageType = 68 Or Property_Floor.UsageType = 77 Or Property_Floor.UsageType = 73 Or Property_Floor.UsageType = 66 Or Property_Floor.UsageType = 89 Or Property_Floor.UsageType = 92 Or Property_Floor.UsageType = 93 Or Property_Floor.UsageType = 94 Or Property_Floor.UsageType = 95) " & " And NewWardNo ='" & SafePrabhagNo & "'"
             CommDataTable = DB.ReturnDataTable(CommCommand)
             r_ward = CommDataTable.Rows.Count
 

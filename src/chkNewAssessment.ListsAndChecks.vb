@@ -32,7 +32,7 @@ Partial Class chkNewAssessment
         ' step with that enum.
         dt.Rows.Add("Residential", 83)
         dt.Rows.Add("Shop", 84)
-        dt.Rows.Add("Office", 104)
+        dt.Rows.Add("Office", 79)
         dt.Rows.Add("OpenPlot", 90)
         dt.Rows.Add("Temple", 85)
         dt.Rows.Add("Hotel", 72)

@@ -71,7 +71,7 @@ Public Class frmAddFloor
         ' "Shop" is saved as Asc("T") = 84.
         dt.Rows.Add("Residential", Asc("S"))
         dt.Rows.Add("Shop", Asc("T"))
-        dt.Rows.Add("Office", Asc("h"))
+        dt.Rows.Add("Office", Asc("O"))
         dt.Rows.Add("OpenPlot", Asc("Z"))
         dt.Rows.Add("Temple", Asc("U"))
         dt.Rows.Add("Hotel", Asc("H"))

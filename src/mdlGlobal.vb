@@ -963,9 +963,9 @@ Module mdlGlobal
 
         '' valuation rate
         PropertyInfoObj.ValuationRateSqFt = 0
-        ' Types 84, 104, 69, 71 and 73 are rated at twice the table rate: 50 sq m of class A, zone
+        ' Types 84, 79, 69, 71 and 73 are rated at twice the table rate: 50 sq m of class A, zone
         ' 1, age 3 goes from 130 to 260 per sq m, so the annual value is 50 × 260 × 12 = 156000.
-        If PropertyType = 84 Or PropertyType = 104 Or PropertyType = 69 Or PropertyType = 71 Then
+        If PropertyType = 84 Or PropertyType = 79 Or PropertyType = 69 Or PropertyType = 71 Then
             PropertyInfoObj.ValuationRateSqMt = 2 * GetValuationRateInSqMt(ConstructionType, PropertyType, ConstructionYear, ZoneNumber)
         ElseIf PropertyType = 73 Then
             PropertyInfoObj.ValuationRateSqMt = 2 * GetValuationRateInSqMt(ConstructionType, PropertyType, ConstructionYear, ZoneNumber)

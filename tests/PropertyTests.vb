@@ -33,12 +33,12 @@ Public Class PropertyTests
         Assert.Empty(f.lvFloors.Items)
 
         f.cmbFloorNo.SelectedValue = 3
-        f.cmbFloorUsage.SelectedValue = 84
+        f.cmbFloorUsage.SelectedIndex = f.cmbFloorUsage.FindStringExact("Church")
         f.txtOuterArea.Text = "40"
         f.btnAddFloor.PerformClick()
         f.lvFloors.Items(0).Selected = True
         TestData.DoubleClick(f.lvFloors)
-        Assert.Equal({3, 84, 40}, {CInt(f.cmbFloorNo.SelectedValue), CInt(f.cmbFloorUsage.SelectedValue), CInt(f.txtOuterArea.Text)})
+        Assert.Equal({"3", "Church", "40"}, {CStr(f.cmbFloorNo.SelectedValue), f.cmbFloorUsage.Text, f.txtOuterArea.Text})
         f.txtOuterArea.Text = "45"
         f.btnAddFloor.PerformClick()
         Assert.Equal({"Add Floor", "45"}, {f.btnAddFloor.Text, f.lvFloors.Items.Cast(Of FloorListViewItem).Single().OuterArea.ToString()})

@@ -106,6 +106,9 @@ Public Class ReportTestsA
         Dim summary = TestData.OpenReport(Of TotalSummary)(main, "TotalSummary", "15")
         Check(summary, "PropertyMaster", "FinalTaxableValue ThakbakiPropertyTax ThakbakiEducationTax ThakbakiVEducationTax ThakbakiServiceTax ThakbakiFireTax ThakbakiTreeTax ThakbakiSwachhtaTax ThakbakiTotalTax", "3984|917|220|100|30|60|39|90|1456")
         Check(summary, "PropertyMaster", "GrandPropertyTax GrandEducationTax GrandTotalTax FinalGrossTax ResiProperty CommProperty OtherProperty", "-286|-50|-428|1028|3|1|0")
+        ' A church (usage 104) counts among the other properties alone.
+        TestData.AddProperty(main, "15", "15/4", floors:={(2, 104, 10D, 0D)})
+        Check(TestData.OpenReport(Of TotalSummary)(main, "TotalSummary", "15"), "PropertyMaster", "ResiProperty CommProperty OtherProperty", "3|1|1")
     End Sub
 
     <Fact>
