@@ -124,6 +124,8 @@ Public Class frmListBillDataCollection
                 PaymentDeleteCommand = "DELETE FROM PaymentData Where PaymentId=" & CStr(PropertyID)
 
                 If MessageBox.Show("Delete a payment record?", "INFO", MessageBoxButtons.YesNo) = DialogResult.Yes Then
+                    ' The log names the property the payment was made for.
+                    Dim PaymentPropertyId As Object = DB.ReturnDataTable("SELECT PropertyId FROM PaymentData Where PaymentId = @PaymentId", {New SqlParameter("@PaymentId", PropertyID)}).Rows(0)(0)
                     DB.ExecDB(PaymentDeleteCommand)
 
                     Dim strAction As String
@@ -133,7 +135,7 @@ Public Class frmListBillDataCollection
 
                     strAction = "PaymentDeleted"
 
-                    sqlAction = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & CStr(PropertyID) & ",'" & strAction & "', " & CStr(UserId) & ", '" & dtNow & "' )"
+                    sqlAction = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & CStr(PaymentPropertyId) & ",'" & strAction & "', " & CStr(UserId) & ", '" & strNow & "' )"
                     DB.ExecDB(sqlAction)
 
                     MessageBox.Show("Payment Deleted Successfully", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -184,6 +186,11 @@ Public Class frmListBillDataCollection
     End Sub
 
     Private Sub dgvPropertyList_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvPropertyList.CellValueChanged
+        ' As with deleting, only the master admin may change a payment.
+        If DB.ReturnDataTable("Select role From Login Where UserId = @UserId", {New SqlParameter("@UserId", UserId)}).Rows(0)(0).ToString <> "0" Then
+            MessageBox.Show("Only Master Admin can edit a payment record!", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
 
         PropertyID = Convert.ToInt32(dgvPropertyList.CurrentRow.Cells(0).Value)
         Dim ColumnName As String = sender.columns(e.ColumnIndex).headercell.value

@@ -145,12 +145,22 @@ Public Class CollectionTests
         ' session's 60 and 38, the arrears' less their share of the first payment of 100.
         Assert.Equal({"60", "38", "51", "32"}, {"FinalEduCess", "FinalVEduCess", "ThakbakiEducationTax", "ThakbakiVEducationTax"}.Select(Function(c) reported(0)(c).ToString()))
 
+        ' A user of role 1 may open the list, but not change a payment.
+        DB.ExecDB("Insert Into Login (UserName, Password, Role) Values ('clerk2', 'clerk', 1)")
+        Dim clerk As New frmMain With {.UserId = CInt(DB.ReturnScaler("Select UserId From Login Where UserName = 'clerk2'"))}
+        clerk.Show()
+        Ui.Run(Sub() clerk.ListCollectionToolStripMenuItem.PerformClick())
+        Dim clerkList As frmListBillDataCollection = Ui.OpenForm(Of frmListBillDataCollection)()
+        Ui.Run(Sub() clerkList.dgvPropertyList.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = ids(1)).Cells("PaidAmount").Value = 1)
+        Assert.Equal({"Only Master Admin can edit a payment record!"}, Ui.Messages)
+        Assert.NotEqual(1D, CDec(DB.ReturnScaler("SELECT PaidAmount FROM PaymentData WHERE PaymentId = " & ids(1))))
+
         Ui.Run(Sub() list.Button3.PerformClick())
         list.dgvPropertyList.CurrentCell = list.dgvPropertyList.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = ids(0)).Cells(0)
         Ui.Run(Sub() list.Button1.PerformClick())
         Assert.Equal({"Delete a payment record?", "Payment Deleted Successfully"}, Ui.Messages)
         Assert.Equal(1, Payments(bill).Rows.Count)
-        Assert.True(DB.RecordExists("SELECT * FROM PropertyAction WHERE Action = 'PaymentDeleted' AND PropertyId = " & ids(0)))
+        Assert.True(DB.RecordExists("SELECT * FROM PropertyAction WHERE Action = 'PaymentDeleted' AND PropertyId = " & CInt(bill("PropertyId")) & " AND Actiondate LIKE '" & Date.Today.ToString("dd-MM-yyyy") & " %'"))
         Ui.Run(Sub() list.Button3.PerformClick())
         Assert.DoesNotContain(ids(0), listed())
     End Sub
