@@ -7,8 +7,9 @@ Public Class frmUpdateTaxes
         Dim Sql As String
 
         If txtPropertyId.Text = "" Then
-            Sql = "SELECT * FROM Property_Master Order by NewWardNo, PropertyId"
-            _DT = DB.ReturnDataTable(Sql)
+            ' A picked ward limits the update to that ward; with none picked every ward is updated.
+            Sql = "SELECT * FROM Property_Master" & If(ComboBox1.SelectedIndex < 0, "", " Where NewWardNo = @Ward") & " Order by NewWardNo, PropertyId"
+            _DT = DB.ReturnDataTable(Sql, {New SqlParameter("@Ward", ComboBox1.Text)})
         ElseIf txtPropertyId.Text <> "" Then
             Sql = "SELECT * FROM Property_Master Where PropertyId = '" & Replace(txtPropertyId.Text, "'", "''") & "'"
             _DT = DB.ReturnDataTable(Sql)

@@ -86,7 +86,7 @@ Public Class BillingTests
     Public Sub UpdateTaxesWritesFinalTaxesForOnePropertyOrAll()
         Dim main As frmMain = TestData.MainForm()
         Dim first As Integer = TestData.AddProperty(main, "35", "3501")
-        Dim second As Integer = TestData.AddProperty(main, "35", "3502")
+        Dim second As Integer = TestData.AddProperty(main, "7", "3502")
         Ui.Run(Sub() main.UpdateTaxesToolStripMenuItem.PerformClick())
         Dim f As frmUpdateTaxes = Ui.OpenForm(Of frmUpdateTaxes)()
 
@@ -95,7 +95,14 @@ Public Class BillingTests
         Assert.True(DB.RecordExists("SELECT * FROM FinalTaxes WHERE PropertyId = " & first))
         Assert.False(DB.RecordExists("SELECT * FROM FinalTaxes WHERE PropertyId = " & second))
 
+        ' A picked ward, with no property id, updates that ward alone.
+        DB.ExecDB("DELETE FROM FinalTaxes WHERE PropertyId = " & first)
         f.txtPropertyId.Text = ""
+        f.ComboBox1.SelectedItem = "7"
+        Ui.Run(Sub() f.Button1.PerformClick())
+        Assert.Equal({False, True}, {first, second}.Select(Function(p) DB.RecordExists("SELECT * FROM FinalTaxes WHERE PropertyId = " & p)))
+
+        f.ComboBox1.SelectedIndex = -1
         Ui.Run(Sub() f.Button1.PerformClick())
         Dim rows As DataTable = DB.ReturnDataTable("SELECT f.TotalTax, p.FinalGrossTax FROM FinalTaxes f JOIN Property_Master p ON p.PropertyID = f.PropertyId WHERE f.PropertyId IN (" & first & ", " & second & ")")
         Assert.Equal(2, rows.Rows.Count)
