@@ -142,24 +142,22 @@ Partial Public Class chkNewAssessment
                     txtOldPropertyNo.Text = dtProperty.Rows(0)("OldPropertyNumber").ToString
                     txtOldTaxableValue.Text = dtProperty.Rows(0)("OldTaxableValue").ToString
                     txtOldPropertyTax.Text = dtProperty.Rows(0)("OldPropertyTax").ToString
-                    ' Unlike the fields read with ToString, a DBNull in these columns throws here.
-                    ' The Catch then shows the error and leaves the later fields unfilled.
-                    txtOldCarpetArea.Text = dtProperty.Rows(0)("OldCarpetArea")
+                    txtOldCarpetArea.Text = dtProperty.Rows(0)("OldCarpetArea").ToString
                     cmbOldUsage.SelectedItem = dtProperty.Rows(0)("OldUsageType")
                     cmbPropertyType.SelectedItem = dtProperty.Rows(0)("PropertyType")
                     ' These flags are stored as 1 for set; any other value unchecks the box.
-                    If dtProperty.Rows(0)("NewAssessment") = 1 Then
+                    If dtProperty.Rows(0)("NewAssessment").ToString = "1" Then
                         CheckBox1.Checked = True
                     Else
                         CheckBox1.Checked = False
                     End If
 
-                    txtConstPlot.Text = dtProperty.Rows(0)("Area")
-                    txtOpenLandArea.Text = dtProperty.Rows(0)("TotalCarpetArea")
-                    txtLatitude.Text = dtProperty.Rows(0)("Latitude")
-                    txtLongitude.Text = dtProperty.Rows(0)("Longitide")
-                    txtShopName.Text = dtProperty.Rows(0)("ShopName")
-                    txtShopUsage.Text = dtProperty.Rows(0)("ShopType")
+                    txtConstPlot.Text = dtProperty.Rows(0)("Area").ToString
+                    txtOpenLandArea.Text = dtProperty.Rows(0)("TotalCarpetArea").ToString
+                    txtLatitude.Text = dtProperty.Rows(0)("Latitude").ToString
+                    txtLongitude.Text = dtProperty.Rows(0)("Longitide").ToString
+                    txtShopName.Text = dtProperty.Rows(0)("ShopName").ToString
+                    txtShopUsage.Text = dtProperty.Rows(0)("ShopType").ToString
 
                     txtOwnerName.Text = dtProperty.Rows(0)("OwnerName").ToString
                     txtTenantName.Text = dtProperty.Rows(0)("TenantName").ToString
@@ -169,54 +167,54 @@ Partial Public Class chkNewAssessment
                     txtAdhaarNo.Text = dtProperty.Rows(0)("AdhaarNo").ToString
                     txtAddress.Text = dtProperty.Rows(0)("Address").ToString
 
-                    If dtProperty.Rows(0)("WaterConnection") = 1 Then
+                    If dtProperty.Rows(0)("WaterConnection").ToString = "1" Then
                         chkWaterConnection.Checked = True
                     Else
                         chkWaterConnection.Checked = False
                     End If
                     cmbWaterUsage.SelectedItem = dtProperty.Rows(0)("WaterUsage")
                     cmbPipeSize.SelectedItem = dtProperty.Rows(0)("PipeSize")
-                    txtToilets.Text = dtProperty.Rows(0)("NoOfToilets")
-                    If dtProperty.Rows(0)("ToiletFacility") = 1 Then
+                    txtToilets.Text = dtProperty.Rows(0)("NoOfToilets").ToString
+                    If dtProperty.Rows(0)("ToiletFacility").ToString = "1" Then
                         chkswalabh.Checked = True
                     Else
                         chkswalabh.Checked = False
                     End If
 
-                    If dtProperty.Rows(0)("Legal") = 1 Then
+                    If dtProperty.Rows(0)("Legal").ToString = "1" Then
                         chkLegal.Checked = True
                     Else
                         chkLegal.Checked = False
                     End If
 
-                    If dtProperty.Rows(0)("BuildingPermission") = 1 Then
+                    If dtProperty.Rows(0)("BuildingPermission").ToString = "1" Then
                         chkBuildingPermission.Checked = True
                     Else
                         chkBuildingPermission.Checked = False
                     End If
 
-                    If dtProperty.Rows(0)("UsagePermission") = 1 Then
+                    If dtProperty.Rows(0)("UsagePermission").ToString = "1" Then
                         chkUsagePerm.Checked = True
                     Else
                         chkUsagePerm.Checked = False
                     End If
 
-                    txtConstYear.Text = dtProperty.Rows(0)("BuildingPermissionDate")
-                    If dtProperty.Rows(0)("UsageChange") = 1 Then
+                    txtConstYear.Text = dtProperty.Rows(0)("BuildingPermissionDate").ToString
+                    If dtProperty.Rows(0)("UsageChange").ToString = "1" Then
                         chkChangeUsage.Checked = True
                     Else
                         chkChangeUsage.Checked = False
                     End If
 
-                    If dtProperty.Rows(0)("ConstChange") = 1 Then
+                    If dtProperty.Rows(0)("ConstChange").ToString = "1" Then
                         chkChangeConst.Checked = True
                     Else
                         chkChangeConst.Checked = False
                     End If
 
 
-                    txtMainRoad.Text = dtProperty.Rows(0)("MainRoadName")
-                    txtInternalRoad.Text = dtProperty.Rows(0)("InterRoadName")
+                    txtMainRoad.Text = dtProperty.Rows(0)("MainRoadName").ToString
+                    txtInternalRoad.Text = dtProperty.Rows(0)("InterRoadName").ToString
 
                     ' The floor editor fields are filled from the first floor row, so they start
                     ' out showing that floor's values.

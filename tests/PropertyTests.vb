@@ -72,6 +72,8 @@ Public Class PropertyTests
     Public Sub EditLoadsThePropertyWithItsFloorsAndSavesChanges()
         Dim main = TestData.MainForm()
         Dim id = TestData.AddProperty(main, "904", "904/1", floors:={(2, 83, 500D, 0D), (3, 84, 250D, 1200D)})
+        ' Optional columns that hold no value (NULL) load as empty boxes.
+        DB.ExecDB("Update Property_Master Set Latitude = NULL, ShopName = NULL Where PropertyID = " & id)
         Dim f = TestData.ListProperty(main, id)
         Dim loaded As String() = Nothing
         Ui.Run(Sub() f.btnEdit.PerformClick(), onDialog:=Sub(d)
