@@ -87,9 +87,8 @@ Public Class frmListBillData
                 Dim DateTime1 As String = Entrydate.ToString("dd-MM-yyyy HH:mm")
 
                 Dim action = "BillDeleted"
-                ' The log entry is written only after the delete has run, and it stores the column
-                ' 0 value in PropertyId.
-                Dim queryAdd = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & PropertyID & ",'" & action & "', " & UserId & ", '" & Entrydate & "' )"
+                ' The log entry is written only after the delete has run; it names the bill's property.
+                Dim queryAdd = "Insert into PropertyAction (PropertyId, Action, UserId, Actiondate) Values (" & dgvPropertyList.CurrentRow.Cells("PropertyId").Value & ",'" & action & "', " & UserId & ", '" & DateTime1 & "' )"
                 DB.ExecDB(queryAdd)
 
                 MessageBox.Show("Bill Deleted Successfully", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -77,7 +77,7 @@ Public Class BillingTests
         Ui.Run(Sub() list.Button1.PerformClick())
         Assert.Equal({"Delete a Bill?", "Bill Deleted Successfully"}, Ui.Messages)
         Assert.Equal(0, Bills(id).Rows.Count)
-        Assert.True(DB.RecordExists("SELECT * FROM PropertyAction WHERE Action = 'BillDeleted' AND PropertyId = " & billId))
+        Assert.True(DB.RecordExists("SELECT * FROM PropertyAction WHERE Action = 'BillDeleted' AND PropertyId = " & id & " AND Actiondate LIKE '" & Date.Today.ToString("dd-MM-yyyy") & " %'"))
         Ui.Run(Sub() list.btnRefresh.PerformClick())
         Assert.DoesNotContain(billId, CType(grid.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("BillId").ToString()))
     End Sub
