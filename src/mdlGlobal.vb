@@ -41,19 +41,19 @@ Module mdlGlobal
         ' brackets and also returns 0.
         If (ConstructionType = "A" Or ConstructionType = "B" Or ConstructionType = "C" Or ConstructionType = "D" Or ConstructionType = "E") And (PropertyAge > 0 And PropertyAge <= 5) Then
             Depreciation = 0
-        ElseIf ConstructionType = "A" Or ConstructionType = "B" Then
+        ElseIf (ConstructionType = "A" Or ConstructionType = "B") And (PropertyAge > 5 And PropertyAge <= 10) Then
 
             Depreciation = 0
 
-        ElseIf ConstructionType = "A" Then
+        ElseIf (ConstructionType = "A" And PropertyAge > 10 And PropertyAge <= 20) Then
 
             Depreciation = 5
 
-        ElseIf ConstructionType = "A" Then
+        ElseIf (ConstructionType = "A" And PropertyAge > 20 And PropertyAge <= 40) Then
 
             Depreciation = 15
 
-        ElseIf ConstructionType = "A" Then
+        ElseIf (ConstructionType = "A" And PropertyAge > 40 And PropertyAge <= 60) Then
 
             Depreciation = 25
 

@@ -2,7 +2,7 @@ Public Class mdlGlobalTests
     ' Depreciation ages come from the clock year; each case is one bracket of the rule.
     <Theory>
     <InlineData("C", 3, 0)>
-    <InlineData("A", 30, 0)>
+    <InlineData("A", 30, 15)>
     <InlineData("C", 10, 10)>
     <InlineData("C", 90, 60)>
     <InlineData("D", 21, 40)>
