@@ -1332,12 +1332,12 @@ Module mdlGlobal
                 wAmount = AmountInWords(CStr(CLng(nAmount) - (x * c)).Trim & Centavos, wAmount, nSet - 1)
             Else
                 ' When the whole part is zero the fraction is moved into nAmount so Val reads it:
-                ' "0.57" is spelled as 57 Cents.
+                ' "0.57" is spelled as 57 Paisa.
                 If Val(nAmount) = 0 Then
                     nAmount += Centavos
                     Centavos = String.Empty
                 End If
-                If Math.Round(Val(nAmount), 2) * 100 > 0 Then wAmount = Trim(AmountInWords(Math.Round(Val(nAmount), 2) * 100, wAmount.Trim & " Pesos And ", 1)) & " Cents"
+                If Math.Round(Val(nAmount), 2) * 100 > 0 Then wAmount = Trim(AmountInWords(Math.Round(Val(nAmount), 2) * 100, Trim(wAmount) & " Rupees And ", 1)) & " Paisa"
             End If
         Catch ex As Exception
             MessageBox.Show("Error Encountered: " & ex.Message, "Convert Numbers To Words", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1418,9 +1418,8 @@ Module mdlGlobal
                     Rupees = ConvertTens(Temp) & GroupName(GroupNumber) & Rupees
                     MyNumber = Left(MyNumber, Len(MyNumber) - 2)
                 Else
-                    ' A pair that spells as nothing leaves only a bare group name; for Lakh, Crore
-                    ' and Arab that name is dropped.
-                    If Trim(ConvertTens(Temp) & GroupName(GroupNumber)) = "Lakh" Or Trim(ConvertTens(Temp) & GroupName(GroupNumber)) = "Crore" Or Trim(ConvertTens(Temp) & GroupName(GroupNumber)) = "Arab" Then
+                    ' A pair that spells as nothing leaves only a bare group name, which is dropped.
+                    If Trim(ConvertTens(Temp) & GroupName(GroupNumber)) = "Thousand" Or Trim(ConvertTens(Temp) & GroupName(GroupNumber)) = "Lakh" Or Trim(ConvertTens(Temp) & GroupName(GroupNumber)) = "Crore" Or Trim(ConvertTens(Temp) & GroupName(GroupNumber)) = "Arab" Then
                         Rupees = Rupees
                         MyNumber = Left(MyNumber, Len(MyNumber) - 2)
                     Else
