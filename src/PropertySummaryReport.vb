@@ -207,6 +207,8 @@ Public Class PropertySummaryReport
                     BageechaCharge += PropertyTaxInfo.TaxablePropertyValue
                     TtlExtensionRatableValue += PropertyTaxInfo.ExtensionRatableValue
                     TtlOldAreaRV += PropertyTaxInfo.OldAreaRV
+                    ServiceTax += PropertyTaxInfo.ServiceTax
+                    EducationalCess += PropertyTaxInfo.EducationCess
                     'Total Rent Calculation
                     If Rent >= 1 Then
                         ' RentAmount is read as monthly, so 500 adds 6000 a year. The Decimal
@@ -266,9 +268,9 @@ Public Class PropertySummaryReport
                 ' Education cess and service tax depend on how the floors classify. A floor is
                 ' class A if its usage is Residential, NoUses, Toilet, OpenPlot, OpenTerrace,
                 ' Educational or Gotha, and class B otherwise. All A uses the A bands and all B
-                ' uses the B bands. A mix takes ServiceTax and EducationalCess, which are never
-                ' changed from 0 in this method. Properties with no floors or more than six floors
-                ' reach none of these branches.
+                ' uses the B bands. A mix takes ServiceTax and EducationalCess, the sums of the
+                ' floors' own figures. Properties with no floors or more than six floors reach none
+                ' of these branches.
                 If dataTableFloor.Rows.Count <= 1 And dataTableFloor.Rows.Count > 0 Then
                     Strtorar = UsageArray(0)
                     If Strtorar = "Residential" Or Strtorar = "NoUses" Or Strtorar = "Toilet" Or Strtorar = "OpenPlot" Or Strtorar = "OpenTerrace" Or Strtorar = "Educational" Or Strtorar = "Gotha" Then
