@@ -31,8 +31,10 @@ Public Class frmBillCollectionManual
             End If
             Dim PropertyId As Integer = CType(dtDetails.Rows(0).Item("PropertyId"), Integer)
             Dim dtPaymentData As New DataTable
-            Dim strPaymentData As String = "SELECT * From PaymentData Where PropertyId = " & PropertyId
-            dtPaymentData = DB.ReturnDataTable(strPaymentData)
+            ' Only the payments of this period count against its bill, which already holds what
+            ' was left unpaid before; the period starts on 1 April of its first year.
+            Dim strPaymentData As String = "SELECT * From PaymentData Where PropertyId = " & PropertyId & " And PaidDate >= @PeriodStart"
+            dtPaymentData = DB.ReturnDataTable(strPaymentData, {New Data.SqlClient.SqlParameter("@PeriodStart", BillPeriod.Substring(0, 4) & "-04-01")})
             Dim chkPaidAmount As Decimal = 0
             If dtPaymentData.Rows.Count > 0 Then
                 For Each row As DataRow In dtPaymentData.Rows
