@@ -62,10 +62,9 @@ Public Class frmAppealForm
                 latitude = dt.Rows(i)("Latitude").ToString
 
                 ContactNo = dt.Rows(i)("ApplicantContactNo").ToString
-                ' These two columns are assigned unconverted into Decimal. A DBNull in either
-                ' throws, and the rest of the load is abandoned.
-                FinalTaxableValue = dt.Rows(i)("FinalTaxableValue")
-                FinalGrossTax = dt.Rows(i)("FinalGrossTax")
+                ' A final value or gross tax not yet worked out (DBNull) is shown as 0.
+                FinalTaxableValue = IIf(IsDBNull(dt.Rows(i)("FinalTaxableValue")), 0, dt.Rows(i)("FinalTaxableValue"))
+                FinalGrossTax = IIf(IsDBNull(dt.Rows(i)("FinalGrossTax")), 0, dt.Rows(i)("FinalGrossTax"))
                 ApplicationDate = dt.Rows(i)("ApplicationDate").ToString
                 ApplicationBy = dt.Rows(i)("ApplicationBy").ToString
                 ObjectionON = dt.Rows(i)("ObjectionReason").ToString
